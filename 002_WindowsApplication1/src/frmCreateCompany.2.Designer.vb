@@ -1,0 +1,49 @@
+Partial Class frmCreateCompany
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdSaveCreateCompany As System.Windows.Forms.Button
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QuitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblTaxRegn1 As System.Windows.Forms.Label
+    Friend WithEvents txtRegnNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents imgCompanyLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCompanySignature As System.Windows.Forms.PictureBox
+    Friend WithEvents lblTaxRegInfo As System.Windows.Forms.Label
+    Friend WithEvents lblTaxRegn2 As System.Windows.Forms.Label
+    Friend WithEvents txtRegnNumber2 As System.Windows.Forms.TextBox
+    Friend WithEvents chkManufacturing As System.Windows.Forms.CheckBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents chkEnableCompanyPassword As System.Windows.Forms.CheckBox
+    Friend WithEvents txtOldPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtRepeatPassword As System.Windows.Forms.TextBox
+    Friend WithEvents lblOldPassword As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtNewPassword As System.Windows.Forms.TextBox
+    Friend WithEvents lblNewPassword As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lblMaintain As System.Windows.Forms.Label
+    Friend WithEvents cmbMaintains As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtRegnNumber3 As System.Windows.Forms.TextBox
+    Friend WithEvents lblTaxRegn3 As System.Windows.Forms.Label
+    Friend WithEvents chkWarehousing As System.Windows.Forms.CheckBox
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtCurrencySymbol As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents chkEnableGSTIndia As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEnableVATGCC As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdDeleteLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdBrowseLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdDeleteSignature As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdBrowseSignature As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmCreateCompany
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtNepaliStartDate As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents chkEnableCompositionScheme As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTaxRateForComposition As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents chkThisIsMyAdminDevice As System.Windows.Forms.CheckBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents IsOldAdminToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdInfo As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents compInfoThread As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblValidateGST As System.Windows.Forms.LinkLabel
+    Friend WithEvents chkEnableEInvoice As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEnableAuditTrail As System.Windows.Forms.CheckBox
+    Friend WithEvents enableVatGCC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkCreateCompanyOnWeb As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTipBkWebInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents pnlSubscriptionEmail As System.Windows.Forms.Panel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtSubscriptionEmailId As System.Windows.Forms.TextBox
+    Friend WithEvents cmdBkWebInfo As System.Windows.Forms.PictureBox
+    Friend WithEvents pnlFinancialYear As System.Windows.Forms.Panel
+    Friend WithEvents pnlMaintains As System.Windows.Forms.Panel
+    Friend WithEvents pnlTaxRegnNo1 As System.Windows.Forms.Panel
+    Friend WithEvents pnlTaxRegnNo2 As System.Windows.Forms.Panel
+    Friend WithEvents pnlTaxRegnNo3 As System.Windows.Forms.Panel
+    Friend WithEvents pnlCurrencySymbol As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents tabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents FlowLayoutPanel2 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents pnlEnableGSTIndia As System.Windows.Forms.Panel
+    Friend WithEvents pnlGstEInvoice As System.Windows.Forms.Panel
+    Friend WithEvents pnlComposition As System.Windows.Forms.Panel
+    Friend WithEvents pnlCompositionTaxRate As System.Windows.Forms.Panel
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents pnlCompanyName As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCompanyName As System.Windows.Forms.TextBox
+    Friend WithEvents pnlCountryList As System.Windows.Forms.Panel
+    Friend WithEvents cmbCountryList As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCountryList As System.Windows.Forms.Label
+    Friend WithEvents pnlBusinessType As System.Windows.Forms.Panel
+    Friend WithEvents cmbBussinessType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblBusinessType As System.Windows.Forms.Label
+    Friend WithEvents pnlPhoneNumber As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtPhoneNumber As System.Windows.Forms.TextBox
+End Class

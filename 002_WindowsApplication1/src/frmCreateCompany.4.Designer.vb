@@ -1,0 +1,53 @@
+Partial Class frmCreateCompany
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlCompanyEmail As System.Windows.Forms.Panel
+    Friend WithEvents lblValidateEmailID As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtEmailId As System.Windows.Forms.TextBox
+    Friend WithEvents pnlAddress1 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents pnlAddress2 As System.Windows.Forms.Panel
+    Friend WithEvents txtAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents pnlCity As System.Windows.Forms.Panel
+    Friend WithEvents lblCity As System.Windows.Forms.Label
+    Friend WithEvents txtCity As System.Windows.Forms.TextBox
+    Friend WithEvents pnlState As System.Windows.Forms.Panel
+    Friend WithEvents txtState As System.Windows.Forms.TextBox
+    Friend WithEvents lblState As System.Windows.Forms.Label
+    Friend WithEvents pnlPincode As System.Windows.Forms.Panel
+    Friend WithEvents txtPincode As System.Windows.Forms.TextBox
+    Friend WithEvents lblPincode As System.Windows.Forms.Label
+    Friend WithEvents FlowLayoutPanel3 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents pnlEnableAuditTrail As System.Windows.Forms.Panel
+    Friend WithEvents pnlEnableManufacturing As System.Windows.Forms.Panel
+    Friend WithEvents pnlEnableWarehousing As System.Windows.Forms.Panel
+    Friend WithEvents pnlCreateCompanyOnBKWeb As System.Windows.Forms.Panel
+    Friend WithEvents FlowLayoutPanel4 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents pnlUserName As System.Windows.Forms.Panel
+    Friend WithEvents pnlNewPassword As System.Windows.Forms.Panel
+    Friend WithEvents pnlRepeatPassword As System.Windows.Forms.Panel
+    Friend WithEvents pnlOldPassword As System.Windows.Forms.Panel
+    Friend WithEvents pnlIsAdminDevice As System.Windows.Forms.Panel
+    Friend WithEvents pbNext1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbNext2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbPrevious2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbNext3 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbPrevious3 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbNext4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbPrevious4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbPrevious5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents pbValidCompanyEmailId As System.Windows.Forms.PictureBox
+    Friend WithEvents pbValidGSTIN As System.Windows.Forms.PictureBox
+    Friend WithEvents lblProgress As System.Windows.Forms.Label
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents pbInvalidCompanyEmailId As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmCreateInventoryItem
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents cmdSaveCreateInventoryItem As System.Windows.Forms.Button
+    Friend WithEvents lblItemName As System.Windows.Forms.Label
+    Friend WithEvents txtItemName As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnitsOfMeasure As System.Windows.Forms.Label
+    Friend WithEvents lblBeginningInventoryAsOn As System.Windows.Forms.Label
+    Friend WithEvents calBeginningInventoryAsOn As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblQuantity As System.Windows.Forms.Label
+    Friend WithEvents txtQuantity As System.Windows.Forms.TextBox
+    Friend WithEvents lblCostUnit As System.Windows.Forms.Label
+    Friend WithEvents txtCostUnit As System.Windows.Forms.TextBox
+    Friend WithEvents lblValue As System.Windows.Forms.Label
+    Friend WithEvents txtValue As System.Windows.Forms.TextBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents CreateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmbItemCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbItemSubCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents txtItemImagePath As System.Windows.Forms.TextBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtItemDescription As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents SearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CategorySubcategoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NewUnitOfMeasureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblItemDesc As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtItemCode As System.Windows.Forms.TextBox
+    Friend WithEvents lblitemSKU As System.Windows.Forms.Label
+    Friend WithEvents txtItemBarCode As System.Windows.Forms.TextBox
+    Friend WithEvents lblBarcode As System.Windows.Forms.Label
+    Friend WithEvents imgItemImage As System.Windows.Forms.PictureBox
+    Friend WithEvents lblImage As System.Windows.Forms.Label
+    Friend WithEvents cmdBrowseImage As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdDeleteImage As System.Windows.Forms.PictureBox
+    Friend WithEvents txtDefaultPurchasePrice As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtDefaultSalePrice As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmCreateInventoryItem
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblRemarks As System.Windows.Forms.Label
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbDefaultTaxAccount As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtDefaultDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtDefaultSalePriceIncTax As System.Windows.Forms.TextBox
+    Friend WithEvents txtDefaultPurchasePriceIncTax As System.Windows.Forms.TextBox
+    Friend WithEvents txtMRP As System.Windows.Forms.TextBox
+    Friend WithEvents lblMRP As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtAdditionalCess As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents cmdSearchHSN As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdWarehouseQty As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdInfoUOM As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdInfoItemDesc As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents cmbUOM As System.Windows.Forms.ComboBox
+    Friend WithEvents txtReOrderLevel As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lblRate1 As System.Windows.Forms.Label
+    Friend WithEvents txtRate2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtRate1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtRate3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtRate4 As System.Windows.Forms.TextBox
+    Friend WithEvents lblRate2 As System.Windows.Forms.Label
+    Friend WithEvents lblRate3 As System.Windows.Forms.Label
+    Friend WithEvents lblRate4 As System.Windows.Forms.Label
+    Friend WithEvents pnlRate4 As System.Windows.Forms.Panel
+    Friend WithEvents pnlRate3 As System.Windows.Forms.Panel
+    Friend WithEvents pnlRate2 As System.Windows.Forms.Panel
+    Friend WithEvents pnlRate1 As System.Windows.Forms.Panel
+    Friend WithEvents pnlMultipleRates As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents txtRate4IncTax As System.Windows.Forms.TextBox
+    Friend WithEvents txtRate3IncTax As System.Windows.Forms.TextBox
+    Friend WithEvents txtRate2IncTax As System.Windows.Forms.TextBox
+    Friend WithEvents txtRate1IncTax As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents cmdInfoMinOrderQty As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmCreateVoucher
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents cmdSaveCreateVoucher As System.Windows.Forms.Button
+    Friend WithEvents lblVoucherType As System.Windows.Forms.Label
+    Friend WithEvents lblByDebit As System.Windows.Forms.Label
+    Friend WithEvents lblToCredit As System.Windows.Forms.Label
+    Friend WithEvents chkTax As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAmount As System.Windows.Forms.Label
+    Friend WithEvents txtAmount As System.Windows.Forms.TextBox
+    Friend WithEvents lblVoucherDate As System.Windows.Forms.Label
+    Friend WithEvents calVoucherDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblNarration As System.Windows.Forms.Label
+    Friend WithEvents txtNarration As System.Windows.Forms.TextBox
+    Friend WithEvents cmbVoucherType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSelectInventoryItem As System.Windows.Forms.Label
+    Friend WithEvents lblDebit As System.Windows.Forms.Label
+    Friend WithEvents lblCredit As System.Windows.Forms.Label
+    Friend WithEvents panelInventory As System.Windows.Forms.Panel
+    Friend WithEvents panelTax As System.Windows.Forms.Panel
+    Friend WithEvents txtTaxAmount As System.Windows.Forms.TextBox
+    Friend WithEvents lblTaxAmount As System.Windows.Forms.Label
+    Friend WithEvents cmbSelectTaxAccount As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSelectTaxAccount As System.Windows.Forms.Label
+    Friend WithEvents txtAmountAfterTax As System.Windows.Forms.TextBox
+    Friend WithEvents lblAmountAfterTax As System.Windows.Forms.Label
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdCalculateTax As System.Windows.Forms.Button
+    Friend WithEvents cmdAddInventoryItem As System.Windows.Forms.Button
+    Friend WithEvents panelDiscount As System.Windows.Forms.Panel
+    Friend WithEvents txtAmountAfterDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtDiscountAmount As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents chkDiscount As System.Windows.Forms.CheckBox
+    Friend WithEvents panelOtherCharges As System.Windows.Forms.Panel
+    Friend WithEvents txtOtherCharges As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents chkOtherCharge As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTotalAmount As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotalAmount As System.Windows.Forms.Label
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents grpRefrenceDocs As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdViewItemImage As System.Windows.Forms.Button
+    Friend WithEvents cmdDeleteItemImage As System.Windows.Forms.Button
+    Friend WithEvents cmdBrowseItemImage As System.Windows.Forms.Button
+    Friend WithEvents txtReferenceDoc As System.Windows.Forms.TextBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

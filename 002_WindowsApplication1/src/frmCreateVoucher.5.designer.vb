@@ -1,0 +1,54 @@
+Partial Class frmCreateVoucher
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbSearchByDebit1 As clsCustomAutoCompleteTextbox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblWarehouseWiseQty As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtDiscountPercentage As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmdCalculateDiscountPercentage As System.Windows.Forms.Button
+    Friend WithEvents cmbInvoiceType As System.Windows.Forms.ComboBox
+    Friend WithEvents panelInvoiceType As System.Windows.Forms.Panel
+    Friend WithEvents lblInvoiceType As System.Windows.Forms.Label
+    Friend WithEvents panelGSTTaxLocalInterstate As System.Windows.Forms.Panel
+    Friend WithEvents optGSTTaxTypeInterstate As System.Windows.Forms.RadioButton
+    Friend WithEvents optGSTTaxTypeLocal As System.Windows.Forms.RadioButton
+    Friend WithEvents lblItemHistory As System.Windows.Forms.LinkLabel
+    Friend WithEvents panelSalesperson As System.Windows.Forms.Panel
+    Friend WithEvents lblSalesman As System.Windows.Forms.Label
+    Friend WithEvents cmbSalesperson As System.Windows.Forms.ComboBox
+    Friend WithEvents txtNepaliDueDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtNepaliDate As System.Windows.Forms.TextBox
+    Friend WithEvents panelTotalQuantity As System.Windows.Forms.Panel
+    Friend WithEvents txtTotalQuantity As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents panelTDS As System.Windows.Forms.Panel
+    Friend WithEvents cmdCalculateTDSPercentage As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmbTDSAccounts As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtTDSAmount As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents chkTDS As System.Windows.Forms.CheckBox
+    Friend WithEvents panelPlaceOfSupply As System.Windows.Forms.Panel
+    Friend WithEvents cmbPlaceOfSupply As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents panelEcomGSTIN As System.Windows.Forms.Panel
+    Friend WithEvents cmbEComGSTIN As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cmbNatureOfTransaction As System.Windows.Forms.ComboBox
+    Friend WithEvents infoPanel As System.Windows.Forms.Panel
+    Friend WithEvents infoAvailableQty As System.Windows.Forms.Label
+    Friend WithEvents infoItemName As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents imgItemImage As System.Windows.Forms.PictureBox
+    Friend WithEvents infoItemDesc As System.Windows.Forms.Label
+    Friend WithEvents infoPurPrice As System.Windows.Forms.Label
+    Friend WithEvents infoSalePrice As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents infoItemRemarks As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+End Class

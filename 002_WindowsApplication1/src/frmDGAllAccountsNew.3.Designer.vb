@@ -1,0 +1,54 @@
+Partial Class frmDGAllAccountsNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExpenseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncomeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripExpense As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripIncome As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ViewStockJournalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewBankingTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolbarTaxGroup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TaxGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdSearchInDB As System.Windows.Forms.Button
+    Friend WithEvents cmbFinancialYear As System.Windows.Forms.ComboBox
+    Friend WithEvents accountsContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents EditToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ViewLedgerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendOutstandingBalanceReminderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EWayBillToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewVoucherToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertPurchaseToSaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CreateSalesReturnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreatePurchaseReturnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripManufactuting As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ManufacturingJournalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendReminderEmailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripContra As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ConvertDeliveryChallanToInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents col4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents col6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmNewMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents NumberOfTransactionsPerPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbTransactionsLimit As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents TopSuppliersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisplayPaidStampInInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ServiceDetailsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ServiceDetailsAllServicesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseRegisterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChequePrintingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UserTransactionsListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvoiceSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbInvoiceSize As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CompanyLogoSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbCompanyLogoSize As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents InvoiceTemplateToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbTemplate As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents RowSpacingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbRowSpacing As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents RemoteAssistantToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisplayItemDescriptionInInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PostDatedVouchersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisplayDueDateInInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbShowActiveInactiveItems As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents MiscellaneousToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UseCurrentDateAsDefaultTransactionDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseHeadingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtPurchaseHeading As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents PurchaseFooterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtPurchaseFooter As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents TaxNo3LabelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtTaxNo3Label As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents DisplayItemNameInInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintInvoiceAfterVoucherEntryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenAllWeblinksInInternetExplorerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FontSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbInvoiceFontSize As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents FontStyleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbInvoiceFontStyle As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents DisplayItemServiceDetailsInTransactionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents imgUserLoggedIn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DisplayNetAmountInInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip7 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdAddWarehouse As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,61 @@
+Partial Class frmNewMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvoiceTemplateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BuySubscriptionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreditNoteHeadingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCreditNoteHeading As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents DebitNoteHeadingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtDebitNoteHeading As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ManufacturingJournalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InventoryValuationMethodToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbInventoryValuationMethod As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents PaymentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReceiptToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalesReturnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseReturnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DecimalPlaceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbDecimalPlace As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents symbol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents service_desc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OpenLastCompanyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents split2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents DisplayOutstandingAmountInInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompanySettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AuthorisedSignatoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAuthorisedSignatory As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents InventoryItemDetailsAllItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents quitToolbarButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,266 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSyncWithBusyImport
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSyncWithBusyImport))
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.quitToolbarButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.QuitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
+        Me.cmdStartImport = New System.Windows.Forms.Button()
+        Me.cmdBrowse = New System.Windows.Forms.Button()
+        Me.lblFileName = New System.Windows.Forms.Label()
+        Me.lblStatus = New System.Windows.Forms.Label()
+        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
+        Me.txtLog = New System.Windows.Forms.TextBox()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.cmbVoucherType = New System.Windows.Forms.ComboBox()
+        Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
+        Me.ToolStrip1.SuspendLayout()
+        Me.MenuStrip1.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.quitToolbarButton, Me.ToolStripSeparator2})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(529, 25)
+        Me.ToolStrip1.TabIndex = 132
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'quitToolbarButton
+        '
+        Me.quitToolbarButton.Image = CType(resources.GetObject("quitToolbarButton.Image"), System.Drawing.Image)
+        Me.quitToolbarButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.quitToolbarButton.Name = "quitToolbarButton"
+        Me.quitToolbarButton.Size = New System.Drawing.Size(79, 22)
+        Me.quitToolbarButton.Text = "ctrl_q_exit"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(529, 24)
+        Me.MenuStrip1.TabIndex = 133
+        Me.MenuStrip1.Text = "MenuStrip1"
+        Me.MenuStrip1.Visible = False
+        '
+        'FileToolStripMenuItem
+        '
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.QuitToolStripMenuItem})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
+        Me.FileToolStripMenuItem.Text = "File"
+        '
+        'QuitToolStripMenuItem
+        '
+        Me.QuitToolStripMenuItem.Name = "QuitToolStripMenuItem"
+        Me.QuitToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.QuitToolStripMenuItem.Size = New System.Drawing.Size(140, 22)
+        Me.QuitToolStripMenuItem.Text = "Quit"
+        '
+        'OpenFileDialog1
+        '
+        Me.OpenFileDialog1.FileName = "OpenFileDialog1"
+        '
+        'cmdStartImport
+        '
+        Me.cmdStartImport.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.cmdStartImport.Location = New System.Drawing.Point(187, 260)
+        Me.cmdStartImport.Name = "cmdStartImport"
+        Me.cmdStartImport.Size = New System.Drawing.Size(180, 32)
+        Me.cmdStartImport.TabIndex = 134
+        Me.cmdStartImport.Text = "start_import"
+        Me.cmdStartImport.UseVisualStyleBackColor = True
+        '
+        'cmdBrowse
+        '
+        Me.cmdBrowse.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.cmdBrowse.Location = New System.Drawing.Point(187, 152)
+        Me.cmdBrowse.Name = "cmdBrowse"
+        Me.cmdBrowse.Size = New System.Drawing.Size(180, 27)
+        Me.cmdBrowse.TabIndex = 135
+        Me.cmdBrowse.Text = "browse"
+        Me.cmdBrowse.UseVisualStyleBackColor = True
+        '
+        'lblFileName
+        '
+        Me.lblFileName.AutoSize = True
+        Me.lblFileName.ForeColor = System.Drawing.Color.MediumBlue
+        Me.lblFileName.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lblFileName.Location = New System.Drawing.Point(192, 182)
+        Me.lblFileName.Name = "lblFileName"
+        Me.lblFileName.Size = New System.Drawing.Size(0, 17)
+        Me.lblFileName.TabIndex = 136
+        '
+        'lblStatus
+        '
+        Me.lblStatus.BackColor = System.Drawing.Color.Transparent
+        Me.lblStatus.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStatus.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lblStatus.Location = New System.Drawing.Point(12, 420)
+        Me.lblStatus.Name = "lblStatus"
+        Me.lblStatus.Size = New System.Drawing.Size(494, 13)
+        Me.lblStatus.TabIndex = 146
+        Me.lblStatus.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'ProgressBar1
+        '
+        Me.ProgressBar1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.ProgressBar1.Location = New System.Drawing.Point(6, 435)
+        Me.ProgressBar1.Name = "ProgressBar1"
+        Me.ProgressBar1.Size = New System.Drawing.Size(516, 23)
+        Me.ProgressBar1.TabIndex = 147
+        Me.ProgressBar1.Visible = False
+        '
+        'txtLog
+        '
+        Me.txtLog.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtLog.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.txtLog.Location = New System.Drawing.Point(0, 311)
+        Me.txtLog.Multiline = True
+        Me.txtLog.Name = "txtLog"
+        Me.txtLog.ReadOnly = True
+        Me.txtLog.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtLog.Size = New System.Drawing.Size(529, 108)
+        Me.txtLog.TabIndex = 148
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.PictureBox1.Location = New System.Drawing.Point(90, 27)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(81, 281)
+        Me.PictureBox1.TabIndex = 149
+        Me.PictureBox1.TabStop = False
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 12.0!)
+        Me.Label1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.Label1.Location = New System.Drawing.Point(183, 27)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(184, 21)
+        Me.Label1.TabIndex = 150
+        Me.Label1.Text = "file_type"
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 12.0!)
+        Me.Label2.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.Label2.Location = New System.Drawing.Point(183, 128)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(184, 21)
+        Me.Label2.TabIndex = 152
+        Me.Label2.Text = "select_your_dat_file"
+        '
+        'cmbVoucherType
+        '
+        Me.cmbVoucherType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbVoucherType.FormattingEnabled = True
+        Me.cmbVoucherType.Location = New System.Drawing.Point(187, 50)
+        Me.cmbVoucherType.Name = "cmbVoucherType"
+        Me.cmbVoucherType.Size = New System.Drawing.Size(180, 25)
+        Me.cmbVoucherType.TabIndex = 151
+        '
+        'LinkLabel1
+        '
+        Me.LinkLabel1.AutoSize = True
+        Me.LinkLabel1.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.LinkLabel1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.LinkLabel1.Location = New System.Drawing.Point(160, 441)
+        Me.LinkLabel1.Name = "LinkLabel1"
+        Me.LinkLabel1.Size = New System.Drawing.Size(209, 15)
+        Me.LinkLabel1.TabIndex = 153
+        Me.LinkLabel1.TabStop = True
+        Me.LinkLabel1.Text = "Video: How to Import data from Busy?"
+        '
+        'frmSyncWithBusyImport
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 17.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(529, 459)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.cmbVoucherType)
+        Me.Controls.Add(Me.PictureBox1)
+        Me.Controls.Add(Me.txtLog)
+        Me.Controls.Add(Me.lblStatus)
+        Me.Controls.Add(Me.lblFileName)
+        Me.Controls.Add(Me.cmdBrowse)
+        Me.Controls.Add(Me.cmdStartImport)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Controls.Add(Me.ProgressBar1)
+        Me.Controls.Add(Me.LinkLabel1)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.Name = "frmSyncWithBusyImport"
+        Me.Text = "sync_with_busy"
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents quitToolbarButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QuitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cmdStartImport As System.Windows.Forms.Button
+    Friend WithEvents cmdBrowse As System.Windows.Forms.Button
+    Friend WithEvents lblFileName As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents txtLog As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmbVoucherType As System.Windows.Forms.ComboBox
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+End Class
