@@ -16,8 +16,16 @@ Module MainModule
     Dim closeServer As Boolean = False
     Dim generateLogs As Boolean = False
 
+    Dim dataAPI_URL As String = "http://data.example/v1/"
+
     Public Sub Main()
         Dim Prefixes() As String = {"/API/ResetPassword/", "/API/sendMail/", "/Status/", "/API/UploadDB/", "/API/FetchOperations/", "/API/FetchOperationsAndUploadDB/", "/HttpListener/", "/getVersion/", "/CloseServer/"}
+        dataAPI_URL = If(System.Configuration.ConfigurationManager.AppSettings("dataAPI_URL"), dataAPI_URL)
+        baseHTTPS_URLForBKWeb = If(System.Configuration.ConfigurationManager.AppSettings("baseHTTPS_URLForBKWeb"), baseHTTPS_URLForBKWeb)
+        Dim tray As New Threading.Thread(AddressOf NotificationTray.Main)
+        tray.SetApartmentState(Threading.ApartmentState.STA)
+        tray.IsBackground = True
+        tray.Start()
 
         ProcessRequests(Prefixes)
     End Sub
@@ -239,14 +247,14 @@ Module MainModule
                             If str <> "" Then
                                 Dim json = AppExportImport.readJson(str)
                                 Try
-                                    log.writetologFile("accountdetail :-  " & CommunicateWithAPIs("http://data.example/v1/accountdetails?company_key=" & json("company_key").ToString(), "Get", log), False)
-                                    log.writetologFile("item :-  " & CommunicateWithAPIs("http://data.example/v1/item?company_key=" & json("company_key").ToString(), "Get", log), False)
-                                    log.writetologFile("service :-  " & CommunicateWithAPIs("http://data.example/v1/service?company_key=" & json("company_key").ToString(), "Get", log), False)
-                                    log.writetologFile("unitsmeasure :-  " & CommunicateWithAPIs("http://data.example/v1/unitsmeasure?company_key=" & json("company_key").ToString(), "Get", log), False)
-                                    log.writetologFile("warehouse :-  " & CommunicateWithAPIs("http://data.example/v1/warehouse?company_key=" & json("company_key").ToString(), "Get", log), False)
-                                    log.writetologFile("stock :-  " & CommunicateWithAPIs("http://data.example/v1/stock?company_key=" & json("company_key").ToString(), "Get", log), False)
-                                    log.writetologFile("itemcategory :-  " & CommunicateWithAPIs("http://data.example/v1/itemcategory?company_key=" & json("company_key").ToString(), "Get", log), False)
-                                    log.writetologFile("itemsubcategory :-  " & CommunicateWithAPIs("http://data.example/v1/itemsubcategory?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("accountdetail :-  " & CommunicateWithAPIs(dataAPI_URL & "accountdetails?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("item :-  " & CommunicateWithAPIs(dataAPI_URL & "item?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("service :-  " & CommunicateWithAPIs(dataAPI_URL & "service?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("unitsmeasure :-  " & CommunicateWithAPIs(dataAPI_URL & "unitsmeasure?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("warehouse :-  " & CommunicateWithAPIs(dataAPI_URL & "warehouse?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("stock :-  " & CommunicateWithAPIs(dataAPI_URL & "stock?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("itemcategory :-  " & CommunicateWithAPIs(dataAPI_URL & "itemcategory?company_key=" & json("company_key").ToString(), "Get", log), False)
+                                    log.writetologFile("itemsubcategory :-  " & CommunicateWithAPIs(dataAPI_URL & "itemsubcategory?company_key=" & json("company_key").ToString(), "Get", log), False)
                                     res = "Done"
                                     resStatus = 200
                                 Catch ex As Exception

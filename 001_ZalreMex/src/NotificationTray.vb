@@ -13,6 +13,11 @@ Module NotificationTray
 
     Sub Main()
         ShowNotificationTray()
+        Try
+            Application.Run()
+        Catch ex As Exception
+            log.writetolog("Exception:- Notification Tray " & ex.Message, True, False)
+        End Try
     End Sub
 
     Public Sub ShowNotificationTray()

@@ -1,0 +1,121 @@
+Imports System.IO
+Imports Newtonsoft.Json.Linq
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Each job of the local server, through its real listener and the web services stand-in.</summary>
+Public Class ServerJobTests
+    Implements IClassFixture(Of Servers)
+
+    Private ReadOnly s As Servers
+    Private Const API As String = "http://127.0.0.1:3045/API/"
+
+    Public Sub New(servers As Servers)
+        s = servers
+    End Sub
+
+    Private Function body(ParamArray pairs() As String) As String
+        Dim o As New JObject
+        For i = 0 To pairs.Length - 1 Step 2
+            o(pairs(i)) = pairs(i + 1)
+        Next
+        Return o.ToString()
+    End Function
+
+    <Fact>
+    Public Sub StatusVersionAndEcho()
+        Assert.Equal(Tuple.Create(200, "Success"), s.Send("GET", "http://127.0.0.1:3045/Status/"))
+        Dim version = Reflection.AssemblyName.GetAssemblyName(Path.Combine(Servers.Folder, "ZalreMex.exe")).Version.ToString()
+        Assert.Equal(Tuple.Create(200, version), s.Send("GET", "http://127.0.0.1:3045/getVersion/"))
+        Assert.Contains("str:- {""probe"":1}", s.Send("POST", "http://127.0.0.1:3045/HttpListener/", "{""probe"":1}").Item2)
+    End Sub
+
+    <Fact>
+    Public Sub SendMailForwardsFieldsAndInvoice()
+        Dim invoice = Path.Combine(s.Home, "invoice.pdf")
+        File.WriteAllText(invoice, "%PDF invoice 42")
+        Dim logPath = Path.Combine(s.Home, "mail.log")
+        Dim r = s.Send("POST", API & "sendMail/", body("apiURL", "http://127.0.0.1:3046/mailinvoice", "customer_emailid", "buyer@shop.test",
+            "mail_subject", "Invoice 42", "mail_body", "Please find", "from_alias", "Seller", "reply_to", "seller@shop.test", "company_name", "Seller Co",
+            "cc", "", "bcc", "", "fileParameterName", "invoice_file", "filePath", invoice, "logPath", logPath))
+        Assert.Equal(200, r.Item1)
+        Assert.False(JObject.Parse(r.Item2).Value(Of Boolean)("error"))
+        Assert.Equal(r.Item2, File.ReadAllText(logPath))
+        Dim stored = JObject.Parse(s.Send("GET", "http://127.0.0.1:3046/mailinvoice?customer_emailid=buyer@shop.test").Item2)("data")(0)
+        Assert.Equal("Invoice 42", stored.Value(Of String)("mail_subject"))
+        Assert.Equal("%PDF invoice 42", File.ReadAllText(stored.Value(Of String)("invoice_file")))
+
+        Assert.Equal(Tuple.Create(400, "Attribute missing."), s.Send("POST", API & "sendMail/", body("apiURL", "http://127.0.0.1:3046/mailinvoice")))
+    End Sub
+
+    <Fact>
+    Public Sub ResetPasswordReturnsTheNewPassword()
+        Dim r = s.Send("POST", API & "ResetPassword/", body("apiURL", "http://127.0.0.1:3046/resetcompanypassword", "emailid", "owner@shop.test", "companyname", "Seller Co"))
+        Assert.Equal(200, r.Item1)
+        Dim password = JObject.Parse(r.Item2).Value(Of String)("data")
+        Dim stored = JObject.Parse(s.Send("GET", "http://127.0.0.1:3046/resetcompanypassword?emailid=owner@shop.test").Item2)("data")(0)
+        Assert.Equal(password, stored.Value(Of String)("password"))
+        Assert.Equal("Seller Co", stored.Value(Of String)("companyname"))
+
+        Assert.Equal(500, s.Send("POST", API & "ResetPassword/", body("apiURL", "http://127.0.0.1:1/", "emailid", "x", "companyname", "y")).Item1)
+    End Sub
+
+    <Fact>
+    Public Sub UploadDBSendsTheCompanyFile()
+        Dim company = s.NewCompany("upload")
+        Dim logPath = Path.Combine(s.Home, "upload.log")
+        Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "UploadDB/", body("apiURL", "http://127.0.0.1:3046/uploaddb", "username", "owner", "logPath", logPath, "db_file", company)))
+        Assert.Contains("""error"":false", Servers.WaitForLine(logPath, Function(l) l <> ""))
+        Dim stored = JObject.Parse(s.Send("GET", "http://127.0.0.1:3046/uploaddb?username=owner").Item2)("data")(0)
+        Assert.Equal(File.ReadAllBytes(company), File.ReadAllBytes(stored.Value(Of String)("db_file")))
+    End Sub
+
+    <Fact>
+    Public Sub FetchOperationsLogsWhatTheDataHostHolds()
+        s.Send("POST", "http://127.0.0.1:3046/v1/item?company_key=K1", "{""item"":""Blue pen""}")
+        Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperations/", body("company_key", "K1")))
+        Dim log = File.ReadAllText(Path.Combine(s.Home, "BookKeeperApp", "FetchOperations.log"))
+        Assert.Matches("item :-  .*Blue pen", log)
+        Assert.Equal(403, s.Send("POST", API & "FetchOperations/", "").Item1)
+    End Sub
+
+    <Fact>
+    Public Sub MasterSyncInsertsUpdatesDeletesAndRollsBack()
+        Dim company = s.NewCompany("sync")
+        Dim logPath = Path.Combine(s.Home, "sync.log")
+        Dim sync = Function() As String
+                       File.Delete(logPath)
+                       Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", "K2", "db_file", company, "logPath", logPath)))
+                       Return Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again"))
+                   End Function
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""1"",""aname"":""Ravi Traders"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a1""},{""action_status"":""1"",""aname"":""Old Bank"",""a_type"":""Bank A/Cs"",""unique_server_id"":""a2""}]")
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/warehouse?company_key=K2", "[{""action_status"":""1"",""w_name"":""Main"",""unique_server_id"":""w1""}]")
+        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal(2L, Servers.Query(company, "select count(*) from account_detail where unique_server_id in ('a1','a2')"))
+        Dim stamp = Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'")
+        Assert.NotNull(stamp)
+
+        ' Only what changed since the stored timestamp comes back: an update and a delete.
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""2"",""aname"":""Ravi Traders Ltd"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a1""},{""action_status"":""0"",""unique_server_id"":""a2""}]")
+        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal("Ravi Traders Ltd", Servers.Query(company, "select aname from account_detail where unique_server_id='a1'"))
+        Assert.Equal(0L, Servers.Query(company, "select count(*) from account_detail where unique_server_id='a2'"))
+
+        ' A row the sync cannot read fails the run, and what the run had written is rolled back.
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""1"",""aname"":""New Party"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a3""}]")
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/service?company_key=K2", "[{""s_name"":""no action""}]")
+        Assert.Equal("try again", sync())
+        Assert.Equal(0L, Servers.Query(company, "select count(*) from account_detail where unique_server_id='a3'"))
+        Assert.Equal(stamp, Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'"))
+    End Sub
+
+    <Fact>
+    Public Sub CloseServerStopsTheProcess()
+        Try
+            Assert.Equal(Tuple.Create(200, "Closing"), s.Send("GET", "http://127.0.0.1:3045/CloseServer/"))
+            Assert.True(s.ZalreMex.WaitForExit(10000))
+        Finally
+            s.startZalreMex()
+        End Try
+    End Sub
+End Class
