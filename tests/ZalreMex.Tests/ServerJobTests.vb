@@ -92,14 +92,14 @@ Public Class ServerJobTests
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/warehouse?company_key=K2", "[{""action_status"":""1"",""w_name"":""Main"",""unique_server_id"":""w1""}]")
         Assert.Equal("Completed... 100%", sync())
         Assert.Equal(2L, Servers.Query(company, "select count(*) from account_detail where unique_server_id in ('a1','a2')"))
-        Dim stamp = Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'")
-        Assert.NotNull(stamp)
+        Assert.NotNull(Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'"))
 
         ' Only what changed since the stored timestamp comes back: an update and a delete.
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""2"",""aname"":""Ravi Traders Ltd"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a1""},{""action_status"":""0"",""unique_server_id"":""a2""}]")
         Assert.Equal("Completed... 100%", sync())
         Assert.Equal("Ravi Traders Ltd", Servers.Query(company, "select aname from account_detail where unique_server_id='a1'"))
         Assert.Equal(0L, Servers.Query(company, "select count(*) from account_detail where unique_server_id='a2'"))
+        Dim stamp = Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'")
 
         ' A row the sync cannot read fails the run, and what the run had written is rolled back.
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""1"",""aname"":""New Party"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a3""}]")
