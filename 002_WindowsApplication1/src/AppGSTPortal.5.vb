@@ -24,6 +24,7 @@ Partial Public Class AppGSTPortal
         Dim originalInvoiceDate As String
         Dim documentType As String
         Dim preGST As String
+        Dim v_id As String
     End Structure
 
     Public Structure GSTRecordSet

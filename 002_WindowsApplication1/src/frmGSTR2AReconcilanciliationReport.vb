@@ -144,7 +144,7 @@ Public Class frmGSTR2AReconcilanciliationReport
                 'check for column 
                 While (Not (isHeaderRow1Found) Or Not (isheaderRow2Found))
                     'create object for gstr2type
-                    Dim iGstr2Type As New AppDataHelper.gstr2Type
+                    Dim iGstr2Type As New AppGSTPortal.gstr2Type
 
                     'iterate row count by 1
                     rowCount = rowCount + 1
@@ -204,7 +204,7 @@ Public Class frmGSTR2AReconcilanciliationReport
                                 htGovPortalGSTR2A(sKey) = alGstr2AData
                             Else
                                 '2.1 if gstin and supplier invoice does not exists add the same
-                                Dim htGstr2AData As New Hashtable(New Dictionary(Of Decimal, AppDataHelper.gstr2Type))
+                                Dim htGstr2AData As New Hashtable(New Dictionary(Of Decimal, AppGSTPortal.gstr2Type))
 
                                 '2.2 add tax rate
                                 htGstr2AData.Add(iGstr2Type.rate, iGstr2Type)
@@ -282,7 +282,7 @@ Public Class frmGSTR2AReconcilanciliationReport
         Dim sStateCodeWithStateName As String = ""
         Dim sVID As String = ""
 
-        Dim htGovtGSTR2A As New Hashtable(New Dictionary(Of String, AppDataHelper.gstr2Type))
+        Dim htGovtGSTR2A As New Hashtable(New Dictionary(Of String, AppGSTPortal.gstr2Type))
         htGovtGSTR2A = htGovPortalGSTR2A.Clone()
         Dim isMouseMoved As Boolean = False
 
@@ -518,8 +518,8 @@ Public Class frmGSTR2AReconcilanciliationReport
             ' Rows pair up by rate, since rates are the keys of both tables. Hashtable enumeration
             ' order is unspecified, so rate rows are not sorted.
             For Each dType As Decimal In htUserGSTR2Voucher.Keys
-                Dim iTmpGovGstr2 As New AppDataHelper.gstr2Type
-                Dim iUserGstr2 As New AppDataHelper.gstr2Type
+                Dim iTmpGovGstr2 As New AppGSTPortal.gstr2Type
+                Dim iUserGstr2 As New AppGSTPortal.gstr2Type
                 iUserGstr2 = htUserGSTR2Voucher(dType)
 
                 ' The first book rate supplies date, particulars, GSTIN, voucher number, supplier
@@ -681,9 +681,9 @@ Public Class frmGSTR2AReconcilanciliationReport
             'check for rows not in user data
             For Each dType As Decimal In htGovtGSTR2Voucher.Keys
                 'get different voucher entries
-                Dim iTmpGovGstr2 As New AppDataHelper.gstr2Type
+                Dim iTmpGovGstr2 As New AppGSTPortal.gstr2Type
                 iTmpGovGstr2 = htGovtGSTR2Voucher(dType)
-                Dim iTmpUserGstr2 As New AppDataHelper.gstr2Type
+                Dim iTmpUserGstr2 As New AppGSTPortal.gstr2Type
 
                 ' Rates present only in the portal data get a book row of dashes and a portal row
                 ' with its values. Rates found on both sides were already written by the loop
@@ -807,8 +807,8 @@ Public Class frmGSTR2AReconcilanciliationReport
                 'increment rate wise counter by 1
                 iTotalRateWiseCounter = iTotalRateWiseCounter + 1
 
-                Dim iUserGstr2 As New AppDataHelper.gstr2Type
-                iUserGstr2 = CType(htInterimData(dRateWiseTax), AppDataHelper.gstr2Type)
+                Dim iUserGstr2 As New AppGSTPortal.gstr2Type
+                iUserGstr2 = CType(htInterimData(dRateWiseTax), AppGSTPortal.gstr2Type)
                 sDataCount = sDataCount + "<tr>"
 
                 If sParticulars = "" Then
