@@ -6,7 +6,7 @@ Imports Newtonsoft.Json.Linq
 ''' text in the tables that refer to them, which is why renames here are pushed through those tables
 ''' by explicit UPDATE statements.
 ''' </summary>
-Public Class AppDataHelper
+Partial Public Class AppDataHelper
 
     Public Const AppDataHelper_FormCode As Integer = 1063
 

@@ -1,4 +1,4 @@
-Friend Module GlobalDefines
+Partial Friend Module GlobalDefines
     Public BKWeb_Company_Key As String = ""
     Public baseHTTP_URLForBKWeb As String = "http://service.example/v1/"
     Public baseHTTPS_URLForBKWeb As String = "https://service.example/v1/"
@@ -14,68 +14,6 @@ Friend Module GlobalDefines
             fileExists = False
         End If
         Return fileExists
-    End Function
-    Public Function extractJsonValueWithDBNull(ByVal value As Newtonsoft.Json.Linq.JToken, Optional valueDataType As Integer = DATA_TYPE.data_type_String, Optional ByRef hasSomeValue As Boolean = False) As Object
-        Return extractValueFromJSON(value, "DBNull", valueDataType, hasSomeValue)
-    End Function
-    Public Function extractJsonValueWithNothing(ByVal value As Newtonsoft.Json.Linq.JToken, Optional valueDataType As Integer = DATA_TYPE.data_type_String, Optional ByRef hasSomeValue As Boolean = False) As Object
-        Return extractValueFromJSON(value, "Nothing", valueDataType, hasSomeValue)
-    End Function
-    Public Function extractJsonValueWithDefault(ByVal value As Newtonsoft.Json.Linq.JToken, Optional valueDataType As Integer = DATA_TYPE.data_type_String, Optional ByRef hasSomeValue As Boolean = False) As Object
-        Return extractValueFromJSON(value, "Default", valueDataType, hasSomeValue)
-    End Function
-    ''' <summary>
-    ''' Converts a token to the requested DATA_TYPE. When the token is missing or null, it
-    ''' returns DBNull, Nothing or a typed default, as returnTypeForNoData picks. hasSomeValue
-    ''' reports which of the two paths ran.
-    ''' </summary>
-    Private Function extractValueFromJSON(ByVal value As Newtonsoft.Json.Linq.JToken, returnTypeForNoData As String,
-                                          valueDataType As Integer, ByRef hasSomeValue As Boolean) As Object
-        Dim returnValue As Object
-
-        ' A JSON null token counts as no data, the same as a missing token. Other token types,
-        ' objects and arrays included, go through the conversion below.
-        If Not IsNothing(value) AndAlso Not IsNothing(value.ToString()) AndAlso value.Type.ToString() <> "Null" Then
-            ' data_type_Date has no case of its own and comes back as the token's text.
-            Select Case valueDataType
-                Case DATA_TYPE.data_type_Integer
-                    returnValue = 0
-                    ' If parsing fails, the result is 0 and hasSomeValue is still set True, so
-                    ' a caller cannot tell "abc" from a real 0.
-                    Integer.TryParse(value.ToString(), returnValue)
-                Case DATA_TYPE.data_type_Decimal
-                    returnValue = 0
-                    ' Decimal.TryParse uses the current culture, so a "12.50" token can fail
-                    ' or misread where the decimal separator is a comma.
-                    Decimal.TryParse(value.ToString(), returnValue)
-                Case DATA_TYPE.data_type_Long
-                    returnValue = 0
-                    Long.TryParse(value.ToString(), returnValue)
-                Case Else 'as string
-                    returnValue = value.ToString()
-            End Select
-            hasSomeValue = True
-        Else
-            ' Any selector other than "DBNull" or "Nothing" gets typed defaults: 0 for numeric
-            ' types and "" for everything else, Date included.
-            Select Case returnTypeForNoData
-                Case "DBNull"
-                    returnValue = DBNull.Value
-                Case "Nothing"
-                    returnValue = Nothing
-                Case Else
-                    If valueDataType = DATA_TYPE.data_type_String Then
-                        returnValue = ""
-                    ElseIf valueDataType = DATA_TYPE.data_type_Integer OrElse valueDataType = DATA_TYPE.data_type_Decimal OrElse valueDataType = DATA_TYPE.data_type_Long Then
-                        returnValue = 0
-                    Else
-                        returnValue = ""
-                    End If
-            End Select
-            hasSomeValue = False
-        End If
-
-        Return returnValue
     End Function
     Public Function convertWritableNumber(num As Decimal) As Decimal
         Return num
@@ -105,15 +43,6 @@ Friend Module GlobalDefines
         UNIFIED = 0
         WINDOWS = 3
         UNKNOWN = -1
-    End Enum
-
-    Public Enum DATA_TYPE
-        data_type_String = 0
-        data_type_Integer = 1
-        data_type_Decimal = 2
-        data_type_Date = 3
-        data_type_Long = 4
-
     End Enum
 
     Public Enum GSTIndiaInvoiceType
@@ -242,54 +171,4 @@ Public Class UnixTimeStamp
         Return CLng(Math.Truncate(timespan.TotalSeconds))
     End Function
 
-End Class
-
-
-Public Class LogFile
-
-    ''' <summary>
-    ''' StreamWriter does not create the BookKeeperApp folder. If the folder is missing, the
-    ''' write throws, the exception is swallowed, and nothing is logged.
-    ''' </summary>
-    Dim logfilepath As String = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", "ZalreMex.log")
-    Dim logDatafilepath As String = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", "FetchOperations.log")
-    Dim logFetchApifilepath As String = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", "FetchApiLog.log")
-
-    Sub writetolog(data As String, Optional forceWrite As Boolean = False, Optional writeToFetchApiFile As Boolean = False)
-        Try
-            ' Nothing is written unless debug logs are on or the caller forces it. The file is
-            ' opened in append mode.
-            If NotificationTray.enableDebugLogs OrElse forceWrite Then
-                ' IIf evaluates both paths before choosing. It returns Object, which is
-                ' converted to the file path.
-                Dim sw As New IO.StreamWriter(IIf(writeToFetchApiFile, logFetchApifilepath, logfilepath), True)
-                sw.WriteLine(Now() & "   " & data)
-                sw.Close()
-            End If
-        Catch ex As Exception
-
-        End Try
-    End Sub
-    ''' <summary>
-    ''' This writes on every call. forceWrite has no effect here.
-    ''' </summary>
-    Sub writetologFile(data As String, Optional forceWrite As Boolean = False)
-        Try
-            Dim sw As New IO.StreamWriter(logDatafilepath, True)
-            sw.WriteLine(Now() & "   " & data)
-            sw.Close()
-        Catch ex As Exception
-
-        End Try
-    End Sub
-    ''' <summary>
-    ''' Each line goes through writetolog without forceWrite, so exceptions are recorded only
-    ''' while debug logs are enabled.
-    ''' </summary>
-    Sub writeExceptionToLogFile(ByRef ex As Exception, Optional messagePrompt As String = "", Optional msgboxTitle As String = "Operation Failed")
-        writetolog("writeExceptionToLogFile()")
-        writetolog("exception trace : " & ex.ToString)
-        writetolog("stack trace : " & ex.StackTrace)
-        writetolog("messagePrompt : " & messagePrompt)
-    End Sub
 End Class

@@ -982,6 +982,15 @@ Partial Public Class AppDataHelper
         Return rdr IsNot Nothing
     End Function
 
+    ''' <summary>
+    ''' Deletes the stock entry with the id (its rowid), as frmStockAccount does before saving an edit.
+    ''' </summary>
+    Public Function deleteStockEntry(stockId As Integer, silent As Boolean) As Boolean
+        Dim cmd As New SQLiteCommand("DELETE FROM stock WHERE rowid = @id;")
+        cmd.Parameters.AddWithValue("@id", stockId)
+        Return nativeInsertUpdateDelete("", silent, cmd)
+    End Function
+
     Public Function checkStockEntryExists(stockName As String, s_date As String) As Boolean
         Return vchValue("SELECT 1 FROM stock WHERE stock_name = @name AND date = @date;", "@name", stockName, "@date", s_date) IsNot Nothing
     End Function

@@ -4,6 +4,17 @@ Imports Newtonsoft.Json
 
 Partial Public Class AppGSTPortal
     ''' <summary>
+    ''' Runs fetchAccountDetails for the period without writing the JSON return, with the subject
+    ''' of the certificate the program's executable is signed with as gstDetails. An unsigned
+    ''' executable throws here, and the caller's handler takes it.
+    ''' </summary>
+    Public Function computeAccountDetails(ByVal startDate As DateTime, ByVal endDate As DateTime) As String
+        Dim signer As System.Security.Cryptography.X509Certificates.X509Certificate =
+            System.Security.Cryptography.X509Certificates.X509Certificate.CreateFromSignedFile(Application.ExecutablePath)
+        Return fetchAccountDetails(startDate, endDate, signer.Subject, False)
+    End Function
+
+    ''' <summary>
     ''' Builds the HTML for the monthly summary return and, when eReturn is True, also writes the
     ''' return as JSON to the Desktop. startDate supplies ret_period. gstDetails is read as
     ''' comma-separated name=value parts. gstr9_struc is ByRef, so the caller's variable receives

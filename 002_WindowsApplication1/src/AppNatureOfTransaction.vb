@@ -14,6 +14,15 @@ Module AppNatureOfTransaction
         SALE_SEZ_TAXABLE = 9
         PURCHASE_INELIGIBLE_ITC = 10
         REVERSAL_OF_ITC = 11
+        ' The voucher screen's export and interstate checks name these. They follow on without a
+        ' gap, so returnNatureOfTransactionInteger's loop (1 to Length - 2) still reaches each
+        ' value, and no value has two names for Enum.GetName to choose between.
+        Exports = 12
+        DeemedExports = 13
+        SEZExport = 14
+        SEZSupplies = 15
+        InterStateCompositionDealerSupply = 16
+        InterStateSupplies = 17
     End Enum
 
     Public Function getListOfNatureOfTransaction(v_type As String) As ArrayList

@@ -490,7 +490,7 @@ Module AppUserPermissions
                     End If
 
 
-                Case frmReceiptOrPaymentExtendedCreateVoucher.Name
+                Case "frmReceiptOrPaymentExtendedCreateVoucher"
                     allow = salesCreate Or purchaseCreate
 
                 Case frmReconcile.Name

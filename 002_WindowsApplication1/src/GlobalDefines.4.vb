@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Configuration
 
 Partial Module GlobalDefines
-    Public Const SIMPLE_3DES_PASSWORD_FOR_SETTINGS_FILE = "SETTINGS_FILE_PASSWORD_PLACEHOLDER"
 
     Public Function returnStateCode(address As String) As String
         Dim result As String = ""

@@ -6,7 +6,7 @@ Imports System.Security.Permissions
 ''' Module members are shared across the whole program and need no qualifier, so any form can read
 ''' and overwrite the fields below for as long as the process runs.
 ''' </summary>
-Module GlobalDefines
+Partial Module GlobalDefines
 #Region "Standard Defines"
     'Form context menu strip are added from the designer and this will reuqire form code id to get registered.Code Ids are unique
 

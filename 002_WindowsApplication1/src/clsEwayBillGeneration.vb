@@ -99,3 +99,49 @@ Public Class clsEwayBillGeneration
         Return obj_EWayResponse
     End Function
 End Class
+
+''' <summary>
+''' The e-way bill to generate, sent as the "data" of the request in the e-way bill system's JSON
+''' names: the document, the consignor (from) and consignee (to), the values and the transport.
+''' </summary>
+Public Class clsEWayBillGenerationRequest
+    Public supplyType, subSupplyType, docType, docNo, docDate As String
+    Public fromGstin, fromTrdName, fromAddr1, fromPlace As String
+    Public fromPincode, fromStateCode As Integer
+    Public toGstin, toTrdName, toAddr1, toPlace As String
+    Public toPincode, toStateCode As Integer
+    Public totalValue, cgstValue, sgstValue, igstValue, cessValue, totInvValue As Decimal
+    Public transMode, transporterId, transporterName, transDocNo, transDocDate, vehicleNo, vehicleType As String
+    Public transDistance As Integer
+    Public itemList As New List(Of clsEWayBillItem)
+
+    Public Class clsEWayBillItem
+        Public productName, productDesc, hsnCode, qtyUnit As String
+        Public quantity, taxableAmount, cgstRate, sgstRate, igstRate, cessRate As Decimal
+    End Class
+End Class
+
+''' <summary>
+''' The "body" of the service's answer: success, its message, and the bill it generated or found.
+''' </summary>
+Public Class clsEWayBillGenerationResponse
+    Public success As Boolean
+    Public message As String
+    Public result As clsEWayBillResult
+
+    Public Class clsEWayBillResult
+        Public ewayBillNo As String
+        Public ewayBillDate As String
+        Public validUpto As String
+    End Class
+End Class
+
+''' <summary>
+''' What GenerateEWayBill tells its caller.
+''' </summary>
+Public Structure structEWayResponse
+    Public success As Boolean
+    Public message As String
+    Public ewaybillno As String
+    Public result As clsEWayBillGenerationResponse.clsEWayBillResult
+End Structure

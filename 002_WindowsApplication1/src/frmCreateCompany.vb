@@ -22,19 +22,5 @@ Partial Public Class frmCreateCompany
     Dim logoPath As String
     Dim signaturePath As String
     Dim hiddenOldPassword As String
-    Dim _business_type As String
-    Dim _u_name As String
-    Dim _country As String
-    Dim _pincode As String
-    Dim _phone As String
-    Dim _email As String
-    Dim _source As String
-    Dim _address As String
     Dim _singleSeries_CompanyRegistrationrequired As Boolean
-    ''' <summary>
-    ''' An Int32 field starts at 0, so any wait based on this value does nothing until it is
-    ''' assigned.
-    ''' </summary>
-    Dim progressBarSleepTime As Int32
-    Dim progressBarMessagePrefix As String
 End Class

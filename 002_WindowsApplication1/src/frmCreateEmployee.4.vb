@@ -3,11 +3,6 @@ Imports System.Data.SQLite
 Partial Public Class frmCreateEmployee
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Combined with a message id by getErrorCode to build the ERRCODE shown in this form's error
-    ''' boxes.
-    ''' </summary>
-    Public Const CreateEmployee_FormCode As Integer = 1007
 
     ''' <summary>
     ''' One salary breakup head. Fixed heads keep percent at 0 and rely on amount.

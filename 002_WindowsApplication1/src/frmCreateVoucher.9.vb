@@ -527,7 +527,7 @@ Partial Public Class frmCreateVoucher
 
     End Sub
 
-    Private Sub txtRoundOff_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtRoundOff_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRoundOff.Leave
         computeTotalAmount(sender, e)
     End Sub
 
@@ -541,11 +541,11 @@ Partial Public Class frmCreateVoucher
         txtTDSAmount.Text = Format(((amount * tdsPercentage) / 100), decimalFormat)
         txtTDSAmount.Focus()
     End Sub
-    Private Sub txtTDSPercentage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTDSPercentage_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTDSPercentage.GotFocus
         Me.txtTDSPercentage.Select(0, txtTDSPercentage.Text.Length)
         Me.txtTDSPercentage.BackColor = Color.Yellow
     End Sub
-    Private Sub txtTDSPercentage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtTDSPercentage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTDSPercentage.KeyDown
         If e.Modifiers = Keys.Shift And e.KeyCode = Keys.Enter Then
             chkTDS.Focus()
         ElseIf e.KeyCode = Keys.Enter Then
@@ -554,7 +554,7 @@ Partial Public Class frmCreateVoucher
             txtTDSAmount.Focus()
         End If
     End Sub
-    Private Sub txtTDSPercentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTDSPercentage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTDSPercentage.LostFocus
         txtLostFocus(Me.txtTDSPercentage)
     End Sub
 

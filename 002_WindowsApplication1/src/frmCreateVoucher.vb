@@ -20,9 +20,6 @@ Partial Public Class frmCreateVoucher
 
     Public Const CreateVoucher_FormCode As Integer = 1002
 
-    Private globalAutoCredit As String
-
-    Private totalValue As String
 
     Public createDuplicate As Boolean
 
@@ -34,7 +31,6 @@ Partial Public Class frmCreateVoucher
 
     ''''''''''''''''''''''''''
 
-    Public useMultiplePricing As Boolean
 
     Public arrListAccountNames As ArrayList
     Public arrListOtherAmount As ArrayList
@@ -67,10 +63,7 @@ Partial Public Class frmCreateVoucher
     'if not set at all then timestamp is taken from the form called while editing voucher
 
     Private dt_invAvailableQtyDetail As DataTable
-    Private endDateString As String
 
-    'Declared for checking credit limit
-    Private editVchAmountForCreditLimit As Decimal
 
     Public arrBatchList As ArrayList 'This arraylist contains the updated batch serial AGAINST each item.!! 
 
@@ -82,15 +75,11 @@ Partial Public Class frmCreateVoucher
 
     'Used for storing the PaymentMode. I have stored the result of comboBox cmbDebitCreditType
 
-    'Used for storing BankName
-    Private bankName As String
 
     'It stores NEFT number or the cheque number if the result of cmbDebitCredittype is Bank Deposit or Cheque respectively. 
     'If Cheque number then change Rprequired column of tmptable to '+' and add chequeNumber to tmptable.remarks 
     'Remove previous record from chequeRegister
 
-    'used to store bank transaction remarks
-    Private BankTransactionRemarks As String
 
     'Used for calculating the return amount and due amount, if the amount in dr is less than total amount
 

@@ -43,10 +43,6 @@ Partial Public Class frmDGAllAccountsNew
     Dim colIndex As Integer
     Dim isViewAllTransactions As Boolean
 
-    Dim endYr As String
-    Dim endDateStringForViewAllTransactions As String
-    Dim endDateStringForAllAccounts As String
-
     ''' <summary>
     ''' Point is a structure, so an unset value is (0, 0), and that cannot be told apart from a real
     ''' click at the grid's top-left corner.

@@ -2,33 +2,11 @@ Partial Public Class frmInvoiceSettings
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Each old* field keeps a control's text exactly as it was after loading from the settings
-    ''' table.
-    ''' </summary>
-    Dim oldTaxInvoiceHeading As String
-    Dim oldInvoiceFooter As String
-    Dim oldSalesOrderHeading As String
-    Dim oldTaxNo1Label As String
-    Dim oldTaxNo2Label As String
-    Dim oldTaxNo3Label As String
-    Dim oldSecondaryAddressLabel As String
-    Dim oldCreditNoteHeading As String
-    Dim oldDebitNoteHeading As String
-    Dim oldAuthorizedSignatory As String
-    Dim oldDeliveryNoteHeading As String
-    Dim oldEstimateFooter As String
-    Dim oldPOFooter As String
-    Dim oldSecondaryUnit As String
-    Dim oldPurchaseFooter As String
-    Dim oldPurchaseHeading As String
-    Dim oldDeliveryNoteFooter As String
-
-    ''' <summary>
     ''' Settings come from two stores: My.MySettings for layout and labels, and the settings table
     ''' for headings, footers, tax labels and the warehouse flag. Database errors are logged and do
     ''' not stop the rest of loading.
     ''' </summary>
-    Private Sub frmInvoiceSettings_Load(sender As Object, e As EventArgs)
+    Private Sub frmInvoiceSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Items.Clear is allowed only while no DataSource is set. It runs before the binding
         ' below.
         cmbGstOfflineToolVersion.Items.Clear()
@@ -326,7 +304,7 @@ Partial Public Class frmInvoiceSettings
     ''' <summary>
     ''' This re-applies the shared form layout on every resize.
     ''' </summary>
-    Private Sub frmInvoiceSettings_Resize(sender As Object, e As EventArgs)
+    Private Sub frmInvoiceSettings_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         GlobalDefines.adjustForm(Me, False, True)
     End Sub
 

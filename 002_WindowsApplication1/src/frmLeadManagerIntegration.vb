@@ -1,8 +1,86 @@
 ''' <summary>
-''' Settings dialog for the lead manager link. Values are loaded from shared globals on open and
+''' Settings dialog for the lead manager link. Values are loaded from the company file on open and
 ''' written back on save.
 ''' </summary>
 Public Class frmLeadManagerIntegration
+#Region "The link's values, kept in the company's settings2 table, one row each by name"
+    Private Property leadManagerSetting(ByVal name As String) As String
+        Get
+            Dim db As New AppDataHelper
+            Try
+                db.openDatabase("")
+                Dim cmd As New System.Data.SQLite.SQLiteCommand("SELECT label FROM settings2 WHERE name = @name;", db.con)
+                cmd.Parameters.AddWithValue("@name", name)
+                Dim label As Object = cmd.ExecuteScalar()
+                Return If(IsNothing(label) OrElse IsDBNull(label), "", label.ToString())
+            Catch ex As Exception
+                Dim logger As New LogFile
+                logger.writeExceptionToLogFile(ex)
+                Return ""
+            Finally
+                db.closeDatabase()
+            End Try
+        End Get
+        Set(ByVal value As String)
+            Dim db As New AppDataHelper
+            Try
+                db.openDatabase("")
+                db.insertOrUpdateRowsInSetting2Table(False, name, value, 1, Me.Name)
+            Catch ex As Exception
+                Dim logger As New LogFile
+                logger.writeExceptionToLogFile(ex)
+            Finally
+                db.closeDatabase()
+            End Try
+        End Set
+    End Property
+
+    Private Property leadManagerEnable As Boolean
+        Get
+            Return leadManagerSetting("leadManagerEnable") = True.ToString()
+        End Get
+        Set(ByVal value As Boolean)
+            leadManagerSetting("leadManagerEnable") = value.ToString()
+        End Set
+    End Property
+
+    Private Property leadManagerReferenceKey As String
+        Get
+            Return leadManagerSetting("leadManagerReferenceKey")
+        End Get
+        Set(ByVal value As String)
+            leadManagerSetting("leadManagerReferenceKey") = value
+        End Set
+    End Property
+
+    Private Property leadManagerCompanyEmail As String
+        Get
+            Return leadManagerSetting("leadManagerCompanyEmail")
+        End Get
+        Set(ByVal value As String)
+            leadManagerSetting("leadManagerCompanyEmail") = value
+        End Set
+    End Property
+
+    Private Property leadManagerSource As String
+        Get
+            Return leadManagerSetting("leadManagerSource")
+        End Get
+        Set(ByVal value As String)
+            leadManagerSetting("leadManagerSource") = value
+        End Set
+    End Property
+
+    Private Property leadManagerStatus As String
+        Get
+            Return leadManagerSetting("leadManagerStatus")
+        End Get
+        Set(ByVal value As String)
+            leadManagerSetting("leadManagerStatus") = value
+        End Set
+    End Property
+#End Region
+
     Private Sub frmLeadManagerIntegration_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call loadControlsLanguage(Me)
         ' The panel starts hidden, so it appears only when setting True here fires CheckedChanged.
@@ -43,7 +121,7 @@ Public Class frmLeadManagerIntegration
                 Exit Sub
             End If
         End If
-        ' The globals are updated before the write and are not rolled back if it fails. The
+        ' Each value is written as it is set and is not rolled back if a later write fails. A
         ' failure is only logged, and the dialog still returns OK.
         leadManagerEnable = chkEnableLeadManager.Checked
         leadManagerReferenceKey = txtReferenceKey.Text

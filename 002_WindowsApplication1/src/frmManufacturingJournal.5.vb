@@ -1,11 +1,6 @@
 Partial Public Class frmManufacturingJournal
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Combined with message ids to form the ERRCODE shown to the user.
-    ''' </summary>
-    Public Const ManufacturingJournal_FormCode As Integer = 1029
-
     Private Sub frmManufacturingJournal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' A duplicate is checked and handled as a new voucher, so its source number is not passed

@@ -1,11 +1,6 @@
 Partial Public Class frmManufacturingJournal
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Used to build the error codes shown to the user.
-    ''' </summary>
-    Public Const ManufacturingJournal_FormCode As Integer = 1029
-
 
     ''' <summary>
     ''' Saves the voucher. The order is: optional web refresh, duplicate-number check, removal of

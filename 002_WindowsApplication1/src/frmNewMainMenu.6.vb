@@ -670,7 +670,7 @@ Partial Public Class frmNewMainMenu
         End If
     End Sub
 
-    Public Sub SupportbookkeeperappnetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub SupportbookkeeperappnetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupportbookkeeperappnetToolStripMenuItem.Click
         Try
             ' Process.Start throws when no mail handler is registered, and that error is ignored.
             System.Diagnostics.Process.Start(String.Format("mailto:{0}", "support@vendor.example"))
@@ -710,7 +710,7 @@ Partial Public Class frmNewMainMenu
     End Sub
 #End Region
 #Region "Contact Us"
-    Public Sub contactusphone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub contactusphone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles contactusphone.Click
         Dim appReport As AppReports = New AppReports
         appReport.displayInIE("https://vendor.example/contact-us/")
     End Sub

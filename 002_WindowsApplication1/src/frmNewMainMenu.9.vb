@@ -253,7 +253,7 @@ Partial Public Class frmNewMainMenu
     ''' <summary>
     ''' Differs from toolStripBookKeeperWebFetch_Click only in passing True as the second argument.
     ''' </summary>
-    Private Sub FetchCompanyFromBKWebToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub FetchCompanyFromBKWebToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FetchCompanyFromBKWebToolStripMenuItem.Click
 
         If isBKWebModeEnabled = False Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
@@ -281,7 +281,7 @@ Partial Public Class frmNewMainMenu
     ''' Index 1 maps to True; any other index, including -1 for no selection, maps to False. The
     ''' setting is saved immediately.
     ''' </summary>
-    Private Sub ToolStripComboBoxSyncFrequency_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripComboBoxSyncFrequency_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ToolStripComboBoxSyncFrequency.SelectedIndexChanged
         If ToolStripComboBoxSyncFrequency.SelectedIndex = 1 Then
             My.Settings.sync_frequency = True
         Else
@@ -290,7 +290,7 @@ Partial Public Class frmNewMainMenu
         My.Settings.Save()
     End Sub
 
-    Private Sub ToolStripButtonNewUpdateAvailable_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonNewUpdateAvailable_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonNewUpdateAvailable.Click
         Dim frm As New frmBetaSoftwareProgram()
         frm.isBeta = False
         frm.Text = "book_keeper_update"
@@ -300,7 +300,7 @@ Partial Public Class frmNewMainMenu
         End If
     End Sub
 
-    Private Sub ToolStripButtonBK_Offer_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButtonBK_Offer_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonBK_Offer.Click
         Dim rp As New AppReports
         ' Nothing opens when no offer URL is set.
         If BK_Offer_URL <> "" Then

@@ -291,9 +291,10 @@ Partial Public Class frmTransactionSettings
     ''' <summary>
     ''' Returns True only when the service answers with an "error" field whose text is "false" in
     ''' any letter case. An empty reply, a missing field, any other value or an exception all give
-    ''' False. Failures show a message box and are not rethrown.
+    ''' False. Failures show a message box and are not rethrown. With vType the request updates
+    ''' that voucher type's series instead of registering the company.
     ''' </summary>
-    Function registerCompanyForSingleSeries(sr_no As String, companyKey As String, seriesName As String) As Boolean
+    Function registerCompanyForSingleSeries(sr_no As String, companyKey As String, seriesName As String, Optional vType As String = "") As Boolean
         Dim response As String = ""
         Dim registrationCompleted As Boolean = False
         Dim thisConnection As New AppDataHelper()
@@ -308,8 +309,9 @@ Partial Public Class frmTransactionSettings
                 New JProperty("col_sr_no", sr_no),
                 New JProperty("company_key", companyKey),
                 New JProperty("series", seriesName))
+            If vType <> "" Then requestObj.Add("v_type", vType)
 
-            response = CommunicateWithAPIs(urlAPIforRegisteringCompanyForSigleSeries,
+            response = CommunicateWithAPIs(If(vType = "", urlAPIforRegisteringCompanyForSigleSeries, urlAPIforUpdatingSingleSeries),
                                            "POST",
                                            thisLog,
                                            Nothing,

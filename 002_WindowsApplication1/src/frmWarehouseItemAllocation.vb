@@ -2,7 +2,7 @@
 ''' Two modes, chosen by userFormForWarehouseItemAllocation: edit an allocation of quantity that is
 ''' written back to frmCreateInventoryItem, or show each location's remaining stock read-only.
 ''' </summary>
-Public Class frmWarehouseItemAllocation
+Partial Public Class frmWarehouseItemAllocation
     Public Const WarehouseItemAllocation_FormCode As Integer = 1060
 
     ''' <summary>

@@ -4,13 +4,13 @@
 CREATE TABLE company (c_name TEXT, fin_yr TEXT, address1 TEXT, address2 TEXT, email_id TEXT, phone TEXT,
     tax_regn TEXT, tax_regn2 TEXT, tax_regn3 TEXT, logo_path TEXT, signature_path TEXT);
 
-CREATE TABLE settings (pdc_date TEXT, language_pref TEXT, manufacturing_pref INTEGER DEFAULT 0,
-    inventory_pref INTEGER DEFAULT 1, inv_heading TEXT, inv_footer TEXT, auth_sign TEXT, ref_label TEXT,
+CREATE TABLE settings (pdc_date TEXT, language_pref TEXT, manufacturing_pref TEXT DEFAULT 'no',
+    inventory_pref TEXT DEFAULT 'no', inv_heading TEXT, inv_footer TEXT, auth_sign TEXT, ref_label TEXT,
     delivery_heading TEXT, addr2_label TEXT, est_footer TEXT, po_footer TEXT, est_heading TEXT,
     dr_note_heading TEXT, cr_note_heading TEXT, tax_label TEXT, tax2_label TEXT, secondary_unit TEXT,
     purchase_heading TEXT, purchase_footer TEXT, currency_symbol TEXT, tax3_label TEXT,
-    warehouse_pref INTEGER DEFAULT 0, gstIndia_pref INTEGER DEFAULT 0, delivery_footer TEXT,
-    vatGCC_pref INTEGER DEFAULT 0, composition_pref INTEGER DEFAULT 0, composition_percentage NUMERIC DEFAULT 0);
+    warehouse_pref TEXT DEFAULT 'no', gstIndia_pref TEXT DEFAULT 'no', delivery_footer TEXT,
+    vatGCC_pref TEXT DEFAULT 'no', composition_pref TEXT DEFAULT 'no', composition_percentage NUMERIC DEFAULT 0);
 
 CREATE TABLE settings2 (name TEXT, label TEXT, status INTEGER DEFAULT 0, remarks TEXT);
 
@@ -21,9 +21,9 @@ CREATE TABLE devices (id INTEGER PRIMARY KEY AUTOINCREMENT, device_id TEXT, devi
 
 -- g_post: where a group's balance goes: t_d / t_c trading debit / credit, pl_d / pl_c profit and
 -- loss debit / credit, bs_a / bs_l balance sheet assets / liabilities.
-CREATE TABLE groups (g_name TEXT PRIMARY KEY, g_type TEXT, g_post TEXT);
+CREATE TABLE groups (g_name TEXT, g_type TEXT, g_post TEXT);
 
-CREATE TABLE account_detail (aname TEXT PRIMARY KEY, address TEXT, phone TEXT, a_type TEXT,
+CREATE TABLE account_detail (aname TEXT, address TEXT, phone TEXT, a_type TEXT,
     date_created TEXT, address2 TEXT, email_id TEXT, tax_regn TEXT, tax_regn2 TEXT,
     op_bal NUMERIC DEFAULT 0, cl_bal NUMERIC DEFAULT 0, type TEXT, credit_period INTEGER DEFAULT 0,
     ship_addr_1 TEXT, ship_addr_2 TEXT, status TEXT, detail1 TEXT, detail2 TEXT, detail3 TEXT, remarks TEXT,
@@ -90,6 +90,11 @@ CREATE TABLE audit_log (uid INTEGER PRIMARY KEY AUTOINCREMENT, v_id INTEGER, vch
     deviceid TEXT, task TEXT, unixtimestamp INTEGER, reason TEXT, json TEXT, remarks TEXT, v_type TEXT,
     v_date TEXT, unique_server_id TEXT);
 
+-- The server's audit import writes this spelling.
+CREATE TABLE audit_logs (uid INTEGER PRIMARY KEY AUTOINCREMENT, v_id INTEGER, vch_no TEXT, username TEXT,
+    deviceid TEXT, task TEXT, unixtimestamp INTEGER, reason TEXT, json TEXT, remarks TEXT, v_type TEXT,
+    v_date TEXT, unique_server_id TEXT);
+
 CREATE TABLE bank_reconcile (v_id INTEGER, aname TEXT, recon_date TEXT, ending_balance NUMERIC);
 
 CREATE TABLE item_category (category_id INTEGER PRIMARY KEY AUTOINCREMENT, category_name TEXT,
@@ -98,18 +103,18 @@ CREATE TABLE item_category (category_id INTEGER PRIMARY KEY AUTOINCREMENT, categ
 CREATE TABLE item_subcategory (subcategory_id INTEGER PRIMARY KEY AUTOINCREMENT, subcategory_name TEXT,
     category_id INTEGER, unique_server_id TEXT);
 
-CREATE TABLE item_measure (item TEXT PRIMARY KEY, units_name TEXT, item_subcategory_id INTEGER, item_desc TEXT,
+CREATE TABLE item_measure (item TEXT, units_name TEXT, item_subcategory_id INTEGER, item_desc TEXT,
     status TEXT, remarks TEXT, barcode TEXT, sku TEXT, defaultsellingprice NUMERIC, defaultpurchaseprice NUMERIC,
     defaultdiscountpercent NUMERIC, scheme_name TEXT, mrp NUMERIC, additional_cess NUMERIC, reorder_qty NUMERIC,
     rate1 NUMERIC, rate2 NUMERIC, rate3 NUMERIC, rate4 NUMERIC, unique_server_id TEXT);
 
-CREATE TABLE units_measure (units_name TEXT PRIMARY KEY, symbol TEXT, uqc TEXT, isSimpleUnit INTEGER DEFAULT 1,
+CREATE TABLE units_measure (units_name TEXT, symbol TEXT, uqc TEXT, isSimpleUnit INTEGER DEFAULT 1,
     second_unit TEXT, conversion NUMERIC, unique_server_id TEXT);
 
-CREATE TABLE service (service_name TEXT PRIMARY KEY, service_desc TEXT, units_name TEXT, remarks TEXT, sku TEXT,
+CREATE TABLE service (service_name TEXT, service_desc TEXT, units_name TEXT, remarks TEXT, sku TEXT,
     scheme_name TEXT, unique_server_id TEXT);
 
-CREATE TABLE tax (scheme_name TEXT PRIMARY KEY, input_credit TEXT, tax_category TEXT, percentage NUMERIC,
+CREATE TABLE tax (scheme_name TEXT, input_credit TEXT, tax_category TEXT, percentage NUMERIC,
     unique_server_id TEXT);
 
 CREATE TABLE tax_group (group_name TEXT, scheme_name TEXT, unique_server_id TEXT);
@@ -131,9 +136,7 @@ CREATE TABLE salaryTransaction (s_v_id INTEGER, empId INTEGER, salaryHead TEXT, 
 
 -- The single rows the program reads.
 INSERT INTO company (c_name, fin_yr) VALUES ('', '');
-INSERT INTO settings (pdc_date, language_pref, inv_heading, delivery_heading, est_heading, dr_note_heading,
-    cr_note_heading, purchase_heading, currency_symbol)
-    VALUES ('', 'English', 'Invoice', 'Delivery Note', 'Estimate', 'Debit Note', 'Credit Note', 'Purchase', '');
+INSERT INTO settings (pdc_date) VALUES ('');
 
 -- Account groups named in GlobalDefines.
 INSERT INTO groups (g_name, g_type, g_post) VALUES

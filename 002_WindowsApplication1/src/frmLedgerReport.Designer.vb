@@ -1,0 +1,83 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLedgerReport
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.ToolStrip1 = createReportToolStrip()
+        Me.webLedgerReport = New System.Windows.Forms.WebBrowser()
+        Me.cmbAccountName = New System.Windows.Forms.ComboBox()
+        Me.calFromDate = New System.Windows.Forms.DateTimePicker()
+        Me.calToDate = New System.Windows.Forms.DateTimePicker()
+        Me.cmdDisplay = New System.Windows.Forms.Button()
+        Me.cmdSendEmail = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'webLedgerReport
+        '
+        Me.webLedgerReport.Name = "webLedgerReport"
+        '
+        'cmbAccountName
+        '
+        Me.cmbAccountName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cmbAccountName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cmbAccountName.Name = "cmbAccountName"
+        Me.cmbAccountName.Size = New System.Drawing.Size(250, 21)
+        '
+        'calFromDate
+        '
+        Me.calFromDate.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.calFromDate.Name = "calFromDate"
+        Me.calFromDate.Size = New System.Drawing.Size(110, 20)
+        '
+        'calToDate
+        '
+        Me.calToDate.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.calToDate.Name = "calToDate"
+        Me.calToDate.Size = New System.Drawing.Size(110, 20)
+        '
+        'cmdDisplay
+        '
+        Me.cmdDisplay.Name = "cmdDisplay"
+        Me.cmdDisplay.Size = New System.Drawing.Size(90, 26)
+        Me.cmdDisplay.Text = "Display"
+        '
+        'cmdSendEmail
+        '
+        Me.cmdSendEmail.Name = "cmdSendEmail"
+        Me.cmdSendEmail.Size = New System.Drawing.Size(110, 26)
+        Me.cmdSendEmail.Text = "Send Email"
+        Me.cmdSendEmail.Visible = False
+        '
+        'frmLedgerReport
+        '
+        layoutReportForm(Me, Me.ToolStrip1, Me.webLedgerReport, reportCaption("Account Name"), Me.cmbAccountName, reportCaption("From"), Me.calFromDate, reportCaption("To"), Me.calToDate, Me.cmdDisplay, Me.cmdSendEmail)
+        Me.AcceptButton = Me.cmdDisplay
+        Me.Name = "frmLedgerReport"
+        Me.Text = "Ledger"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents webLedgerReport As System.Windows.Forms.WebBrowser
+    Friend WithEvents cmbAccountName As System.Windows.Forms.ComboBox
+    Friend WithEvents calFromDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents calToDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmdDisplay As System.Windows.Forms.Button
+    Friend WithEvents cmdSendEmail As System.Windows.Forms.Button
+End Class
