@@ -11,6 +11,9 @@ Partial Public Class AppDataHelper
     Public Const AppDataHelper_FormCode As Integer = 1063
 
     Public con As SQLiteConnection
+    ' Readers handed out by selectFromDatabase; closeDatabase closes those still open, since an open
+    ' reader keeps the company file locked after its connection is closed.
+    Private openReaders As New List(Of SQLiteDataReader)
 
     ''' <summary>
     ''' Converts stored yyyy-mm-dd text into a Date with no time part.
@@ -120,6 +123,8 @@ Partial Public Class AppDataHelper
         ' returns False.
         dbCurrencyCount -= 1
         Try
+            openReaders.ForEach(Sub(r) r.Close())
+            openReaders.Clear()
             con.Close()
             logFileObj.writetolog("db connection ended successfully : " & dbFile)
             logFileObj.writetolog("returning status : true")
@@ -167,6 +172,7 @@ Partial Public Class AppDataHelper
                 cmdQuery.CommandType = CommandType.Text
                 rs = cmdQuery.ExecuteReader()
             End If
+            openReaders.Add(rs)
             status = True
         Catch ex1 As ConstraintException
             status = False

@@ -95,15 +95,9 @@ Partial Public Class AppDataHelper
         Return If(code <> "", code, returnStateCode(My.Settings.companyState))
     End Function
 
-    ''' <summary>
-    ''' The company folder beside the company file, named as the file without its extension
-    ''' (C:\Data\Books.db gives C:\Data\Books); created when missing.
-    ''' </summary>
     Public ReadOnly Property returnCompanyFolderPath As String
         Get
-            Dim folder As String = Path.Combine(Path.GetDirectoryName(frmNewMainMenu.fname), Path.GetFileNameWithoutExtension(frmNewMainMenu.fname))
-            Directory.CreateDirectory(folder)
-            Return folder
+            Return AppDevices.returnCompanyFolderPath()
         End Get
     End Property
 
@@ -197,7 +191,7 @@ Partial Public Class AppDataHelper
     ''' </summary>
     Public Function isSetting2ForGivenSettingAvailable(name As String, Optional ByRef label As String = "", Optional ByRef status As Boolean = False, Optional ByRef remarks As String = "") As Boolean
         Using rs As SQLiteDataReader = vchReader("SELECT label, status, remarks FROM settings2 WHERE name = @name;", "@name", name)
-            If Not rs.Read() Then Return False
+            If rs Is Nothing OrElse Not rs.Read() Then Return False
             label = rs("label").ToString()
             status = vchDecimal(rs("status")) <> 0
             remarks = rs("remarks").ToString()
@@ -276,6 +270,7 @@ Partial Public Class AppDataHelper
     End Function
 
 #End Region
+
 #Region "Lists"
 
     ''' <summary>
@@ -294,7 +289,7 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' For each name, the distinct non-empty values of column in purchases.
+    ''' For each item, the distinct non-empty values of column in its purchase lines.
     ''' </summary>
     Private Function purchaseValuesByItem(column As String) As Hashtable
         Dim map As New Hashtable

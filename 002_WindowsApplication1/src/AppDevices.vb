@@ -48,7 +48,7 @@ Module AppDevices
     ''' C:\Data\Books.db gives C:\Data\Books. It is created when missing, so listing device files in
     ''' it does not throw.
     ''' </summary>
-    Private Function returnCompanyFolderPath() As String
+    Public Function returnCompanyFolderPath() As String
         Dim fileName As String = frmNewMainMenu.fname
         Dim directoryPath As String = Path.GetDirectoryName(fileName)
         Dim filenameWithoutExt As String = Path.GetFileNameWithoutExtension(fileName)

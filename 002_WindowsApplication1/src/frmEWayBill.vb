@@ -34,7 +34,7 @@ Public Class frmEWayBill
                 .subSupplyType = CStr(EWAY_BILL_SUB_SUPPLY_TYPE.SUPPLY)
                 .docType = "INV"
                 .docNo = rdr("vch_no").ToString
-                .docDate = db.convertDateFromSqliteToDisplayFormat(rdr("date").ToString).ToString("dd/MM/yyyy")
+                .docDate = db.convertDateFromSqliteToDisplayFormat(rdr("date").ToString).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
                 .totInvValue = CDec(rdr("amount"))
                 .toTrdName = rdr("debit").ToString
                 txtEwayBillNo.Text = rdr("ecom_gstin").ToString
