@@ -3,10 +3,10 @@ Imports System.Data.SQLite
 Imports System.Math
 
 Partial Module AppExportImport
-    Private accountFilePrefix As String
-    Private itemCategoryFilePrefix As String
-    Private itemSubCategoryFilePrefix As String
-    Private BarcodePrefix As String
+    Private accountFilePrefix As String = "Account"
+    Private itemCategoryFilePrefix As String = "ItemCategory"
+    Private itemSubCategoryFilePrefix As String = "ItemSubCategory"
+    Private BarcodePrefix As String = "Barcode"
 
     ''' <summary>
     ''' This only builds the rename record and returns it through jasonTOCreateTaxAcc. Nothing is

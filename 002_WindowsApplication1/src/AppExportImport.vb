@@ -6,11 +6,11 @@ Imports System.IO
 Partial Module AppExportImport
     Public Const AppExportImport_FormCode As Integer = 1065
 
-    Private uomFilePrefix As String
-    Private itemFilePrefix As String
-    Private serviceFilePrefix As String
-    Private taxAccountFilePrefix As String
-    Private stockFilePrefix As String
+    Private uomFilePrefix As String = "UOM"
+    Private itemFilePrefix As String = "Item"
+    Private serviceFilePrefix As String = "Service"
+    Private taxAccountFilePrefix As String = "TaxAccount"
+    Private stockFilePrefix As String = "Stock"
 
     ''' <summary>
     ''' Returns True when the record file existed, whether or not it was deleted. It returns False

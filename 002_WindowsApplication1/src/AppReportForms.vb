@@ -174,10 +174,10 @@ Module AppReportForms
     End Function
 
     ''' <summary>
-    ''' Load of a period report: without permission the window closes (False); otherwise the period
-    ''' starts as the main menu's.
+    ''' Load of a report: without permission the window closes (False); otherwise its dates start
+    ''' as the main menu's period.
     ''' </summary>
-    Public Function openReportForm(ByVal frm As Form, ByVal calFromDate As DateTimePicker, ByVal calToDate As DateTimePicker) As Boolean
+    Public Function openReportForm(ByVal frm As Form, ByVal calToDate As DateTimePicker, Optional ByVal calFromDate As DateTimePicker = Nothing) As Boolean
         If checkPermisions(frm.Name, "", "", "", True) = False Then
             frm.Hide()
             frm.Close()
@@ -186,7 +186,9 @@ Module AppReportForms
         End If
         loadControlsLanguage(frm)
         updateShortcutStrings(frm)
-        calFromDate.Value = frmNewMainMenu.calFromDate.Value
+        If calFromDate IsNot Nothing Then
+            calFromDate.Value = frmNewMainMenu.calFromDate.Value
+        End If
         calToDate.Value = frmNewMainMenu.calToDate.Value
         Return True
     End Function

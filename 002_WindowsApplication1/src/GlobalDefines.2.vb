@@ -94,8 +94,8 @@ Partial Module GlobalDefines
     ''' <summary>
     ''' Both bases point to the same host and path and differ only in scheme.
     ''' </summary>
-    Public baseHTTP_URLForBKWeb As String = "http://sync.vendor.example/v1/"
-    Public baseHTTPS_URLForBKWeb As String = "https://sync.vendor.example/v1/"
+    Public baseHTTP_URLForBKWeb As String = If(Configuration.ConfigurationManager.AppSettings("baseHTTP_URLForBKWeb"), "http://sync.vendor.example/v1/")
+    Public baseHTTPS_URLForBKWeb As String = If(Configuration.ConfigurationManager.AppSettings("baseHTTPS_URLForBKWeb"), "https://sync.vendor.example/v1/")
 
     ''' <summary>
     ''' Every endpoint is concatenated once, when the module initialises. Changing
@@ -136,14 +136,14 @@ Partial Module GlobalDefines
     Public urlAPIforCreateAndUpdateCompany As String = baseHTTP_URLForBKWeb + "company"
     Public urlAPIToInsertLoginLogoutAuditLog As String = baseHTTP_URLForBKWeb + "insertloginout"
 
-    Public urlAPIToVerifyEmailId As String = "https://partner.vendor.example/emailverify"
-    Public urlAPIToRegisterEmailId As String = "https://vendor.example/cake2/users/add.json"
+    Public urlAPIToVerifyEmailId As String = If(Configuration.ConfigurationManager.AppSettings("urlAPIToVerifyEmailId"), "https://partner.vendor.example/emailverify")
+    Public urlAPIToRegisterEmailId As String = If(Configuration.ConfigurationManager.AppSettings("urlAPIToRegisterEmailId"), "https://vendor.example/cake2/users/add.json")
 
     ''' <summary>
     ''' This is a full literal rather than built from baseHTTPS_URLForBKWeb, so edits to the base
     ''' address do not reach it.
     ''' </summary>
-    Public urlAPIToCreateMfgTemplate As String = "https://sync.vendor.example/v1/refdoc"
+    Public urlAPIToCreateMfgTemplate As String = If(Configuration.ConfigurationManager.AppSettings("urlAPIToCreateMfgTemplate"), "https://sync.vendor.example/v1/refdoc")
 
 
     Public voucherTypeForCreateVoucher As String = ""

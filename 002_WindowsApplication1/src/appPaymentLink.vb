@@ -8,6 +8,8 @@ Imports Newtonsoft.Json.Linq
 ''' </summary>
 Public Class appPaymentLink
     Public Const appPaymentLink_FormCode As Integer = 1067
+    Dim razorPayURL As String = If(Configuration.ConfigurationManager.AppSettings("razorPayAPI_URL"), "https://api.razorpay.com/v1/")
+    Dim cashfreeURL As String = If(Configuration.ConfigurationManager.AppSettings("cashfreeAPI_URL"), "https://api.cashfree.com/api/v1/")
     Public Function generatePaymentLink(customerName As String,
                                     customerEmail As String,
                                     customerPhone As String,
@@ -64,10 +66,10 @@ Public Class appPaymentLink
                     ' Razorpay keys for "Book Keeper", otherwise the user's stored id and
                     ' password.
                     If My.MySettings.Default.onlinePaymentMode = "Book Keeper" Then
-                        responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices", "POST", logFileDetails, Nothing, payload.ToString,
+                        responseData = CommunicateWithAPIs(razorPayURL & "invoices", "POST", logFileDetails, Nothing, payload.ToString,
                     False, True, BK_RazorPayKey, BK_RazorPaySecretKey, "application/json", Nothing)
                     Else
-                        responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices", "POST", logFileDetails, Nothing, payload.ToString,
+                        responseData = CommunicateWithAPIs(razorPayURL & "invoices", "POST", logFileDetails, Nothing, payload.ToString,
                     False, True, My.MySettings.Default.onlinePaymentUserId, My.MySettings.Default.onlinePaymentPassword, "application/json", Nothing)
                     End If
                     _responseObject = Newtonsoft.Json.JsonConvert.DeserializeObject(responseData)
@@ -137,7 +139,7 @@ Public Class appPaymentLink
                 Try
                     'CashFree
                     'https://dev.cashfree.com/payment-gateway/payment-link/api/v1/create/
-                    responseData = CommunicateWithAPIs("https://api.cashfree.com/api/v1/order/create", "POST", logFileDetails, Nothing, "",
+                    responseData = CommunicateWithAPIs(cashfreeURL & "order/create", "POST", logFileDetails, Nothing, "",
                         False, False, "", "", "application/x-www-form-urlencoded", payload)
                     _responseObject = Newtonsoft.Json.JsonConvert.DeserializeObject(responseData)
 
@@ -180,10 +182,10 @@ Public Class appPaymentLink
                 Dim logFileDetails As New LogFile
                 Try
                     If My.MySettings.Default.onlinePaymentMode = "Book Keeper" Then
-                        responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices/" & paymentLinkId, "GET", logFileDetails, Nothing, "",
+                        responseData = CommunicateWithAPIs(razorPayURL & "invoices/" & paymentLinkId, "GET", logFileDetails, Nothing, "",
                     False, True, BK_RazorPayKey, BK_RazorPaySecretKey, "application/json", Nothing)
                     Else
-                        responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices/" & paymentLinkId, "GET", logFileDetails, Nothing, "",
+                        responseData = CommunicateWithAPIs(razorPayURL & "invoices/" & paymentLinkId, "GET", logFileDetails, Nothing, "",
                     False, True, My.MySettings.Default.onlinePaymentUserId, My.MySettings.Default.onlinePaymentPassword, "application/json", Nothing)
                     End If
                     _responseObject = Newtonsoft.Json.JsonConvert.DeserializeObject(responseData)
@@ -216,7 +218,7 @@ Public Class appPaymentLink
                     payload.Add("secretKey", My.MySettings.Default.onlinePaymentPassword)
                     payload.Add("orderId", paymentLinkId)
 
-                    responseData = CommunicateWithAPIs("https://api.cashfree.com/api/v1/order/info", "POST", logFileDetails, Nothing, "",
+                    responseData = CommunicateWithAPIs(cashfreeURL & "order/info", "POST", logFileDetails, Nothing, "",
                         False, False, "", "", "application/x-www-form-urlencoded", payload)
                     _responseObject = Newtonsoft.Json.JsonConvert.DeserializeObject(responseData)
 
@@ -273,7 +275,7 @@ Public Class appPaymentLink
             Try
                 ' The id is used as a Razorpay payment id in the path, and the request is always
                 ' signed with the shared keys.
-                responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/payments/" & paymentLinkId & "/transfers", "POST", logFileDetails, Nothing, payload.ToString,
+                responseData = CommunicateWithAPIs(razorPayURL & "payments/" & paymentLinkId & "/transfers", "POST", logFileDetails, Nothing, payload.ToString,
                     False, True, BK_RazorPayKey, BK_RazorPaySecretKey, "application/json", Nothing)
                 _responseObject = Newtonsoft.Json.JsonConvert.DeserializeObject(responseData)
 
@@ -302,10 +304,10 @@ Public Class appPaymentLink
             Dim logFileDetails As New LogFile
             Try
                 If My.MySettings.Default.onlinePaymentMode = "Book Keeper" Then
-                    responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices/" & paymentLinkId & "/cancel", "POST", logFileDetails, Nothing, "",
+                    responseData = CommunicateWithAPIs(razorPayURL & "invoices/" & paymentLinkId & "/cancel", "POST", logFileDetails, Nothing, "",
                     False, True, BK_RazorPayKey, BK_RazorPaySecretKey, "application/json", Nothing)
                 Else
-                    responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices/" & paymentLinkId & "/cancel", "POST", logFileDetails, Nothing, "",
+                    responseData = CommunicateWithAPIs(razorPayURL & "invoices/" & paymentLinkId & "/cancel", "POST", logFileDetails, Nothing, "",
                     False, True, My.MySettings.Default.onlinePaymentUserId, My.MySettings.Default.onlinePaymentPassword, "application/json", Nothing)
                 End If
                 _responseObject = Newtonsoft.Json.JsonConvert.DeserializeObject(responseData)
@@ -336,10 +338,10 @@ Public Class appPaymentLink
             Dim logFileDetails As New LogFile
             Try
                 If My.MySettings.Default.onlinePaymentMode = "Book Keeper" Then
-                    responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices/" & paymentLinkId & "/notify_by/" & IIf(bySMS = True, "sms", "email"), "POST", logFileDetails, Nothing, "",
+                    responseData = CommunicateWithAPIs(razorPayURL & "invoices/" & paymentLinkId & "/notify_by/" & IIf(bySMS = True, "sms", "email"), "POST", logFileDetails, Nothing, "",
                     False, True, BK_RazorPayKey, BK_RazorPaySecretKey, "application/json", Nothing)
                 Else
-                    responseData = CommunicateWithAPIs("https://api.razorpay.com/v1/invoices/" & paymentLinkId & "/notify_by/" & IIf(bySMS = True, "sms", "email"), "POST", logFileDetails, Nothing, "",
+                    responseData = CommunicateWithAPIs(razorPayURL & "invoices/" & paymentLinkId & "/notify_by/" & IIf(bySMS = True, "sms", "email"), "POST", logFileDetails, Nothing, "",
                     False, True, My.MySettings.Default.onlinePaymentUserId, My.MySettings.Default.onlinePaymentPassword, "application/json", Nothing)
                 End If
                 _responseObject = Newtonsoft.Json.JsonConvert.DeserializeObject(responseData)

@@ -27,9 +27,9 @@ Public Class clsEwayBillGeneration
         Dim obj_EWayResponse As New structEWayResponse
         Try
             If getEwayBillDetails Then
-                request_url = "https://partnerapi.example/getEWayBillByEwbNo"
+                request_url = If(Configuration.ConfigurationManager.AppSettings("partnerAPI_URL"), "https://partnerapi.example/") & "getEWayBillByEwbNo"
             Else
-                request_url = "https://partnerapi.example/eWayBillApi"
+                request_url = If(Configuration.ConfigurationManager.AppSettings("partnerAPI_URL"), "https://partnerapi.example/") & "eWayBillApi"
             End If
             headers = New Hashtable(New Dictionary(Of String, AppAPIs.structHeader))
             If isTestMode Then

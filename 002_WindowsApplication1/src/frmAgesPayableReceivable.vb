@@ -6,7 +6,7 @@
 Public Class frmAgesPayableReceivable
 
     Private Sub frmAgesPayableReceivable_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If openReportForm(Me, calFromDate, calToDate) = False Then
+        If openReportForm(Me, calToDate, calFromDate) = False Then
             Return
         End If
         cmbReportType.Items.AddRange({frmNewMainMenu.AgedReceivableToolStripMenuItem.Text, frmNewMainMenu.AgedPayableToolStripMenuItem.Text,

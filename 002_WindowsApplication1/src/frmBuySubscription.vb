@@ -20,7 +20,6 @@ Public Class frmBuySubscription
             MsgBox(convertToSecondryLanguage("1484") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1484", BuySubscription_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             Return
         End If
-        sendAnalytics("Subscription", "BuySubscription", "")
 
         Dim encryptedUserId As String = ""
         Dim isAlreadyRegistered As Boolean = False

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 
 ''' <summary>
 ''' The devices that share this company, from its devices table: name, the user name each works
-''' as, id, and which one is the admin. This device's row is selected.
+''' as, id, and which one is the admin.
 ''' </summary>
 Public Class frmDevicesDetail
 
@@ -25,10 +25,6 @@ Public Class frmDevicesDetail
         End Try
 
         dgDevices.DataSource = devices
-        Dim apis As New AppAPIs.API_CONSTANTS
-        For Each row As DataGridViewRow In dgDevices.Rows
-            row.Selected = (row.Cells("device_id").Value.ToString = apis.DEVICE_IMEI)
-        Next
     End Sub
 
     Private Sub frmDevicesDetail_Resize(sender As Object, e As EventArgs) Handles Me.Resize

@@ -10,7 +10,7 @@ Public Class frmInterestCalculationReport
     Public interstTypeTransactionWise As Boolean = False
 
     Private Sub frmInterestCalculationReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If openReportForm(Me, calFromDate, calToDate) Then
+        If openReportForm(Me, calToDate, calFromDate) Then
             Me.Text = IIf(interstTypeTransactionWise, frmNewMainMenu.InterestCalculationTransactionWiseReportToolStripMenuItem.Text, frmNewMainMenu.InterestCalculationReportToolStripMenuItem.Text)
         End If
     End Sub

@@ -11,7 +11,7 @@ Public Class frmInventorySummary
     Public reportTypeOpeningOrClosing As Integer = 1
 
     Private Sub frmInventorySummary_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If openReportForm(Me, calFromDate, calToDate) Then
+        If openReportForm(Me, calToDate, calFromDate) Then
             generateReport()
         End If
     End Sub

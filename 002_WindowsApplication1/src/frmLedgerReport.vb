@@ -12,7 +12,7 @@ Public Class frmLedgerReport
     Public _emailid As String = ""
 
     Private Sub frmLedgerReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If openReportForm(Me, calFromDate, calToDate) = False Then
+        If openReportForm(Me, calToDate, calFromDate) = False Then
             Return
         End If
 
@@ -45,17 +45,17 @@ Public Class frmLedgerReport
 
     ''' <summary>
     ''' Balances are shown debit-positive. The opening balance includes the account's own opening
-    ''' balance when the setting asks for it and the account is not a profit and loss account.
+    ''' balance when the setting asks for it; a profit and loss account opens with the vouchers of
+    ''' the financial year before the period.
     ''' </summary>
     Private Sub generateReport()
         If cmbAccountName.Text = "" Then
             Return
         End If
-        sendAnalytics("Reports", analyticsLedgerReport, "Display")
 
         Dim accName As String = cmbAccountName.Text
         Dim html As String = ""
-        Dim closing As Decimal = 0
+        Dim balance As Decimal = 0
         Dim emailId As String = ""
         Dim db As New AppDataHelper
         Try
@@ -72,8 +72,12 @@ Public Class frmLedgerReport
                 emailId = reader(1).ToString
             End If
 
-            Dim includeOpening As Boolean = frmNewMainMenu.IncludeOpeningBalanceInTrialBalanceLedgerReportToolStripMenuItem.Checked AndAlso db.includeOpeningBalanceOfExpenseAccounts(accName, "")
-            Dim balance As Decimal = debitPositive(db.getOpeningOrClosingBalanceGivenDate(accName, fromDate, "", True, includeOpening), accType)
+            If db.includeOpeningBalanceOfExpenseAccounts(accName, "") Then
+                balance = db.getOpeningOrClosingBalanceGivenDate(accName, fromDate, "", True, frmNewMainMenu.IncludeOpeningBalanceInTrialBalanceLedgerReportToolStripMenuItem.Checked)
+            Else
+                balance = db.getOpeningOrClosingBalanceGivenDate(accName, db.getFinYr(), db.substractADay(fromDate), False, False)
+            End If
+            balance = debitPositive(balance, accType)
             Dim rows As String = reportHtmlRow(calFromDate.Value.ToString(frmNewMainMenu.cmbDateFormat.Text), "", convertToSecondryLanguage("opening_balance"), "", "", "", drCrText(balance))
 
             cmd = New SQLiteCommand("SELECT va.v_id, va.date, va.debit, va.credit, va.amount, IFNULL(v.vch_no,''), IFNULL(v.v_type,'') FROM vouchers_all va LEFT JOIN vouchers v ON v.v_id = va.v_id " &
@@ -91,8 +95,7 @@ Public Class frmLedgerReport
                                           IIf(isDebit, amount, ""), IIf(isDebit, "", amount), drCrText(balance))
                 End While
             End If
-            closing = balance
-            rows &= reportHtmlRow(calToDate.Value.ToString(frmNewMainMenu.cmbDateFormat.Text), "", convertToSecondryLanguage("closing_balance"), "", "", "", drCrText(closing))
+            rows &= reportHtmlRow(calToDate.Value.ToString(frmNewMainMenu.cmbDateFormat.Text), "", convertToSecondryLanguage("closing_balance"), "", "", "", drCrText(balance))
 
             html = reportHtmlPage(accName, reportPeriod(calFromDate.Value, calToDate.Value),
                                   {_date, _v_type, _particulars, _v_no, "#" & _debit, "#" & _credit, "#" & _running_balance}, rows)
@@ -105,7 +108,7 @@ Public Class frmLedgerReport
 
         Dim rep As New AppReports
         rep.displayReport(html, webLedgerReport)
-        fillEmailDetailsInInvoiceForm("", closing, calToDate.Value, emailId, "", Me.Name)
+        fillEmailDetailsInInvoiceForm("", balance, calToDate.Value, emailId, "", Me.Name)
     End Sub
 
     Private Sub cmdSendEmail_Click(sender As Object, e As EventArgs) Handles cmdSendEmail.Click

@@ -337,11 +337,14 @@ Partial Public Class frmNewMainMenu
     End Sub
 
     ''' <summary>
-    ''' Fits the window to the screen and the panels into the space right of the left menu.
+    ''' Fits the window to the screen and the panels into the space between the menu grid and the
+    ''' sidebar, whichever side each stands on.
     ''' </summary>
     Private Sub adjustMeAndPanels()
         Me.WindowState = FormWindowState.Maximized
-        Dim area As New Rectangle(panelMenu.Right, panelMenu.Top, Math.Max(200, panelSidebar.Left - panelMenu.Right), panelMenu.Height)
+        Dim leftPanel As Control = If(panelMenu.Left < panelSidebar.Left, panelMenu, panelSidebar)
+        Dim rightPanel As Control = If(leftPanel Is panelMenu, panelSidebar, panelMenu)
+        Dim area As New Rectangle(leftPanel.Right, panelMenu.Top, Math.Max(200, rightPanel.Left - leftPanel.Right), panelMenu.Height)
         For Each p As Control In New Control() {panelUnitOfMeasure, panelInventoryItems, panelService, panelStockAccount, panelWarehouse, panelReports, panelSubscriptionLogin, panelOpenCompany, charts}
             p.Bounds = area
             p.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right

@@ -15,7 +15,7 @@ Public Class frmOnboarding
         My.Settings.Country = cmbCountryList.Text
         My.Settings.Save()
         Me.Hide()
-        frmGettingStarted.ShowDialog(frmNewMainMenu)
+        frmGettingStarted.ShowDialog()
         Me.Close()
     End Sub
 

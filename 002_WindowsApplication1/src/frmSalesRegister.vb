@@ -11,7 +11,7 @@ Public Class frmSalesRegister
     Public isSaleRegister As Boolean = True
 
     Private Sub frmSalesRegister_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If openReportForm(Me, calFromDate, calToDate) Then
+        If openReportForm(Me, calToDate, calFromDate) Then
             Me.Text = IIf(isSaleRegister, frmNewMainMenu.SalesRegisterToolStripMenuItem.Text, frmNewMainMenu.PurchaseRegisterToolStripMenuItem.Text)
             generateReport()
         End If

@@ -39,7 +39,7 @@ Public Class frmSyncCompanyQRCode
                 New Newtonsoft.Json.Linq.JProperty("company_key", companyKeyForBKWeb)
             )
 
-            response = AppAPIs.CommunicateWithAPIs("https://partnerapi.example/addqrcode", "POST", logFile, Nothing, syncRequest.ToString, False, False, "", "", "application/json", Nothing) ' post request
+            response = AppAPIs.CommunicateWithAPIs(If(Configuration.ConfigurationManager.AppSettings("partnerAPI_URL"), "https://partnerapi.example/") & "addqrcode", "POST", logFile, Nothing, syncRequest.ToString, False, False, "", "", "application/json", Nothing) ' post request
             ' An empty reply gives Nothing; a reply that is not a JSON object fails the conversion
             ' and ends in the Catch.
             postData = Newtonsoft.Json.JsonConvert.DeserializeObject(response)

@@ -21,7 +21,6 @@ Partial Class frmTrialBalance
     Private Sub InitializeComponent()
         Me.ToolStrip1 = createReportToolStrip()
         Me.webTrialBalance = New System.Windows.Forms.WebBrowser()
-        Me.calFromDate = New System.Windows.Forms.DateTimePicker()
         Me.calToDate = New System.Windows.Forms.DateTimePicker()
         Me.cmdDisplay = New System.Windows.Forms.Button()
         Me.SuspendLayout()
@@ -29,12 +28,6 @@ Partial Class frmTrialBalance
         'webTrialBalance
         '
         Me.webTrialBalance.Name = "webTrialBalance"
-        '
-        'calFromDate
-        '
-        Me.calFromDate.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.calFromDate.Name = "calFromDate"
-        Me.calFromDate.Size = New System.Drawing.Size(110, 20)
         '
         'calToDate
         '
@@ -50,7 +43,7 @@ Partial Class frmTrialBalance
         '
         'frmTrialBalance
         '
-        layoutReportForm(Me, Me.ToolStrip1, Me.webTrialBalance, reportCaption("From"), Me.calFromDate, reportCaption("To"), Me.calToDate, Me.cmdDisplay)
+        layoutReportForm(Me, Me.ToolStrip1, Me.webTrialBalance, reportCaption("As On"), Me.calToDate, Me.cmdDisplay)
         Me.AcceptButton = Me.cmdDisplay
         Me.Name = "frmTrialBalance"
         Me.Text = "Trial Balance"
@@ -60,7 +53,6 @@ Partial Class frmTrialBalance
     End Sub
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents webTrialBalance As System.Windows.Forms.WebBrowser
-    Friend WithEvents calFromDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents calToDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents cmdDisplay As System.Windows.Forms.Button
 End Class

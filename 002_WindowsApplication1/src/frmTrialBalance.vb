@@ -1,14 +1,14 @@
 Imports System.Data.SQLite
 
 ''' <summary>
-''' Every account's debit or credit balance at the end of the period, with the totals of both
-''' sides. Profit and loss accounts count only the period's vouchers; the others their whole
-''' history, with their opening balance when the setting asks for it.
+''' Every account's debit or credit balance as on the date chosen, with the totals of both
+''' sides. Profit and loss accounts count the vouchers of the financial year; the others their
+''' whole history, with their opening balance when the setting asks for it.
 ''' </summary>
 Public Class frmTrialBalance
 
     Private Sub frmTrialBalance_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If openReportForm(Me, calFromDate, calToDate) Then
+        If openReportForm(Me, calToDate) Then
             generateReport()
         End If
     End Sub
@@ -30,7 +30,6 @@ Public Class frmTrialBalance
         Dim db As New AppDataHelper
         Try
             db.openDatabase("")
-            Dim fromDate As String = db.convertDateFromDisplayToSqliteFormat(calFromDate.Value)
             Dim toDate As String = db.convertDateFromDisplayToSqliteFormat(calToDate.Value)
             Dim accounts As New DataTable
             Dim reader As SQLiteDataReader = Nothing
@@ -47,7 +46,7 @@ Public Class frmTrialBalance
                 If db.includeOpeningBalanceOfExpenseAccounts(accName, account(1).ToString) Then
                     balance = db.getOpeningOrClosingBalanceGivenDate(accName, "", toDate, False, frmNewMainMenu.IncludeOpeningBalanceInTrialBalanceLedgerReportToolStripMenuItem.Checked)
                 Else
-                    balance = db.getOpeningOrClosingBalanceGivenDate(accName, fromDate, toDate, False, False)
+                    balance = db.getOpeningOrClosingBalanceGivenDate(accName, db.getFinYr(), toDate, False, False)
                 End If
                 balance = debitPositive(balance, account(2).ToString)
                 If balance = 0 AndAlso Not frmNewMainMenu.DisplayZeroBalanceAccountsToolStripMenuItem.Checked Then
@@ -62,7 +61,7 @@ Public Class frmTrialBalance
                                       IIf(balance > 0, balance, ""), IIf(balance < 0, -balance, ""))
             Next
             rows &= reportHtmlRow(_total, "", totalDebit, totalCredit)
-            html = reportHtmlPage(Me.Text, reportPeriod(calFromDate.Value, calToDate.Value), {_particulars, _ac, "#" & _debit, "#" & _credit}, rows)
+            html = reportHtmlPage(Me.Text, _as_on & " " & calToDate.Value.ToString(frmNewMainMenu.cmbDateFormat.Text), {_particulars, _ac, "#" & _debit, "#" & _credit}, rows)
         Catch ex As Exception
             Dim oLogFile As New LogFile
             oLogFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")

@@ -26,7 +26,6 @@ Partial Class frmUserManagement
         '
         'dgUsers
         '
-        Me.dgUsers.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.dgUsers.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgUsers.Name = "dgUsers"
         '

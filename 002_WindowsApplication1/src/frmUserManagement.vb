@@ -113,7 +113,8 @@ Public Class frmUserManagement
                 Dim cmd As New SQLiteCommand(If(CStr(row.Cells("oldName").Value) = "", "INSERT INTO passwords (uname, pwd, role, remarks) VALUES (@uname, @pwd, @role, @remarks);",
                                                  "UPDATE passwords SET uname=@uname, pwd=IFNULL(@pwd, pwd), role=@role, remarks=@remarks WHERE uname=@oldName;"))
                 cmd.Parameters.AddWithValue("@uname", Trim(CStr(row.Cells("uname").Value)))
-                cmd.Parameters.AddWithValue("@pwd", IIf(CStr(row.Cells("password").Value) = "", DBNull.Value, encryptPassword(CStr(row.Cells("password").Value))))
+                Dim password As String = CStr(row.Cells("password").Value)
+                cmd.Parameters.AddWithValue("@pwd", If(password = "", CObj(DBNull.Value), encryptPassword(password)))
                 cmd.Parameters.AddWithValue("@role", role)
                 cmd.Parameters.AddWithValue("@remarks", CStr(row.Cells("remarks").Value))
                 cmd.Parameters.AddWithValue("@oldName", CStr(row.Cells("oldName").Value))
