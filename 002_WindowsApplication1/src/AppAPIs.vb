@@ -249,7 +249,7 @@ Module AppAPIs
         Public Shared Function CheckForInternetConnection() As Boolean
             Try
                 Using client = New WebClient()
-                    Using stream = client.OpenRead("http://www.google.com")
+                    Using stream = client.OpenRead(If(System.Configuration.ConfigurationManager.AppSettings("internetCheckURL"), "http://www.google.com"))
                         Return True
                     End Using
                 End Using

@@ -14,8 +14,9 @@ Public NotInheritable Class FAA_SplashScreen
             'upgrade installed version
             If My.Settings.UpdateRequrired Then
                 ' Upgrade pulls the previous version's settings. Clearing and saving the flag
-                ' makes this run only once. A failure is logged and startup goes on.
-                My.Settings.Upgrade()
+                ' makes this run only once. A failure is logged and startup goes on. Mono's
+                ' Upgrade finds no previous version and blanks every setting, so it is left out there.
+                If Type.GetType("Mono.Runtime") Is Nothing Then My.Settings.Upgrade()
                 My.Settings.UpdateRequrired = False
                 My.Settings.Save()
             End If

@@ -513,8 +513,8 @@ Partial Public Class frmCreateVoucher
     End Sub
 
     ''' <summary>
-    ''' Tax of the chosen tax account on the amount after discount; with tax-inclusive amounts the
-    ''' tax is the part already inside them.
+    ''' Tax of the chosen tax account (kept as the voucher's scheme for saving) on the amount after
+    ''' discount; with tax-inclusive amounts the tax is the part already inside them.
     ''' </summary>
     Private Sub cmdCalculateTax_Click(sender As Object, e As EventArgs) Handles cmdCalculateTax.Click, cmbSelectTaxAccount.SelectedIndexChanged, optExTax.CheckedChanged, optIncTax.CheckedChanged, lblSelectTaxAccount.Click
         If Not chkTax.Checked OrElse cmbSelectTaxAccount.Text = "" Then Exit Sub
@@ -522,7 +522,9 @@ Partial Public Class frmCreateVoucher
         Dim db As New AppDataHelper
         Try
             db.openDatabase("")
-            percentage = db.getTaxPercentage(db.getTaxSchemeNameOnly(cmbSelectTaxAccount.Text))
+            globalTaxSchemeName = db.getTaxSchemeNameOnly(cmbSelectTaxAccount.Text)
+            percentage = db.getTaxPercentage(globalTaxSchemeName)
+            globalTaxSchemePercentage = percentage
         Catch ex As Exception
             Dim log As New LogFile
             log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")

@@ -121,7 +121,7 @@ Partial Public Class frmDGAllAccountsNew
         row.Cells(4).Value = Format(CDec(reader("amount")), decimalFormat)
         row.Cells(5).Value = reader("v_id").ToString
         row.Cells(6).Value = viewCaption(vType, reader("invoice_type").ToString = "2").Text
-        row.Cells(7).Value = If(CInt(reader("bills")) = 0, "", If(CDec(reader("outstanding")) <= 0, MarkPaidToolStripMenuItem.Text, MarkUnpaidToolStripMenuItem.Text))
+        row.Cells(7).Value = If(CInt(reader("bills")) = 0, "", Format(Math.Max(CDec(reader("outstanding")), 0), decimalFormat))
     End Sub
 
     ''' <summary>

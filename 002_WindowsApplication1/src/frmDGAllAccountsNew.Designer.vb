@@ -344,7 +344,7 @@ Partial Class frmDGAllAccountsNew
         Me.col5.HeaderText = "Amount"
         Me.col6.HeaderText = "v_id"
         Me.col7.HeaderText = "View"
-        Me.Paid_Unpaid.HeaderText = "Paid/Unpaid"
+        Me.Paid_Unpaid.HeaderText = "Due Amount"
         Me.col6.Visible = False
         Me.col5.DefaultCellStyle.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.DataGridViewTextBoxColumn3.DefaultCellStyle.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight

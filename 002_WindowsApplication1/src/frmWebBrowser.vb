@@ -8,7 +8,7 @@ Public Class frmWebBrowser
     Public messageToSend As String = ""
     Public isSendWhatsApp As Boolean = False
 
-    Private Const WHATSAPP_SEND_URL As String = "https://web.whatsapp.com/send"
+    Private WHATSAPP_SEND_URL As String = If(Configuration.ConfigurationManager.AppSettings("whatsAppSendURL"), "https://web.whatsapp.com/send")
 
     Private Sub frmWebBrowser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         loadControlsLanguage(Me)

@@ -47,16 +47,16 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
         Public Property TextFontColor As Color = Color.Black
         Public Property BarHeightCM As Single = 1
         Public Property XDimensionCM As Single = 0.03
-        Public Property XDimensionMILS As Single
         Public Property LeftMarginCM As Single = 0.2
         Public Property TopMarginCM As Single = 0.2
         Public Property TextMarginCM As Single = 0.1
         Public Property FitControlToBarcode As Boolean
         Public Property Resolution As Resolutions = Resolutions.Screen
-        Public Property ResolutionCustomDPI As Single = 96
         Public Property RotationAngle As RotationAngles = RotationAngles.Zero
         ' Code 128 always carries its modulo 103 check character, and these settings belong to
-        ' other symbologies; they are kept as set.
+        ' other symbologies; they are kept as set. XDimensionMILS repeats XDimensionCM in mils, and
+        ' ResolutionCustomDPI serves only a custom resolution: bars follow the Graphics' own
+        ' resolution, as with Resolutions.Screen.
         Public Property CheckCharacter As Boolean
         Public Property CheckCharacterInText As Boolean
         Public Property CODABARStartChar As String
@@ -67,6 +67,8 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
         Public Property PostnetSpacing As Single
         Public Property SuppSeparationCM As Single
         Public Property UPCESystem As String
+        Public Property XDimensionMILS As Single
+        Public Property ResolutionCustomDPI As Single = 96
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
@@ -75,20 +77,37 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
         End Sub
 
         ''' <summary>
+        ''' The Graphics' page units per inch. Display is a pixel on the screen and 1/100 inch on a
+        ''' printer; a Graphics whose resolution is not the screen's is taken as a printer's.
+        ''' </summary>
+        Private Function unitsPerInch(ByVal g As Graphics) As Single
+            Dim perInch As Single
+            Select Case g.PageUnit
+                Case GraphicsUnit.Point : perInch = 72
+                Case GraphicsUnit.Inch : perInch = 1
+                Case GraphicsUnit.Document : perInch = 300
+                Case GraphicsUnit.Millimeter : perInch = 25.4F
+                Case GraphicsUnit.Display
+                    Using screen As Graphics = CreateGraphics()
+                        perInch = If(g.DpiX = screen.DpiX, g.DpiX, 100)
+                    End Using
+                Case Else : perInch = g.DpiX
+            End Select
+            Return perInch / g.PageScale
+        End Function
+
+        ''' <summary>
         ''' Draws the barcode with its texts with the top-left corner at x, y (in the Graphics' page
         ''' units) and returns the size drawn, margins included.
         ''' </summary>
         Public Function PaintOnGraphics(ByVal g As Graphics, ByVal x As Single, ByVal y As Single) As SizeF
             Dim data As String = If(DataToEncode, "")
             If ApplyTilde Then data = Regex.Replace(data, "~d(\d{3})", Function(m) ChrW(CInt(m.Groups(1).Value)).ToString())
-            ' Page units per centimetre, for a screen's pixels as for a printer's hundredths of an inch.
-            Dim unit As PointF() = {New PointF(0, 0), New PointF(1, 0)}
-            g.TransformPoints(Drawing2D.CoordinateSpace.Device, Drawing2D.CoordinateSpace.Page, unit)
-            Dim pixelsPerCM As Single = g.DpiX / 2.54F / (unit(1).X - unit(0).X)
-            Dim moduleWidth As Single = Math.Max(1.0F, XDimensionCM * pixelsPerCM)
-            Dim textMargin As Single = TextMarginCM * pixelsPerCM
-            Dim left As Single = x + LeftMarginCM * pixelsPerCM
-            Dim top As Single = y + TopMarginCM * pixelsPerCM
+            Dim unitsPerCM As Single = unitsPerInch(g) / 2.54F
+            Dim moduleWidth As Single = Math.Max(1.0F, XDimensionCM * unitsPerCM)
+            Dim textMargin As Single = TextMarginCM * unitsPerCM
+            Dim left As Single = x + LeftMarginCM * unitsPerCM
+            Dim top As Single = y + TopMarginCM * unitsPerCM
             Dim width As Single = 0
 
             Using brush As New SolidBrush(TextFontColor)
@@ -105,7 +124,7 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
                 If data <> "" Then
                     Dim hints As New Dictionary(Of EncodeHintType, Object) From {{EncodeHintType.MARGIN, 0}}
                     Dim bars As Common.BitMatrix = New Code128Writer().encode(data, BarcodeFormat.CODE_128, 0, 0, hints)
-                    Dim barHeight As Single = BarHeightCM * pixelsPerCM
+                    Dim barHeight As Single = BarHeightCM * unitsPerCM
                     For i As Integer = 0 To bars.Width - 1
                         If bars(i, 0) Then g.FillRectangle(Brushes.Black, left + i * moduleWidth, top, moduleWidth, barHeight)
                     Next
@@ -116,7 +135,7 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
                 If ShowText AndAlso ShowTextLocation <> HRTextPositions.Top Then writeLine(data)
                 writeLine(CaptionBelow)
             End Using
-            Return New SizeF(left - x + width + LeftMarginCM * pixelsPerCM, top - y)
+            Return New SizeF(left - x + width + LeftMarginCM * unitsPerCM, top - y)
         End Function
     End Class
 End Namespace

@@ -1,7 +1,9 @@
 ' Stand-in for the outside web services that ZalreMex and the desktop program call (mail,
-' password reset, company upload, the data and mastersync hosts, and the other hosts that a
-' setting points at this server). Every POST is stored under its path, with its fields and
-' files; every GET answers from what is stored. Run: mono WebServices.exe [port] [dataFolder]
+' password reset, company upload, the data and mastersync hosts, web sync, single-series
+' invoice numbers, GSTIN search, e-way bills, SMS, WhatsApp, QR pairing and the Razorpay and
+' Cashfree payment links; settings point each host at this server). Every POST, and every GET
+' that sends a message, is stored under its path, with its fields and files; every other GET
+' answers from what is stored. Run: mono WebServices.exe [port] [dataFolder]
 Imports System.IO
 Imports System.Net
 Imports System.Net.Http
@@ -40,22 +42,70 @@ Module WebServices
     Private Sub answer(context As HttpListenerContext)
         Dim req = context.Request
         Dim path As String = req.Url.AbsolutePath.TrimEnd("/"c).ToLower()
-        If req.HttpMethod = "GET" Then
+        ' An SMS provider's push.json and the WhatsApp send address take the message in the query.
+        Dim sends As Boolean = path.EndsWith("/push.json") OrElse path.EndsWith("/send")
+        If req.HttpMethod = "GET" AndAlso Not sends Then
             If path.EndsWith("/mastersync") Then
                 reply(context, 200, masterSync(path, req.QueryString))
+            ElseIf path.Contains("/invoices/") Then
+                reply(context, 200, invoice(path))
             Else
                 reply(context, 200, New JObject From {{"error", False}, {"data", New JArray(find(path, req.QueryString))}})
             End If
             Return
         End If
-        Dim record = readRecord(req)
+        Dim record = If(sends, New JObject, readRecord(req))
         For Each key As String In req.QueryString.Keys
             If key IsNot Nothing AndAlso record(key) Is Nothing Then record(key) = req.QueryString(key)
         Next
+        Dim link As String = "http://" & req.Url.Authority & "/pay/"
         If path.EndsWith("/resetcompanypassword") Then
             record("password") = Guid.NewGuid().ToString("N").Substring(0, 8)
             add(path, record)
             reply(context, 200, New JObject From {{"error", False}, {"data", record("password")}})
+        ElseIf path.EndsWith("/invoices") Then
+            ' Razorpay: a new invoice, issued and unpaid, for the total of its line items in paise.
+            record("id") = "inv_" & Guid.NewGuid().ToString("N").Substring(0, 14)
+            record("short_url") = link & record.Value(Of String)("id")
+            record("status") = "issued"
+            record("amount") = record("line_items").Sum(Function(i) i.Value(Of Long)("amount") * i.Value(Of Long)("quantity"))
+            record("payment_id") = JValue.CreateNull()
+            record("paid_at") = JValue.CreateNull()
+            add(path, record)
+            reply(context, 200, record)
+        ElseIf path.EndsWith("/order/create") Then
+            ' Cashfree: a new order, unpaid, with its payment link.
+            record("paymentLink") = link & record.Value(Of String)("orderId")
+            add(path, record)
+            reply(context, 200, New JObject From {{"status", "OK"}, {"paymentLink", record("paymentLink")}})
+        ElseIf path.EndsWith("/order/info") Then
+            Dim order = findOne(path.Replace("/order/info", "/order/create"), "orderId", record.Value(Of String)("orderId"))
+            reply(context, 200, If(order Is Nothing, New JObject From {{"status", "ERROR"}, {"reason", "Order not found"}},
+                New JObject From {{"status", "OK"}, {"details", New JObject From {{"orderStatus", If(paidBy(order.Value(Of String)("orderId")) Is Nothing, "ACTIVE", "PAID")}, {"orderAmount", order("orderAmount")}}}}))
+        ElseIf path.EndsWith("/ewaybillapi") Then
+            ' A new e-way bill for the document sent: valid one day per 200 km, to the end of the day after.
+            Dim made As Date = Now
+            Dim days As Integer = Math.Max(1, CInt(Math.Ceiling(record.SelectToken("data.transDistance").Value(Of Integer)() / 200)))
+            record("username") = req.Headers("username")
+            record("gstin") = req.Headers("gstin")
+            record("ewayBillNo") = (DateTimeOffset.UtcNow.ToUnixTimeMilliseconds() Mod 1000000000000L).ToString("D12")
+            record("ewayBillDate") = made.ToString("dd/MM/yyyy hh:mm:ss tt", Globalization.CultureInfo.InvariantCulture)
+            record("validUpto") = made.Date.AddDays(days + 1).AddSeconds(-1).ToString("dd/MM/yyyy hh:mm:ss tt", Globalization.CultureInfo.InvariantCulture)
+            add(path, record)
+            reply(context, 200, eWayBill(record))
+        ElseIf path.EndsWith("/getewaybillbyewbno") Then
+            reply(context, 200, eWayBill(findOne(path.Replace("/getewaybillbyewbno", "/ewaybillapi"), "ewayBillNo", record.Value(Of String)("ewbNo"))))
+        ElseIf path.EndsWith("/addqrcode") Then
+            ' The code a mobile device scans to pair with the company sent.
+            record("qr_code") = Guid.NewGuid().ToString("N")
+            add(path, record)
+            reply(context, 200, New JObject From {{"error", False}, {"qr_code", record("qr_code")}})
+        ElseIf path.EndsWith("/manageinsertserial") Then
+            ' The company's next invoice number: the last number it registered, plus those given since.
+            Dim registered = findOne(path.Replace("/manageinsertserial", "/registerserial"), "company_key", record.Value(Of String)("company_key"))
+            Dim given = find(path, New Specialized.NameValueCollection From {{"company_key", record.Value(Of String)("company_key")}, {"timestamp", registered?.Value(Of String)("server_timestamp")}}).Count
+            add(path, record)
+            reply(context, 200, New JObject From {{"error", False}, {"serial", registered?.Value(Of String)("series") & (CLng(Val(registered?.Value(Of String)("col_sr_no"))) + given + 1)}})
         Else
             Dim rows As JArray = If(TryCast(record("data"), JArray), New JArray(record))
             For Each row As JObject In rows
@@ -67,6 +117,37 @@ Module WebServices
             reply(context, 200, New JObject From {{"error", False}, {"message", "sucess"}, {"data", rows}})
         End If
     End Sub
+
+    ' A Razorpay invoice as stored, paid once a test has posted its id to /test/pay.
+    Private Function invoice(path As String) As JObject
+        Dim id As String = path.Substring(path.LastIndexOf("/") + 1)
+        Dim found = findOne(path.Substring(0, path.LastIndexOf("/")), "id", id)
+        If found Is Nothing Then Return New JObject From {{"error", New JObject From {{"code", "BAD_REQUEST_ERROR"}, {"description", "The id provided does not exist"}}}}
+        Dim paid = paidBy(id)
+        If paid IsNot Nothing Then
+            found = CType(found.DeepClone(), JObject)
+            found("status") = "paid"
+            found("payment_id") = "pay_" & paid.Value(Of String)("server_timestamp")
+            found("paid_at") = paid("server_timestamp")
+        End If
+        Return found
+    End Function
+
+    ' Only a test's own call marks a payment link paid: a POST of {"id": ...} to /test/pay.
+    Private Function paidBy(id As String) As JObject
+        Return findOne("/test/pay", "id", id)
+    End Function
+
+    ' The e-way bill service's answer: the bill as a JSON string in "body".
+    Private Function eWayBill(bill As JObject) As JObject
+        Dim body = If(bill Is Nothing, New JObject From {{"success", False}, {"message", "E-way bill not found"}},
+            New JObject From {{"success", True}, {"result", New JObject From {{"ewayBillNo", bill("ewayBillNo")}, {"ewayBillDate", bill("ewayBillDate")}, {"validUpto", bill("validUpto")}}}})
+        Return New JObject From {{"statusCode", "200"}, {"body", body.ToString(Formatting.None)}}
+    End Function
+
+    Private Function findOne(path As String, key As String, value As String) As JObject
+        Return find(path, New Specialized.NameValueCollection From {{key, value}}).LastOrDefault()
+    End Function
 
     ' A JSON body, a form or a multipart body, as one record. Files are saved in the data folder.
     Private Function readRecord(req As HttpListenerRequest) As JObject
