@@ -165,3 +165,5 @@ INSERT INTO account_detail (aname, a_type, op_bal, cl_bal) VALUES
     ('Purchases Return', 'Purchases Return', 0, 0), ('Profit & Loss A/c', 'Capital A/C', 0, 0),
     ('Round Off', 'Indirect Income', 0, 0), ('Tax Deducted Receivable', 'Current Assets', 0, 0),
     ('Tax Deducted Payable', 'Current Liabilities', 0, 0);
+-- Each account is a debit ('d') or credit ('c') account as its group is.
+UPDATE account_detail SET type = (SELECT lower(substr(g_type, 1, 1)) FROM groups WHERE g_name = account_detail.a_type);
