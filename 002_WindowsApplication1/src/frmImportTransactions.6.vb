@@ -142,6 +142,7 @@ Partial Public Class frmImportTransactions
             For r As Integer = 0 To rows.Count - 1
                 Dim f As String() = rows(r)
                 Dim done As Boolean = False
+                Dim rowDate As Date
                 If importKind = "Inventory Item" Then
                     If Not db.itemExists(f(0)) Then
                         done = db.insertItemIntoItemMeasure(f(0), f(1), 0, f(2), True, "", f(6), f(5), CDec(Val(f(4))), CDec(Val(f(3))), 0, f(7), CDec(Val(f(8))))
@@ -155,8 +156,9 @@ Partial Public Class frmImportTransactions
                     End If
                 ElseIf importKind = "Service" Then
                     done = db.insertService(f(0), f(1), f(2), "", f(3), f(4), True)
-                ElseIf db.accountExists(f(2)) AndAlso db.accountExists(f(3)) AndAlso Val(f(4)) > 0 Then
-                    Dim vDate As String = db.convertDateFromDisplayToSqliteFormat(Date.ParseExact(f(0), My.Settings.DateFormat, Globalization.CultureInfo.InvariantCulture))
+                ElseIf db.accountExists(f(2)) AndAlso db.accountExists(f(3)) AndAlso Val(f(4)) > 0 AndAlso
+                        (Date.TryParseExact(f(0), My.Settings.DateFormat, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, rowDate) OrElse Date.TryParse(f(0), rowDate)) Then
+                    Dim vDate As String = db.convertDateFromDisplayToSqliteFormat(rowDate)
                     done = db.insertVoucher(0, f(2), f(3), CDec(Val(f(4))), vDate, f(5), vType, True, f(1), -1, "", "", "", "", -1, "", "", "", 0, "", "", "", 0, 0, 0, "", "", "", "", "", 0, 0,
                                             "", "", "", 0, "", "", "", "", "", "", "", "", "", "", "", "", "", Nothing, "")
                     If done Then done = db.insert_vouchers_all(db.getMaxVoucherID(), f(2), f(3), CDec(Val(f(4))), vDate)

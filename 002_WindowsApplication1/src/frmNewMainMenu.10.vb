@@ -145,6 +145,7 @@ Partial Public Class frmNewMainMenu
     Public Sub processOpenCompany(fileName As String, newCompany As Boolean)
         If Not LicenseVerified OrElse fileName = "" Then Exit Sub
         fname = fileName
+        AppExportImport.originalFileName = fileName
         If Not checkCompanyFileExists() Then
             showNewDialogForOpenCompany = True
             Exit Sub
@@ -273,6 +274,7 @@ Partial Public Class frmNewMainMenu
                 navigateToForms(5, Me)
             Case Else
                 charts.Visible = True
+                refreshToday()
         End Select
     End Sub
 

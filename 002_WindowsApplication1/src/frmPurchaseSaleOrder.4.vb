@@ -106,10 +106,11 @@ Partial Public Class frmPurchaseSaleOrder
     ''' </summary>
     Private Sub buildGrid()
         DataGridView1.Columns.Clear()
+        Dim headers As String() = {"", "Item", "Quantity", "Unit", "Rate", "Discount_%", "Tax", "Value", "Description"}
         For Each colName As String In {"isItem", "item", "qty", "unit", "rate", "discount", "tax", "value", "desc"}
             Dim column As DataGridViewColumn = If(colName = "tax", New DataGridViewComboBoxColumn, New DataGridViewTextBoxColumn)
             column.Name = colName
-            column.HeaderText = convertToSecondryLanguage(colName)
+            column.HeaderText = convertToSecondryLanguage(headers(DataGridView1.Columns.Count))
             column.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             column.ReadOnly = {"isItem", "item", "unit", "value"}.Contains(colName)
             DataGridView1.Columns.Add(column)
@@ -228,6 +229,7 @@ Partial Public Class frmPurchaseSaleOrder
     Private Sub optDiscountMode_CheckedChanged(sender As Object, e As EventArgs) Handles optCommonDiscount.CheckedChanged, optSeparateDiscount.CheckedChanged
         If Not CType(sender, RadioButton).Checked Then Exit Sub
         itemMode = If(optSeparateDiscount.Checked, 0, 1)
+        If DataGridView1.Columns.Count = 0 Then Exit Sub
         DataGridView1.Columns("discount").Visible = (itemMode = 0)
         DataGridView1.Columns("tax").Visible = (itemMode = 0)
         For Each row As DataGridViewRow In DataGridView1.Rows
@@ -285,7 +287,7 @@ Partial Public Class frmPurchaseSaleOrder
                     db.insertIntoPoSoItemTable(vId, CStr(row.Cells("item").Value), CDec(Val(row.Cells("rate").Value)), CDec(Val(row.Cells("qty").Value)), CDec(Val(row.Cells("discount").Value)),
                                                If(CStr(row.Cells("tax").Value) = "", "", db.getTaxSchemeNameOnly(CStr(row.Cells("tax").Value))), itemMode, CStr(row.Cells("desc").Value))
                 Next
-                If chkTax.Checked AndAlso itemMode = 1 Then db.insertIntoPoSoTaxTable(vId, db.getTaxSchemeNameOnly(cmbSelectTaxAccount.Text), CDec(Val(txtTaxAmount.Text)))
+                If chkTax.Checked AndAlso itemMode = 1 AndAlso cmbSelectTaxAccount.Text <> "" Then db.insertIntoPoSoTaxTable(vId, db.getTaxSchemeNameOnly(cmbSelectTaxAccount.Text), CDec(Val(txtTaxAmount.Text)))
                 If txtReferenceDoc.Text <> "" Then db.addReferenceDoc("poso_" & vId, txtReferenceDoc.Text)
                 tr.Commit()
             End Using

@@ -128,7 +128,6 @@ Partial Public Class frmTransactionSettings
         Dim objAppDataHelper As New AppDataHelper
         Try
             objAppDataHelper.openDatabase("")
-            'this function closes the db please open it before calling the function
             isSaved = objAppDataHelper.updateSettings2Table(False, Me.Name, True, True, True, True, True, False)
         Catch ex As Exception
             isSaved = False
