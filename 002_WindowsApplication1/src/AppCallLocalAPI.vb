@@ -151,7 +151,11 @@ Public Class AppCallLocalAPI
 
             proc = Process.Start(psi)
 
-            ' 200 means the process was started; it does not wait for the server to answer.
+            ' 200 means the process was started; it waits up to 10 s for the server to answer.
+            For i As Integer = 1 To 100
+                If GetLocalServerStatus() <> -1 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
             startLocalServer = 200
 
         Catch ex As Exception
@@ -205,7 +209,7 @@ Public Class AppCallLocalAPI
             hMap.Add("companyname", companyName)
         End If
 
-        hMap.Add("apiURL", "https://partnerapi.vendor.example/resetcompanypassword")
+        hMap.Add("apiURL", If(System.Configuration.ConfigurationManager.AppSettings("resetPasswordURL"), "https://partnerapi.vendor.example/resetcompanypassword"))
         hMap.Add("dbPath", frmNewMainMenu.fname)
         Dim status As Integer = GetLocalServerStatus()
         ' Only an unreachable server is started; any other non-200 status skips the reset.

@@ -104,7 +104,7 @@ Public Class AppEmailService
             inputParameters.Add("filePath", _attachment)
 
 
-            inputParameters.Add("apiURL", "https://partnerapi.example/mailinvoice")
+            inputParameters.Add("apiURL", If(System.Configuration.ConfigurationManager.AppSettings("partnerAPI_URL"), "https://partnerapi.example/") & "mailinvoice")
             ' The helper's response is logged to this file in myDocumentBKPath.
             inputParameters.Add("logPath", Path.Combine(myDocumentBKPath, _result_file_name))
             frm.callLocalAPI("API/sendMail/", inputParameters, ResStr)

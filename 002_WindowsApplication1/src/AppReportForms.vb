@@ -61,14 +61,21 @@ Module AppReportForms
     End Sub
 
     ''' <summary>
-    ''' The file behind the page: the browser's address, or, where the browser loads nothing (as
-    ''' under Mono), the file AppReports.displayReport writes for this browser.
+    ''' The file behind the page.
     ''' </summary>
     Private Function reportFile(ByVal web As WebBrowser) As String
-        If web.Url IsNot Nothing Then
-            Return web.Url.AbsolutePath
-        End If
-        Return IO.Path.Combine(IO.Path.GetTempPath(), web.Name & ".html")
+        Dim url As Uri = reportUrl(web)
+        Return If(url Is Nothing, "", url.AbsolutePath)
+    End Function
+
+    ''' <summary>
+    ''' The page's address: the browser's, or, where the browser loads nothing (as under Mono), that
+    ''' of the file AppReports.displayReport wrote for this browser; Nothing before any report.
+    ''' </summary>
+    Public Function reportUrl(ByVal web As WebBrowser) As Uri
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), web.Name & ".html")
+        If web.Url Is Nothing AndAlso IO.File.Exists(file) Then Return New Uri(file)
+        Return web.Url
     End Function
 
     ''' <summary>

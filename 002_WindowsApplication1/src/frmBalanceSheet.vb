@@ -17,12 +17,12 @@ Public Class frmBalanceSheet
 
     Private Sub cmdPreviewInIE_Click(sender As Object, e As EventArgs)
         ' Url is Nothing until a report page has been shown, and then this does nothing.
-        If (IsNothing(webBalanceSheet.Url)) Then
+        If (IsNothing(reportUrl(webBalanceSheet))) Then
             Return
         End If
 
         Dim oReports As AppReports = New AppReports()
-        oReports.displayInIE(webBalanceSheet.Url.AbsolutePath)
+        oReports.displayInIE(reportUrl(webBalanceSheet).AbsolutePath)
     End Sub
 
 
@@ -88,14 +88,14 @@ Public Class frmBalanceSheet
         If My.Settings.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "BalanceSheetReport", "DotMatrixPrint")
 
-            If (IsNothing(webBalanceSheet.Url)) Then
+            If (IsNothing(reportUrl(webBalanceSheet))) Then
                 Return
             End If
 
             Me.Cursor = Cursors.WaitCursor
 
             Dim oReports As AppReports = New AppReports()
-            oReports.printOnDotMatrix(webBalanceSheet.Url.AbsolutePath, True)
+            oReports.printOnDotMatrix(reportUrl(webBalanceSheet).AbsolutePath, True)
 
             Me.Cursor = Cursors.Default
         Else
@@ -114,13 +114,13 @@ Public Class frmBalanceSheet
     End Sub
 
     Private Sub ExportAsPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If (IsNothing(webBalanceSheet.Url)) Then
+        If (IsNothing(reportUrl(webBalanceSheet))) Then
             Return
         End If
 
         Dim oReports As AppReports = New AppReports()
         ' The PDF is named after the main menu's selected report text, e.g. "Balance Sheet.pdf".
-        oReports.convertToPDF(webBalanceSheet.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
+        oReports.convertToPDF(reportUrl(webBalanceSheet).AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
     End Sub
 
     Private Sub ExportAsHTMLToolStripMenuItem_Click(sender As Object, e As EventArgs)
@@ -128,21 +128,21 @@ Public Class frmBalanceSheet
     End Sub
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
-        If (IsNothing(webBalanceSheet.Url)) Then
+        If (IsNothing(reportUrl(webBalanceSheet))) Then
             Return
         End If
 
         Dim oReports As AppReports = New AppReports()
-        oReports.openInWord(webBalanceSheet.Url.AbsolutePath)
+        oReports.openInWord(reportUrl(webBalanceSheet).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If (IsNothing(webBalanceSheet.Url)) Then
+        If (IsNothing(reportUrl(webBalanceSheet))) Then
             Return
         End If
 
         Dim oReports As AppReports = New AppReports()
-        oReports.openInExcel(webBalanceSheet.Url.AbsolutePath)
+        oReports.openInExcel(reportUrl(webBalanceSheet).AbsolutePath)
     End Sub
 
     Private Sub detailedCondensedToolbarButton_Click(sender As Object, e As EventArgs) Handles detailedCondensedToolbarButton.Click

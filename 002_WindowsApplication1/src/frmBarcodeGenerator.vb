@@ -176,7 +176,7 @@ Public Class frmBarcodeGenerator
                         .CommandText = sqlGetItemMeasureDetail
                         .Parameters.AddWithValue("@item", itemName)
                     End With
-                    adh.selectFromDatabase("", drItemMeasure, cmdFetchItemMeasureDetail)
+                    If adh.selectFromDatabase("", drItemMeasure, cmdFetchItemMeasureDetail) Then drItemMeasure.Read()
                     Decimal.TryParse(drItemMeasure.Item("mrp"), mrp)
                     Decimal.TryParse(drItemMeasure.Item("defaultsellingprice"), defaultSalePrice)
                     scheme_name = drItemMeasure("scheme_name").ToString

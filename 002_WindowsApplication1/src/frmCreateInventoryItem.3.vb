@@ -528,7 +528,7 @@ Partial Public Class frmCreateInventoryItem
             Me.Dispose()
             If oldItemName = "" Then
                 If tempOwnerName = frmNewMainMenu.Name Then
-                    frmNewMainMenu.cmdAddInventoryItems_Click(Nothing, Nothing)
+                    frmNewMainMenu.BeginInvoke(New MethodInvoker(Sub() frmNewMainMenu.cmdAddInventoryItems_Click(Nothing, Nothing)))
                 End If
             End If
 

@@ -244,7 +244,8 @@ Partial Public Class frmCreateVoucher
 
 #Region "Items and services"
     ''' <summary>
-    ''' Loads the item and service names with the texts the search boxes also match on.
+    ''' Loads the item and service names with the texts the search boxes also match on, and their
+    ''' units.
     ''' </summary>
     Private Sub fillServiceAndItemListBox()
         For Each l In {itemName, itemDesc, itemBarcode, itemSKU, serviceName, serviceDesc}
@@ -264,6 +265,7 @@ Partial Public Class frmCreateVoucher
                 serviceName.Add(reader("service_name").ToString) : serviceDesc.Add(reader("service_desc").ToString)
             End While
             itemBatchHashMap = db.getItemBatchHashMap()
+            itemCompoundUnitHashMap = db.getItemAndServiceUomHashMap()
         Catch ex As Exception
             Dim log As New LogFile
             log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")

@@ -1833,13 +1833,14 @@ Partial Public Class frmCreateVoucher
                         msgBoxAfterVoucherCompleted = 3
                     End If
                 End If
-                ' The form is closed and disposed before the next form opens; the code after this
-                ' still reads its fields.
+                ' The form is closed and disposed before the next form opens (once this form's dialog
+                ' has ended); the code after this still reads its fields.
                 Me.Hide()
                 Me.Close()
                 Me.Dispose()
 
                 If (localTempInvoiceVid = "") Then  ''in case if voucher is redirected to receipt screen then don't open create sales or create purchase screen
+                    frmNewMainMenu.BeginInvoke(New MethodInvoker(Sub()
                     Select Case msgBoxAfterVoucherCompleted
                         Case 1
                             If isDeliveryChallan AndAlso voucherTypeForCreateVoucher = "Sales" Then
@@ -1854,6 +1855,7 @@ Partial Public Class frmCreateVoucher
                         Case 3
                             frmTransactionTypeMenu.createPaymentToSupplier(Nothing, Nothing)
                     End Select
+                    End Sub))
                 End If
 
             End If

@@ -146,13 +146,13 @@ Public Class frmCustomerSupplierGroupReport
     End Sub
 
     Private Sub ExportAsPDFToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If IsNothing(webGroupWiseReport.Url) Then
+        If IsNothing(reportUrl(webGroupWiseReport)) Then
             Return
         End If
 
         Dim lo As New AppReports
         ' The PDF is named after the main menu's selected report.
-        lo.convertToPDF(webGroupWiseReport.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
+        lo.convertToPDF(reportUrl(webGroupWiseReport).AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
     End Sub
 
     Private Sub ExportAsHTMLToolStripMenuItem_Click(sender As Object, e As EventArgs)
@@ -164,12 +164,12 @@ Public Class frmCustomerSupplierGroupReport
         ' browser's own preview.
         If My.Settings.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "AccountsGroupBalanceReport", "DotMatrixPrint")
-            If IsNothing(webGroupWiseReport.Url) Then
+            If IsNothing(reportUrl(webGroupWiseReport)) Then
                 Return
             End If
             Me.Cursor = Cursors.WaitCursor
             Dim lo As New AppReports
-            lo.printOnDotMatrix(webGroupWiseReport.Url.AbsolutePath, True)
+            lo.printOnDotMatrix(reportUrl(webGroupWiseReport).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "AccountsGroupBalanceReport", "Print")
@@ -182,31 +182,31 @@ Public Class frmCustomerSupplierGroupReport
     End Sub
 
     Private Sub PreviewInInternetExplorerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreviewInInternetExplorerToolStripMenuItem.Click
-        If IsNothing(webGroupWiseReport.Url) Then
+        If IsNothing(reportUrl(webGroupWiseReport)) Then
             Return
         End If
 
         Dim h As New AppReports
-        h.displayInIE(webGroupWiseReport.Url.AbsolutePath)
+        h.displayInIE(reportUrl(webGroupWiseReport).AbsolutePath)
 
     End Sub
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
-        If IsNothing(webGroupWiseReport.Url) Then
+        If IsNothing(reportUrl(webGroupWiseReport)) Then
             Return
         End If
 
         Dim h As New AppReports
-        h.openInWord(webGroupWiseReport.Url.AbsolutePath)
+        h.openInWord(reportUrl(webGroupWiseReport).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webGroupWiseReport.Url) Then
+        If IsNothing(reportUrl(webGroupWiseReport)) Then
             Return
         End If
 
         Dim h As New AppReports
-        h.openInExcel(webGroupWiseReport.Url.AbsolutePath)
+        h.openInExcel(reportUrl(webGroupWiseReport).AbsolutePath)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click

@@ -14,11 +14,11 @@ Public Class frmCustomerSupplierList
 
     Private Sub cmdPreviewInIE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Url is Nothing until a report has been displayed, so there is nothing to open yet.
-        If IsNothing(webCustomerSupplierList.Url) = True Then
+        If IsNothing(reportUrl(webCustomerSupplierList)) = True Then
             Exit Sub
         End If
         Dim appReports As New AppReports
-        appReports.displayInIE(webCustomerSupplierList.Url.AbsolutePath)
+        appReports.displayInIE(reportUrl(webCustomerSupplierList).AbsolutePath)
     End Sub
 
     Dim displayNepaliDate As Boolean
@@ -142,12 +142,12 @@ Public Class frmCustomerSupplierList
         ' loaded. Other page types open the browser's print preview.
         If My.Settings.InvoicePageType.Contains("Dot Matrix") = True Then
             sendAnalytics("Reports", "CustomerSupplierListReport", "DotMatrixPrint")
-            If IsNothing(webCustomerSupplierList.Url) = True Then
+            If IsNothing(reportUrl(webCustomerSupplierList)) = True Then
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
             Dim appReports As New AppReports
-            appReports.printOnDotMatrix(webCustomerSupplierList.Url.AbsolutePath, True)
+            appReports.printOnDotMatrix(reportUrl(webCustomerSupplierList).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "CustomerSupplierListReport", "Print")
@@ -170,14 +170,14 @@ Public Class frmCustomerSupplierList
     End Sub
 
     Private Sub ExportAsPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If IsNothing(webCustomerSupplierList.Url) = True Then
+        If IsNothing(reportUrl(webCustomerSupplierList)) = True Then
             Exit Sub
         End If
 
         Dim appReports As New AppReports
         ' The PDF is named after the report currently selected in the main menu, with ".pdf"
         ' appended.
-        appReports.convertToPDF(webCustomerSupplierList.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
+        appReports.convertToPDF(reportUrl(webCustomerSupplierList).AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
     End Sub
 
     Private Sub ExportAsHTMLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -190,21 +190,21 @@ Public Class frmCustomerSupplierList
 
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
-        If IsNothing(webCustomerSupplierList.Url) = True Then
+        If IsNothing(reportUrl(webCustomerSupplierList)) = True Then
             Exit Sub
         End If
 
         Dim appReports As New AppReports
-        appReports.openInWord(webCustomerSupplierList.Url.AbsolutePath)
+        appReports.openInWord(reportUrl(webCustomerSupplierList).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webCustomerSupplierList.Url) = True Then
+        If IsNothing(reportUrl(webCustomerSupplierList)) = True Then
             Exit Sub
         End If
 
         Dim appReports As New AppReports
-        appReports.openInExcel(webCustomerSupplierList.Url.AbsolutePath)
+        appReports.openInExcel(reportUrl(webCustomerSupplierList).AbsolutePath)
     End Sub
 
     Private Sub optCustomer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles optCustomer.GotFocus

@@ -163,7 +163,8 @@ Partial Public Class frmDGAllAccountsNew
     End Sub
 
     ''' <summary>
-    ''' Adds a voucher just created to the end of the list; -1 means the newest voucher.
+    ''' Adds a voucher just created to the end of the list; -1 means the newest voucher. A voucher
+    ''' already listed (nothing was saved) is not added again.
     ''' </summary>
     Private Sub updateLastTransactionInDG(vId As Integer)
         If vId = -1 Then
@@ -178,7 +179,7 @@ Partial Public Class frmDGAllAccountsNew
                 db.closeDatabase()
             End Try
         End If
-        If vId <= 0 Then Exit Sub
+        If vId <= 0 OrElse dgTransactions.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(5).Value) = CStr(vId)) Then Exit Sub
         Dim row As DataGridViewRow = dgTransactions.Rows(dgTransactions.Rows.Add())
         updateSingleDGRow(row, vId)
         dgTransactions.CurrentCell = row.Cells(0)
@@ -256,6 +257,20 @@ Partial Public Class frmDGAllAccountsNew
         If currentVoucher() = "" Then Exit Sub
         frmEWayBill.v_id = currentVoucher()
         frmEWayBill.ShowDialog(Me)
+    End Sub
+
+    ''' <summary>
+    ''' A purchase's lines open in the manufacturing journal as a new landing cost entry.
+    ''' </summary>
+    Private Sub AddLandingCostToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddLandingCostToolStripMenuItem.Click
+        If currentVoucher() = "" OrElse CStr(dgTransactions.CurrentRow.Cells(2).Value) <> _v_type_purchase Then Exit Sub
+        frmManufacturingJournal.edit_voucher_no = currentVoucher()
+        frmManufacturingJournal.createDuplicate = False
+        frmManufacturingJournal.isLandingCost = True
+        If frmManufacturingJournal.ShowDialog(Me) = DialogResult.OK Then
+            varDialogResult = True
+            updateLastTransactionInDG(-1)
+        End If
     End Sub
 
     ''' <summary>

@@ -409,6 +409,7 @@ Partial Class frmDGAllAccountsNew
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.DataGridView1.ContextMenuStrip = Me.accountsContextMenu
+        Me.dgTransactions.ContextMenuStrip = Me.transactionsContextMenu
         Me.KeyPreview = True
         Me.ClientSize = New System.Drawing.Size(1000, 600)
         Me.Name = "frmDGAllAccountsNew"

@@ -24,9 +24,9 @@ Public Class frmDayBook
 
     Private Sub cmdPreviewInIE_Click(sender As System.Object, e As System.EventArgs)
         ' Url is Nothing until a report has been displayed.
-        If IsNothing(webDayBook.Url) Then Exit Sub
+        If IsNothing(reportUrl(webDayBook)) Then Exit Sub
         Dim obj As New AppReports
-        obj.displayInIE(webDayBook.Url.AbsolutePath)
+        obj.displayInIE(reportUrl(webDayBook).AbsolutePath)
     End Sub
 
     Private Sub frmDayBook_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
@@ -307,10 +307,10 @@ Public Class frmDayBook
         ' use the browser's print preview.
         If My.Settings.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "DayBookReport", "DotMatrixPrint")
-            If IsNothing(webDayBook.Url) Then Exit Sub
+            If IsNothing(reportUrl(webDayBook)) Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
             Dim obj As New AppReports
-            obj.printOnDotMatrix(webDayBook.Url.AbsolutePath, True)
+            obj.printOnDotMatrix(reportUrl(webDayBook).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "DayBookReport", "Print")
@@ -332,11 +332,11 @@ Public Class frmDayBook
     End Sub
 
     Private Sub ExportAsPDFToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If IsNothing(webDayBook.Url) Then Exit Sub
+        If IsNothing(reportUrl(webDayBook)) Then Exit Sub
         Dim obj As New AppReports
 
         ' The PDF is named after the report currently selected in the main menu.
-        obj.convertToPDF(webDayBook.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
+        obj.convertToPDF(reportUrl(webDayBook).AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
     End Sub
 
     Private Sub ExportAsHTMLToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
@@ -376,17 +376,17 @@ Public Class frmDayBook
     End Sub
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
-        If IsNothing(webDayBook.Url) Then Exit Sub
+        If IsNothing(reportUrl(webDayBook)) Then Exit Sub
         Dim obj As New AppReports
 
-        obj.openInWord(webDayBook.Url.AbsolutePath)
+        obj.openInWord(reportUrl(webDayBook).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webDayBook.Url) Then Exit Sub
+        If IsNothing(reportUrl(webDayBook)) Then Exit Sub
         Dim obj As New AppReports
 
-        obj.openInExcel(webDayBook.Url.AbsolutePath)
+        obj.openInExcel(reportUrl(webDayBook).AbsolutePath)
     End Sub
 
     Private Sub quitToolbarButton_Click(sender As System.Object, e As System.EventArgs) Handles quitToolbarButton.Click

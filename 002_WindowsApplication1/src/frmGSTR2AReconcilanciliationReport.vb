@@ -939,10 +939,10 @@ Public Class frmGSTR2AReconcilanciliationReport
         If My.MySettings.Default.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "GSTR2AReconciliationReport", "DotMatrixPrint")
 
-            If IsNothing(webGSTR2AReconciliation.Url) Then Exit Sub
+            If IsNothing(reportUrl(webGSTR2AReconciliation)) Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
             Dim iAppReports As New AppReports
-            iAppReports.printOnDotMatrix(webGSTR2AReconciliation.Url.AbsolutePath, True)
+            iAppReports.printOnDotMatrix(reportUrl(webGSTR2AReconciliation).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "GSTR2AReconciliationReport", "Print")
@@ -954,27 +954,27 @@ Public Class frmGSTR2AReconcilanciliationReport
     Private Sub OpenInMSWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
         ' Word, Excel, PDF and browser output all open the report file from the browser's Url
         ' path, so they do nothing until a report has been shown.
-        If IsNothing(webGSTR2AReconciliation.Url) Then Exit Sub
+        If IsNothing(reportUrl(webGSTR2AReconciliation)) Then Exit Sub
         Dim iAppReports As New AppReports
-        iAppReports.openInWord(webGSTR2AReconciliation.Url.AbsolutePath)
+        iAppReports.openInWord(reportUrl(webGSTR2AReconciliation).AbsolutePath)
     End Sub
     Private Sub OpenInMSExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webGSTR2AReconciliation.Url) Then Exit Sub
+        If IsNothing(reportUrl(webGSTR2AReconciliation)) Then Exit Sub
         Dim iAppReports As New AppReports
-        iAppReports.openInExcel(webGSTR2AReconciliation.Url.AbsolutePath)
+        iAppReports.openInExcel(reportUrl(webGSTR2AReconciliation).AbsolutePath)
     End Sub
     Private Sub ExportAsPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If IsNothing(webGSTR2AReconciliation.Url) Then Exit Sub
+        If IsNothing(reportUrl(webGSTR2AReconciliation)) Then Exit Sub
         Dim iAppReports As New AppReports
-        iAppReports.convertToPDF(webGSTR2AReconciliation.Url.AbsolutePath, "GSTR2A_Reconciliation_Report.pdf")
+        iAppReports.convertToPDF(reportUrl(webGSTR2AReconciliation).AbsolutePath, "GSTR2A_Reconciliation_Report.pdf")
     End Sub
     Private Sub PreviewInInternetExplorerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewInInternetExplorerToolStripMenuItem.Click
         cmdPreviewInIE_Click(sender, e)
     End Sub
     Private Sub cmdPreviewInIE_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If IsNothing(webGSTR2AReconciliation.Url) Then Exit Sub
+        If IsNothing(reportUrl(webGSTR2AReconciliation)) Then Exit Sub
         Dim iAppReports As New AppReports
-        iAppReports.displayInIE(webGSTR2AReconciliation.Url.AbsolutePath)
+        iAppReports.displayInIE(reportUrl(webGSTR2AReconciliation).AbsolutePath)
     End Sub
     Private Sub chk_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles nudToleranceValue.KeyDown, chkShowMatched.KeyDown, txtDateTo.KeyDown, _
         txtDateFrom.KeyDown, txtGSTIN.KeyDown, txtFleName.KeyDown, txtCompanyName.KeyDown, txtState.KeyDown

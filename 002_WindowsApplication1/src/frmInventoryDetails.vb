@@ -49,12 +49,12 @@ Public Class frmInventoryDetails
     Private Sub cmdPreviewInIE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Url is Nothing until a report has been displayed. The export handlers below use the same
         ' guard.
-        If IsNothing(webInventoryItemDetails.Url) Then
+        If IsNothing(reportUrl(webInventoryItemDetails)) Then
             Exit Sub
         End If
 
         Dim report As New AppReports
-        report.displayInIE(webInventoryItemDetails.Url.AbsolutePath)
+        report.displayInIE(reportUrl(webInventoryItemDetails).AbsolutePath)
     End Sub
 
     ''' <summary>
@@ -96,12 +96,12 @@ Public Class frmInventoryDetails
         ' uses the browser's own preview.
         If My.MySettings.Default.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "InventoryItemDetailsReport", "DotMatrixPrint")
-            If IsNothing(webInventoryItemDetails.Url) Then
+            If IsNothing(reportUrl(webInventoryItemDetails)) Then
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
             Dim report As New AppReports
-            report.printOnDotMatrix(webInventoryItemDetails.Url.AbsolutePath, True)
+            report.printOnDotMatrix(reportUrl(webInventoryItemDetails).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "InventoryItemDetailsReport", "Print")
@@ -117,12 +117,12 @@ Public Class frmInventoryDetails
     End Sub
 
     Private Sub ExportAsPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If IsNothing(webInventoryItemDetails.Url) Then
+        If IsNothing(reportUrl(webInventoryItemDetails)) Then
             Exit Sub
         End If
         Dim report As New AppReports
         ' The PDF is named after the report selected in the main menu's report combo.
-        report.convertToPDF(webInventoryItemDetails.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
+        report.convertToPDF(reportUrl(webInventoryItemDetails).AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
     End Sub
 
     Private Sub cmbInventoryItems_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbInventoryItemsNew.KeyDown
@@ -170,20 +170,20 @@ Public Class frmInventoryDetails
     End Sub
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
-        If IsNothing(webInventoryItemDetails.Url) Then
+        If IsNothing(reportUrl(webInventoryItemDetails)) Then
             Exit Sub
         End If
 
         Dim report As New AppReports
-        report.openInWord(webInventoryItemDetails.Url.AbsolutePath)
+        report.openInWord(reportUrl(webInventoryItemDetails).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webInventoryItemDetails.Url) Then
+        If IsNothing(reportUrl(webInventoryItemDetails)) Then
             Exit Sub
         End If
         Dim report As New AppReports
-        report.openInExcel(webInventoryItemDetails.Url.AbsolutePath)
+        report.openInExcel(reportUrl(webInventoryItemDetails).AbsolutePath)
     End Sub
 
     Private Sub quitToolbarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles quitToolbarButton.Click

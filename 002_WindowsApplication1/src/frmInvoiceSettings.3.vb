@@ -157,7 +157,7 @@ Partial Public Class frmInvoiceSettings
             isGstIndiaComapny = db.isGSTIndiaOn()
 
             Dim reader As SQLite.SQLiteDataReader = Nothing
-            db.selectFromDatabase("SELECT * FROM settings;", reader, Nothing)
+            If db.selectFromDatabase("SELECT * FROM settings;", reader, Nothing) Then reader.Read()
 
             ' Every column named below must exist in the settings table. A failed lookup jumps to
             ' the Catch block and skips all later assignments in this block. That leaves

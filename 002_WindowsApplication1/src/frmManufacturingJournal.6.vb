@@ -305,7 +305,8 @@ Partial Public Class frmManufacturingJournal
         End If
 
         ' Once the voucher is saved, the form closes. Only a new voucher that is neither a
-        ' duplicate nor recurring opens a fresh form for the next entry.
+        ' duplicate nor recurring opens a fresh form for the next entry, once this form's dialog
+        ' has ended.
         If Me.DialogResult = Windows.Forms.DialogResult.OK Then
             Me.Hide()
             Me.Close()
@@ -315,7 +316,7 @@ Partial Public Class frmManufacturingJournal
                     If makeRecurringVoucher = True Then
 
                     Else
-                        frmNewMainMenu.callCreateManufacturingJournal()
+                        frmNewMainMenu.BeginInvoke(New MethodInvoker(AddressOf frmNewMainMenu.callCreateManufacturingJournal))
                     End If
                 End If
             End If

@@ -536,7 +536,7 @@ Partial Public Class frmNewMainMenu
             Case ChartOfAccountsToolStripMenuItem.Text
                 showQueryReport(reportName, "SELECT a_type, aname, ifnull(op_bal,0) FROM account_detail ORDER BY a_type, aname;", "Group", "Account", "Opening Balance")
             Case RatioAnalysisToolStripMenuItem.Text
-                showQueryReport(reportName, "SELECT a.a_type, SUM(CASE WHEN v.debit=a.aname THEN v.amount ELSE 0 END), SUM(CASE WHEN v.credit=a.aname THEN v.amount ELSE 0 END) FROM account_detail a JOIN vouchers v ON (v.debit=a.aname OR v.credit=a.aname) WHERE v.date BETWEEN @from AND @to GROUP BY a.a_type ORDER BY a.a_type;", "Group", "Debit", "Credit")
+                showQueryReport(reportName, "SELECT a.a_type, SUM(CASE WHEN v.debit=a.aname THEN v.amount ELSE 0 END), SUM(CASE WHEN v.credit=a.aname THEN v.amount ELSE 0 END) FROM account_detail a JOIN vouchers_all v ON (v.debit=a.aname OR v.credit=a.aname) WHERE v.date BETWEEN @from AND @to GROUP BY a.a_type ORDER BY a.a_type;", "Group", "Debit", "Credit")
         End Select
     End Sub
 

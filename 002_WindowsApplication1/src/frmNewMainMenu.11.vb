@@ -7,7 +7,7 @@ Partial Public Class frmNewMainMenu
     Private Sub reportMenuItem_Click(sender As Object, e As EventArgs) Handles AccountGroupBalancesToolStripMenuItem.Click, BestCustomersToolStripMenuItem.Click, GSTR1ToolStripMenuItem.Click, GSTR3BToolStripMenuItem.Click,
             InterestCalculationReportToolStripMenuItem.Click, InterestCalculationTransactionWiseReportToolStripMenuItem.Click, InventoryItemDetailsAllItemsToolStripMenuItem.Click, MonthlyBreakdownToolStripMenuItem.Click,
             PostDatedVouchersToolStripMenuItem.Click, PurchaseRegisterToolStripMenuItem.Click, SalesRegisterToolStripMenuItem.Click, ServiceDetailsAllServicesToolStripMenuItem.Click, ServiceDetailsToolStripMenuItem.Click,
-            TaxComputationDetailedToolStripMenuItem.Click, TopSuppliersToolStripMenuItem.Click, UserTransactionsListToolStripMenuItem.Click
+            TaxComputationDetailedToolStripMenuItem.Click, TopSuppliersToolStripMenuItem.Click, UserTransactionsListToolStripMenuItem.Click, ChartOfAccountsToolStripMenuItem.Click, PayrollReportsToolStripMenuItem.Click, VATReturnForGCCToolStripMenuItem.Click
         processReportClickEvent(CType(sender, ToolStripMenuItem).Text)
     End Sub
 
@@ -107,6 +107,28 @@ Partial Public Class frmNewMainMenu
             AppExportImport.startImport(True, IncludeDuplicateVouchersToolStripMenuItem.Checked, IncludeDuplicateVouchersToolStripMenuItem.Checked)
             Me.Cursor = Cursors.Default
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mails the open company file to the company's own e-mail address through the mail service.
+    ''' </summary>
+    Private Sub BackupCompanyOnEmailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackupCompanyOnEmailToolStripMenuItem.Click
+        sendAnalytics("Company", "BackupOnEmail", "")
+        If fname = "" OrElse Not LicenseVerified Then Exit Sub
+        Dim db As New AppDataHelper
+        Dim reader As SQLiteDataReader = Nothing
+        Try
+            db.openDatabase("")
+            If db.selectFromDatabase("SELECT c_name, email_id FROM company;", reader, Nothing) AndAlso reader.Read() Then
+                Dim mail As New AppEmailService(reader("email_id").ToString, reader("c_name").ToString, IO.Path.GetFileName(fname), fname, reader("c_name").ToString, reader("email_id").ToString)
+                mail.checkAndSendEmail()
+            End If
+        Catch ex As Exception
+            Dim log As New LogFile
+            log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144"))
+        Finally
+            db.closeDatabase()
+        End Try
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked

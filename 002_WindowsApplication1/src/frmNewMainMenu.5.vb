@@ -285,7 +285,7 @@ Partial Public Class frmNewMainMenu
                 dbCon.closeDatabase()
             End Try
         Else
-            Dim itemName As String = Trim(CStr(dgInventoryItems.Rows(e.RowIndex).Cells(1).Value))
+            Dim itemName As String = Trim(CStr(dgInventoryItems.Rows(e.RowIndex).Cells(0).Value))
             If itemName <> "" Then
                 ' itemRowIndex records the row the context menu was opened for.
                 itemRowIndex = e.RowIndex
@@ -436,7 +436,7 @@ Partial Public Class frmNewMainMenu
                     ' A caught exception leaves operationDone False, so the row stays in the grid.
                     If operationDone Then
                         MsgBox(convertToSecondryLanguage("1282"), MsgBoxStyle.Information, _msgBoxOperationSuccess)
-                        dgInventoryItems.Rows.RemoveAt(dgInventoryItems.SelectedRows(0).Index)
+                        CType(dgInventoryItems.SelectedRows(0).DataBoundItem, DataRowView).Delete()
                         dgInventoryItems.Refresh()
                     Else
                         MsgBox(convertToSecondryLanguage("1283") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1283", NewMainMenu_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)

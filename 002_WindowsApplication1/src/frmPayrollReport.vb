@@ -30,11 +30,11 @@ Public Class frmPayrollReport
     Private Sub cmdPreviewInIE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Url is checked first because there is nothing to open until a report has been shown in
         ' the browser.
-        If IsNothing(webPayrollReport.Url) Then
+        If IsNothing(reportUrl(webPayrollReport)) Then
             Exit Sub
         End If
         Dim appReport As AppReports = New AppReports()
-        appReport.displayInIE(Me.webPayrollReport.Url.AbsolutePath)
+        appReport.displayInIE(reportUrl(webPayrollReport).AbsolutePath)
     End Sub
 
     Private Sub frmDayBook_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
@@ -349,12 +349,12 @@ Public Class frmPayrollReport
             GlobalDefines.sendAnalytics("Reports", "InventoryItemSummaryReport", "DotMatrixPrint")
             ' The dot-matrix path prints the file behind the browser's current Url. It stops when
             ' no report is loaded, but the preview dialog path does not check.
-            If IsNothing(webPayrollReport.Url) Then
+            If IsNothing(reportUrl(webPayrollReport)) Then
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
             Dim appReport As AppReports = New AppReports()
-            appReport.printOnDotMatrix(Me.webPayrollReport.Url.AbsolutePath, True)
+            appReport.printOnDotMatrix(reportUrl(webPayrollReport).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             GlobalDefines.sendAnalytics("Reports", "InventoryItemSummaryReport", "Print")
@@ -363,29 +363,29 @@ Public Class frmPayrollReport
     End Sub
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
-        If IsNothing(webPayrollReport.Url) Then
+        If IsNothing(reportUrl(webPayrollReport)) Then
             Exit Sub
         End If
         Dim appReport As AppReports = New AppReports()
-        appReport.openInWord(Me.webPayrollReport.Url.AbsolutePath)
+        appReport.openInWord(reportUrl(webPayrollReport).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webPayrollReport.Url) Then
+        If IsNothing(reportUrl(webPayrollReport)) Then
             Exit Sub
         End If
         Dim appReport As AppReports = New AppReports()
-        appReport.openInExcel(Me.webPayrollReport.Url.AbsolutePath)
+        appReport.openInExcel(reportUrl(webPayrollReport).AbsolutePath)
 
     End Sub
 
     Private Sub ExportAsPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If IsNothing(webPayrollReport.Url) Then
+        If IsNothing(reportUrl(webPayrollReport)) Then
             Exit Sub
         End If
         Dim appReport As AppReports = New AppReports()
         ' The PDF file name comes from the report name selected in the main menu's combo box.
-        appReport.convertToPDF(Me.webPayrollReport.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
+        appReport.convertToPDF(reportUrl(webPayrollReport).AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
     End Sub
 
     Private Sub PreviewInInternetExplorerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewInInternetExplorerToolStripMenuItem.Click

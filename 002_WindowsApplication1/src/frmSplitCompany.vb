@@ -163,6 +163,7 @@ Public Class frmSplitCompany
                 _AppDataHelper.nativeInsertUpdateDelete("INSERT INTO destDB.salaryTransaction SELECT * FROM salaryTransaction WHERE s_v_id IN (SELECT v_id FROM vouchers WHERE date BETWEEN '" & startDate & "' AND '" & endDate & "');", False, Nothing, True)
                 _AppDataHelper.nativeInsertUpdateDelete("INSERT INTO destDB.audit_log SELECT * FROM audit_log WHERE v_id IN (SELECT v_id FROM vouchers WHERE date BETWEEN '" & startDate & "' AND '" & endDate & "');", False, Nothing, True)
                 ProgressBar1.Value = 20
+                _AppDataHelper.nativeInsertUpdateDelete("DELETE FROM destDb.company;", False, Nothing, True)
                 _AppDataHelper.nativeInsertUpdateDelete("INSERT INTO destDb.company SELECT * FROM company;", False, Nothing, True)
                 ' The new file's financial year begins at its period start.
                 _AppDataHelper.nativeInsertUpdateDelete("UPDATE destDb.company SET fin_yr = '" & startDate & "';", False, Nothing, True)

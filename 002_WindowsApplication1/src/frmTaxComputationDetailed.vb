@@ -10,12 +10,12 @@ Public Class frmTaxComputationDetailed
     Private Sub ExportAsPDFToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
         ' A null Url means no report has been shown yet, so there is nothing to export. The
         ' exporters work from the path of the page currently shown.
-        If IsNothing(webTaxComputationDetailed.Url) Then
+        If IsNothing(reportUrl(webTaxComputationDetailed)) Then
             Exit Sub
         End If
         Dim objReports As New AppReports
         ' The PDF file name comes from the report name selected in the main menu.
-        objReports.convertToPDF(webTaxComputationDetailed.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
+        objReports.convertToPDF(reportUrl(webTaxComputationDetailed).AbsolutePath, frmNewMainMenu.cmbReports.Text & ".pdf")
 
     End Sub
 
@@ -25,12 +25,12 @@ Public Class frmTaxComputationDetailed
         ' browser's own print preview.
         If My.Settings.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "TaxRegisterReport", "DotMatrixPrint")
-            If IsNothing(webTaxComputationDetailed.Url) Then
+            If IsNothing(reportUrl(webTaxComputationDetailed)) Then
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
             objReports = New AppReports
-            objReports.printOnDotMatrix(webTaxComputationDetailed.Url.AbsolutePath, True)
+            objReports.printOnDotMatrix(reportUrl(webTaxComputationDetailed).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "TaxRegisterReport", "Print")
@@ -44,27 +44,27 @@ Public Class frmTaxComputationDetailed
     End Sub
 
     Private Sub PreviewInInternetExplorerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewInInternetExplorerToolStripMenuItem.Click
-        If IsNothing(webTaxComputationDetailed.Url) Then
+        If IsNothing(reportUrl(webTaxComputationDetailed)) Then
             Exit Sub
         End If
         Dim objReports As New AppReports
-        objReports.displayInIE(webTaxComputationDetailed.Url.AbsolutePath)
+        objReports.displayInIE(reportUrl(webTaxComputationDetailed).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
-        If IsNothing(webTaxComputationDetailed.Url) Then
+        If IsNothing(reportUrl(webTaxComputationDetailed)) Then
             Exit Sub
         End If
         Dim objReports As New AppReports
-        objReports.openInWord(webTaxComputationDetailed.Url.AbsolutePath)
+        objReports.openInWord(reportUrl(webTaxComputationDetailed).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webTaxComputationDetailed.Url) Then
+        If IsNothing(reportUrl(webTaxComputationDetailed)) Then
             Exit Sub
         End If
         Dim objReports As New AppReports
-        objReports.openInExcel(webTaxComputationDetailed.Url.AbsolutePath)
+        objReports.openInExcel(reportUrl(webTaxComputationDetailed).AbsolutePath)
     End Sub
 
     ''' <summary>

@@ -28,12 +28,12 @@ Public Class frmTaxReport
 
         ' Url stays Nothing until a report has been displayed, so each export action silently does
         ' nothing before then.
-        If IsNothing(webTaxReport.Url) Then
+        If IsNothing(reportUrl(webTaxReport)) Then
             Return
         End If
 
         Dim reportObj As New AppReports
-        reportObj.displayInIE(webTaxReport.Url.AbsolutePath)
+        reportObj.displayInIE(reportUrl(webTaxReport).AbsolutePath)
 
     End Sub
     Private Sub frmTaxReport_HelpRequested(sender As Object, hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
@@ -150,12 +150,12 @@ Public Class frmTaxReport
         ' report file directly. Other printers use the browser's print preview.
         If My.MySettings.Default.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "TaxComputationReport", "DotMatrixPrint")
-            If IsNothing(webTaxReport.Url) Then
+            If IsNothing(reportUrl(webTaxReport)) Then
                 Return
             End If
             Cursor = Cursors.WaitCursor
             Dim reportObj As New AppReports
-            reportObj.printOnDotMatrix(webTaxReport.Url.AbsolutePath, True)
+            reportObj.printOnDotMatrix(reportUrl(webTaxReport).AbsolutePath, True)
             Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "TaxComputationReport", "Print")
@@ -182,13 +182,13 @@ Public Class frmTaxReport
 
     Private Sub ExportAsPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
 
-        If IsNothing(webTaxReport.Url) Then
+        If IsNothing(reportUrl(webTaxReport)) Then
             Return
         End If
 
         Dim reportObj As New AppReports
         ' The PDF file name comes from the report name selected on the main menu.
-        reportObj.convertToPDF(webTaxReport.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
+        reportObj.convertToPDF(reportUrl(webTaxReport).AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
 
     End Sub
 
@@ -200,23 +200,23 @@ Public Class frmTaxReport
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
 
-        If IsNothing(webTaxReport.Url) Then
+        If IsNothing(reportUrl(webTaxReport)) Then
             Return
         End If
 
         Dim reportObj As New AppReports
-        reportObj.openInWord(webTaxReport.Url.AbsolutePath)
+        reportObj.openInWord(reportUrl(webTaxReport).AbsolutePath)
 
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
 
-        If IsNothing(webTaxReport.Url) Then
+        If IsNothing(reportUrl(webTaxReport)) Then
             Return
         End If
 
         Dim reportObj As New AppReports
-        reportObj.openInExcel(webTaxReport.Url.AbsolutePath)
+        reportObj.openInExcel(reportUrl(webTaxReport).AbsolutePath)
 
     End Sub
 

@@ -27,10 +27,10 @@ Public Class frmTradingPL
 
     Private Sub cmdPreviewInIE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Url is Nothing until a report has been shown, so there is no file to open.
-        If IsNothing(webTradingPL.Url) Then Exit Sub
+        If IsNothing(reportUrl(webTradingPL)) Then Exit Sub
         Dim appReports As AppReports
         appReports = New AppReports()
-        appReports.displayInIE(webTradingPL.Url.AbsolutePath)
+        appReports.displayInIE(reportUrl(webTradingPL).AbsolutePath)
     End Sub
 
     ''' <summary>
@@ -104,11 +104,11 @@ Public Class frmTradingPL
         ' print preview.
         If My.Settings.InvoicePageType.Contains("Dot Matrix") Then
             sendAnalytics("Reports", "ProfitLossReport", "DotMatrixPrint")
-            If IsNothing(webTradingPL.Url) Then Exit Sub
+            If IsNothing(reportUrl(webTradingPL)) Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
             Dim appReports As AppReports
             appReports = New AppReports()
-            appReports.printOnDotMatrix(webTradingPL.Url.AbsolutePath, True)
+            appReports.printOnDotMatrix(reportUrl(webTradingPL).AbsolutePath, True)
             Me.Cursor = Cursors.Default
         Else
             sendAnalytics("Reports", "ProfitLossReport", "Print")
@@ -130,11 +130,11 @@ Public Class frmTradingPL
     End Sub
 
     Private Sub ExportAsPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAsPDFToolStripMenuItem1.Click
-        If IsNothing(webTradingPL.Url) Then Exit Sub
+        If IsNothing(reportUrl(webTradingPL)) Then Exit Sub
         Dim appReports As AppReports
         appReports = New AppReports()
         ' The PDF is named after the report currently selected on the main menu.
-        appReports.convertToPDF(webTradingPL.Url.AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
+        appReports.convertToPDF(reportUrl(webTradingPL).AbsolutePath, frmNewMainMenu.cmbReports.Text + ".pdf")
     End Sub
 
     Private Sub ExportAsHTMLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -143,17 +143,17 @@ Public Class frmTradingPL
 
     Private Sub OpenInMSWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSWordToolStripMenuItem.Click
 
-        If IsNothing(webTradingPL.Url) Then Exit Sub
+        If IsNothing(reportUrl(webTradingPL)) Then Exit Sub
         Dim appReports As AppReports
         appReports = New AppReports()
-        appReports.openInWord(webTradingPL.Url.AbsolutePath)
+        appReports.openInWord(reportUrl(webTradingPL).AbsolutePath)
     End Sub
 
     Private Sub OpenInMSExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInMSExcelToolStripMenuItem.Click
-        If IsNothing(webTradingPL.Url) Then Exit Sub
+        If IsNothing(reportUrl(webTradingPL)) Then Exit Sub
         Dim appReports As AppReports
         appReports = New AppReports()
-        appReports.openInExcel(webTradingPL.Url.AbsolutePath)
+        appReports.openInExcel(reportUrl(webTradingPL).AbsolutePath)
     End Sub
 
     Private Sub quitToolbarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles quitToolbarButton.Click
