@@ -41,10 +41,10 @@ Partial Public Class AppDataHelper
     ''' opening balance (kept in the direction of the account's type, 'd' or 'c'; none for the
     ''' trading and profit and loss groups, which start every year at nil), with its group,
     ''' the group's posting (t_d/t_c trading, pl_d/pl_c profit and loss, anything else balance
-    ''' sheet), its account group and phone.
+    ''' sheet), its account group, phone and type.
     ''' </summary>
     Private Function accountBalances(ByVal fromDate As String, ByVal toDate As String) As DataTable
-        Return reportTable("SELECT a.aname, a.a_type, IFNULL(g.g_post,'') AS g_post, IFNULL(a.account_group,'') AS account_group, a.phone," &
+        Return reportTable("SELECT a.aname, a.a_type, IFNULL(g.g_post,'') AS g_post, IFNULL(a.account_group,'') AS account_group, a.phone, IFNULL(a.type,'d') AS type," &
             " (CASE WHEN g.g_post IN ('t_d','t_c','pl_d','pl_c') THEN 0 WHEN IFNULL(a.type,'d')='d' THEN -1 ELSE 1 END) * IFNULL(a.op_bal,0)" &
             " + IFNULL((SELECT SUM(v.amount) FROM vouchers_all v WHERE v.credit=a.aname AND v.date BETWEEN @from AND @to),0)" &
             " - IFNULL((SELECT SUM(v.amount) FROM vouchers_all v WHERE v.debit=a.aname AND v.date BETWEEN @from AND @to),0) AS balance" &
@@ -246,6 +246,13 @@ Partial Public Class AppDataHelper
     End Sub
 
     ''' <summary>
+    ''' An account's balance on its own side (debit for 'd' accounts), as the ledger shows it.
+    ''' </summary>
+    Private Function naturalBalance(ByVal r As DataRow) As Decimal
+        Return CDec(r("balance")) * If(r("type").ToString() = "d", -1, 1)
+    End Function
+
+    ''' <summary>
     ''' Accounts of the group (or every group for ALL) in the customer/supplier account group (or
     ''' every one for ALL), each account group with its accounts' balances and total.
     ''' </summary>
@@ -255,9 +262,9 @@ Partial Public Class AppDataHelper
         For Each grp In accounts.OrderBy(Function(r) r("account_group").ToString()).GroupBy(Function(r) r("account_group").ToString())
             html &= "<tr><th align=left colspan=3>" & grp.Key & "</th></tr>"
             For Each r As DataRow In grp
-                html &= "<tr><td><a href='bk://ledger?" & r("aname").ToString() & "'>" & r("aname").ToString() & "</a></td><td>" & r("phone").ToString() & "</td><td align=right>" & CDec(r("balance")).ToString("c", cur) & "</td></tr>"
+                html &= "<tr><td><a href='bk://ledger?" & r("aname").ToString() & "'>" & r("aname").ToString() & "</a></td><td>" & r("phone").ToString() & "</td><td align=right>" & naturalBalance(r).ToString("c", cur) & "</td></tr>"
             Next
-            html &= amountRow(_total, grp.Sum(Function(r) CDec(r("balance")))).Replace("<td>", "<td colspan=2>")
+            html &= amountRow(_total, grp.Sum(Function(r) naturalBalance(r))).Replace("<td>", "<td colspan=2>")
         Next
         Return html & "</table></body></html>"
     End Function

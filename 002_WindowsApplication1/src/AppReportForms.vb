@@ -32,7 +32,8 @@ Module AppReportForms
 
     ''' <summary>
     ''' Dot-matrix page types print from the file behind the page; other page types use the
-    ''' browser's print preview. The exports are named after the window title.
+    ''' browser's print preview where the browser has loaded the page (not under Mono). The exports
+    ''' are named after the window title.
     ''' </summary>
     Public Sub reportToolbarAction(ByVal frm As Form, ByVal web As WebBrowser, ByVal buttonName As String)
         If buttonName = "quitToolbarButton" Then
@@ -41,7 +42,7 @@ Module AppReportForms
             frm.Dispose()
             Return
         End If
-        If buttonName = "printToolbarButton" AndAlso Not My.Settings.InvoicePageType.Contains("Dot Matrix") Then
+        If buttonName = "printToolbarButton" AndAlso Not My.Settings.InvoicePageType.Contains("Dot Matrix") AndAlso web.Document IsNot Nothing Then
             web.ShowPrintPreviewDialog()
             Return
         End If
