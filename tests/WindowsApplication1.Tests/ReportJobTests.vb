@@ -1,0 +1,43 @@
+''' <summary>Reports chosen in the main window's reports panel; each report form writes the HTML it shows.</summary>
+<Collection("Program")>
+Public Class ReportJobTests
+    Private ReadOnly p As Program
+
+    Public Sub New(program As Program)
+        p = program
+    End Sub
+
+    ''' <summary>Runs the report of that menu item and returns the HTML its form shows.</summary>
+    Private Function report(Of T As Form)(item As Func(Of frmNewMainMenu, ToolStripMenuItem), browser As String, Optional display As Action(Of T) = Nothing) As String
+        Dim file = Path.Combine(Path.GetTempPath(), browser & ".html")
+        IO.File.Delete(file)
+        p.InDialog(Of T)(Sub(f)
+                             If display IsNot Nothing Then display(f)
+                             f.Close()
+                         End Sub)
+        p.Run(Sub()
+                  Dim main = Program.Forms.frmNewMainMenu
+                  item(main).PerformClick()
+                  main.cmdDisplayReport.PerformClick()
+              End Sub)
+        p.NoFailures()
+        Return IO.File.ReadAllText(file)
+    End Function
+
+    <Fact>
+    Public Sub BalanceSheetProfitAndLossAndCustomerList()
+        p.NewCompany("Reports Co")
+        p.InDialog(Of frmCreateAccount)(Sub(f)
+                                            f.txtAccountName.Text = "Ravi Stores"
+                                            f.txtOpeningBalance.Text = "4321"
+                                            f.cmdSaveAccount.PerformClick()
+                                        End Sub)
+        p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateCustomerToolStripMenuItem.PerformClick())
+        p.TakeMessages()
+        Assert.Contains("4,321", report(Of frmBalanceSheet)(Function(m) m.BalanceSheetToolStripMenuItem, "webBalanceSheet"))
+        Assert.Contains("Net Profit/Loss", report(Of frmTradingPL)(Function(m) m.TradingPLToolStripMenuItem, "webTradingPL"))
+        Dim list = report(Of frmCustomerSupplierList)(Function(m) m.CustomersSuppliersListToolStripMenuItem, "webCustomerSupplierList",
+                                                      Sub(f) f.cmdDisplay.PerformClick())
+        Assert.Contains("Ravi Stores", list)
+    End Sub
+End Class
