@@ -444,7 +444,7 @@ Public Class frmAlterInventoryItem
             End With
 
             'execute the query
-            Data.selectFromDatabase("", rdr, cmd)
+            If Data.selectFromDatabase("", rdr, cmd) Then rdr.Read()
 
             ' The stored date is one day before the opening date shown, so a stored 1 April
             ' displays as 2 April. Saving reverses this with substractADay.

@@ -359,7 +359,7 @@ Partial Public Class frmCreateVoucher
                 Dim cmd As SQLite.SQLiteCommand = New SQLite.SQLiteCommand
                 cmd.CommandText = sql
                 cmd.Parameters.AddWithValue("@aname", convertWritableString(accountName1))
-                fn.selectFromDatabase("", dt, cmd)
+                If fn.selectFromDatabase("", dt, cmd) Then dt.Read()
 
                 ' Both a_type and credit_period must be non-null, or this account adds no days.
                 If Not IsDBNull(dt(0)) AndAlso Not IsDBNull(dt(1)) Then
@@ -384,7 +384,7 @@ Partial Public Class frmCreateVoucher
                 Dim cmd As SQLite.SQLiteCommand = New SQLite.SQLiteCommand
                 cmd.CommandText = sql
                 cmd.Parameters.AddWithValue("@aname", convertWritableString(accountName2))
-                fn.selectFromDatabase("", dt, cmd)
+                If fn.selectFromDatabase("", dt, cmd) Then dt.Read()
 
                 If Not IsDBNull(dt(0)) AndAlso Not IsDBNull(dt(1)) Then
                     If (dt("a_type") = "Sundry Debtors" Or dt("a_type") = "Sundry Creditors") Then
