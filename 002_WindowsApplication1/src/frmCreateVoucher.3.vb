@@ -6,7 +6,8 @@ Partial Public Class frmCreateVoucher
     Private Sub frmCreateVoucher_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Duplicates, purchase-to-sale conversions and returns produce a new voucher. The
         ' permission check and the step below therefore get an empty number, so they treat it as a
-        ' new entry instead of an edit of the source voucher.
+        ' new entry instead of an edit of the source voucher; conversions and returns take the
+        ' target type, which the caller left at the source voucher's type.
         Dim voucherValueToBeSendToCheckPermission = edit_voucher_no_string
         If createDuplicate Then
             voucherValueToBeSendToCheckPermission = ""
@@ -14,10 +15,12 @@ Partial Public Class frmCreateVoucher
 
         If convertPurchaseToSale Then
             voucherValueToBeSendToCheckPermission = ""
+            voucherTypeForCreateVoucher = _v_type_sales
         End If
 
         If createSaleReturnFromSale OrElse createPurchaseReturnFromPurchase Then
             voucherValueToBeSendToCheckPermission = ""
+            voucherTypeForCreateVoucher = If(createSaleReturnFromSale, _v_type_sr, _v_type_pr)
         End If
 
         ' If permission is refused, the form is hidden, closed and disposed, and Exit Sub stops

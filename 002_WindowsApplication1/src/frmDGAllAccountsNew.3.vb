@@ -207,7 +207,8 @@ Partial Public Class frmDGAllAccountsNew
                 If My.Forms.frmCreateVoucherMultipleExpense.ShowDialog(Me) = DialogResult.OK Then dialogOk = True
             Else
                 My.Forms.frmCreateVoucher.edit_voucher_no_string = voucherNo
-                My.Forms.frmCreateVoucher.createDuplicate = True
+                ' A return or a purchase-to-sale conversion is a new voucher of its own type and series, not a duplicate.
+                My.Forms.frmCreateVoucher.createDuplicate = Not (My.Forms.frmCreateVoucher.createSaleReturnFromSale OrElse My.Forms.frmCreateVoucher.createPurchaseReturnFromPurchase OrElse My.Forms.frmCreateVoucher.convertPurchaseToSale)
                 If My.Forms.frmCreateVoucher.ShowDialog(Me) = DialogResult.OK Then dialogOk = True
             End If
         End If

@@ -131,6 +131,10 @@ Public Class frmUserManagement
         End Try
     End Sub
 
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
+        Close()
+    End Sub
+
     Private Sub frmUserManagement_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         adjustForm(Me, False, True)
     End Sub
