@@ -851,14 +851,7 @@ Partial Public Class AppDataHelper
     ''' Item name to the list of its batches taken into stock.
     ''' </summary>
     Public Function getItemBatchHashMap() As Hashtable
-        Dim map As New Hashtable
-        Using rdr As SQLiteDataReader = vchReader("SELECT DISTINCT item, batch FROM purchases WHERE IFNULL(batch,'') <> '' ORDER BY item, batch;")
-            While rdr IsNot Nothing AndAlso rdr.Read()
-                If Not map.ContainsKey(rdr("item").ToString()) Then map.Add(rdr("item").ToString(), New ArrayList)
-                CType(map(rdr("item").ToString()), ArrayList).Add(rdr("batch").ToString())
-            End While
-        End Using
-        Return map
+        Return purchaseValuesByItem("batch")
     End Function
 
     ''' <summary>
