@@ -26,10 +26,10 @@ Public Class MasterJobTests
                                                   f.cmbItemSubCategory.Text = "Pens"
                                                   f.txtDefaultSalePriceIncTax.Text = "12.5"
                                                   f.cmdSaveCreateInventoryItem.PerformClick()
+                                                  p.InDialog(Of frmCreateInventoryItem)(Sub(n) n.cmdCancel.PerformClick()) ' the next item it offers
                                               End Sub)
         p.Answer("Yes") ' to make the new category
         p.Answer("Yes") ' and sub-category
-        p.InDialog(Of frmCreateInventoryItem)(Sub(f) f.cmdCancel.PerformClick()) ' the next item it offers
         p.Run(Sub() main().ToolStripButton3.PerformClick())
         p.WaitForDialogs()
         ' A new category has no sub-categories yet (1100) until the save makes both.

@@ -69,7 +69,14 @@ Public Class Program
             If Run(Function() dialogs.Count) = 0 Then Exit For
             Thread.Sleep(100)
         Next
-        Assert.Equal(0, dialogs.Count)
+        ' A dialog that never came leaves no answer behind for the next test's dialogs.
+        Dim left = Run(Function()
+                           Dim count = dialogs.Count
+                           dialogs.Clear()
+                           answers.Clear()
+                           Return count
+                       End Function)
+        Assert.Equal(0, left)
     End Sub
 
     Private Shared Sub runForms()
@@ -107,16 +114,11 @@ Public Class Program
     Private Shared Sub closeMessageBoxes(sender As Object, e As EventArgs)
         ' The answers are posted, so this tick returns before any window they open waits for the user.
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If dialogs.Count > 0 AndAlso f.GetType() Is dialogs.Peek().Item1 AndAlso f.Visible AndAlso f.Modal Then
+            If dialogs.Count > 0 AndAlso f.GetType() Is dialogs.Peek().Item1 AndAlso f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f) AndAlso userWaits() Then
                 Dim user = dialogs.Dequeue().Item2
-                pump.BeginInvoke(Sub()
-                                     Try
-                                         user(f)
-                                     Catch ex As Exception
-                                         note(ex.ToString())
-                                         f.Close()
-                                     End Try
-                                 End Sub)
+                answered.Add(f)
+                AddHandler f.VisibleChanged, Sub() If Not f.Visible Then answered.Remove(f)
+                pump.BeginInvoke(Sub() act(f, user))
             ElseIf f.Modal AndAlso f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Now > waiting(f).AddSeconds(5) Then
                 ' A window that no test answers would wait for ever.
                 note(f.Name & " was left open")
@@ -137,6 +139,31 @@ Public Class Program
             End If
         Next
     End Sub
+
+    ''' <summary>Dialogs given their user's answer; a form shown again (a default instance) is answered anew.</summary>
+    Private Shared ReadOnly answered As New HashSet(Of Form)
+
+    Private Shared Sub act(f As Form, user As Action(Of Form))
+        Try
+            user(f)
+        Catch ex As Exception
+            note(ex.ToString())
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The program waits for the user only in a dialog's own message loop: a tick that comes through Application.DoEvents
+    ''' while a form loads, or while an answer's click is still running, comes too early.
+    ''' </summary>
+    Private Shared Function userWaits() As Boolean
+        For Each frame In New StackTrace().GetFrames()
+            Dim name = frame.GetMethod().Name
+            If name = "ShowDialog" Then Return True
+            If name.StartsWith("OnLoad") OrElse name = NameOf(act) Then Return False
+        Next
+        Return True
+    End Function
 
     Private Shared Sub note(message As String)
         SyncLock Messages

@@ -40,4 +40,24 @@ Public Class ReportJobTests
                                                       Sub(f) f.cmdDisplay.PerformClick())
         Assert.Contains("Ravi Stores", list)
     End Sub
+
+    <Fact>
+    Public Sub TrialBalanceLedgerAndDayBookShowTheVouchers()
+        p.NewCompany("Books Co")
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.enter(Sub(m) m.createExpense(Nothing, Nothing), "Rent paid", "Cash", "1234")
+        vouchers.enter(Sub(m) m.createIncome(Nothing, Nothing), "Cash", "Interest received", "56")
+        Dim trial = report(Of frmTrialBalance)(Function(m) m.TrialBalanceToolStripMenuItem, "webTrialBalance", Sub(f) f.cmdDisplay.PerformClick())
+        Assert.Matches("Rent paid</a>.*>1234\.00<", trial)
+        Assert.Matches("Cash</a>.*<td [^>]*>1178\.00</tr>", trial) ' paid out less what came in: a credit
+        Dim ledger = report(Of frmLedgerReport)(Function(m) m.LedgerToolStripMenuItem, "webLedgerReport", Sub(f)
+                                                                                                            f.cmbAccountName.Text = "Cash"
+                                                                                                            f.cmdDisplay.PerformClick()
+                                                                                                        End Sub)
+        Assert.Matches("Rent paid<.*>1234\.00<td [^>]*>1234\.00 Cr<", ledger)
+        Assert.Matches("closing balance<.*>1178\.00 Cr<", ledger)
+        Dim day = report(Of frmDayBook)(Function(m) m.DayBookToolStripMenuItem, "webDayBook")
+        Assert.Contains("<td>Payment</td><td>Rent paid</td><td>Cash</td><td align=right>1,234.00</td>", day)
+        Assert.Contains("<b>1,290.00</b>", day)
+    End Sub
 End Class

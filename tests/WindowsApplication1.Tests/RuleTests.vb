@@ -51,4 +51,29 @@ Public Class RuleTests
             p.Run(Sub() AppUserPermissions.setPermissions("admin", "admin", ""))
         End Try
     End Sub
+
+    <Fact>
+    Public Sub StockBalanceTaxAndDatesFollowTheVouchers()
+        p.NewCompany("Rules Co")
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
+        vouchers.enterPen(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Customer A", "Sales", True)
+        Dim day = CStr(Program.Query("SELECT date FROM vouchers ORDER BY v_id DESC LIMIT 1"))
+        Dim db As New AppDataHelper
+        Dim results = p.Run(Function()
+                                db.openDatabase("")
+                                Try
+                                    Return New Decimal() {db.getItemUnitsLeft("Pen", day), db.getItemUnitsLeft("Pen", day, True),
+                                        db.getOpeningOrClosingBalanceGivenDate("Customer A", "", day, False, True), db.getOpeningOrClosingBalanceGivenDate("Customer A", day, "", True, True),
+                                        db.getOpeningOrClosingBalanceGivenDate("Sales", "", day, False, True),
+                                        db.returnTaxIncValueGivenTaxNameAndSubTotal("ex", 200, "VAT 10%"), db.returnTaxIncValueGivenTaxNameAndSubTotal("inc", 200, "VAT 10%")}
+                                Finally
+                                    db.closeDatabase()
+                                End Try
+                            End Function)
+        ' 10 opening, 1 sold today; the customer owes the invoice total; Sales, a credit account, holds it less the tax.
+        Assert.Equal(New Decimal() {9, 10, 110, 0, 100, 220, 200}, results)
+        Assert.Equal(Today, db.convertDateFromSqliteToDisplayFormat(day))
+        Assert.Equal(day, db.convertDateFromDisplayToSqliteFormat(Today))
+    End Sub
 End Class

@@ -23,5 +23,9 @@ Public Class SettingJobTests
         Program.Settings.Reload()
         Assert.Equal(Not pos, Program.Settings.TransactionSettings_EnablePOS)
         Assert.Equal(Not roundOff, Program.Settings.EnableAutoRoundoff)
+        ' Back as they were, for the vouchers of the other tests.
+        Program.Settings.TransactionSettings_EnablePOS = pos
+        Program.Settings.EnableAutoRoundoff = roundOff
+        Program.Settings.Save()
     End Sub
 End Class
