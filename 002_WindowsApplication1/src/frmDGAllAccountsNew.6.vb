@@ -282,7 +282,7 @@ Partial Public Class frmDGAllAccountsNew
         Dim db As New AppDataHelper
         Try
             db.openDatabase("")
-            Dim cmd As New SQLiteCommand("SELECT aname, ifnull(phone,''), ifnull(email_id,''), ifnull(display_name,aname) FROM account_detail WHERE (aname = @acc OR aname IN (SELECT debit FROM vouchers WHERE v_id = @vid UNION SELECT credit FROM vouchers WHERE v_id = @vid)) AND a_type IN (@debtors, @creditors) LIMIT 1;")
+            Dim cmd As New SQLiteCommand("SELECT aname, ifnull(phone,''), ifnull(email_id,''), ifnull(nullif(display_name,''),aname) FROM account_detail WHERE (aname = @acc OR aname IN (SELECT debit FROM vouchers WHERE v_id = @vid UNION SELECT credit FROM vouchers WHERE v_id = @vid)) AND a_type IN (@debtors, @creditors) LIMIT 1;")
             cmd.Parameters.AddWithValue("@acc", If(sender Is SendOutstandingBalanceReminderToolStripMenuItem, currentAccount(), ""))
             cmd.Parameters.AddWithValue("@vid", If(sender Is SendOutstandingBalanceReminderToolStripMenuItem, "", currentVoucher()))
             cmd.Parameters.AddWithValue("@debtors", _group_debtors)
