@@ -222,6 +222,11 @@ Partial Public Class frmNewMainMenu
         OpenCompanyFromDropboxToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
+    Private Sub lblForgotPassword_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblForgotPassword.LinkClicked
+        Dim rpt As AppReports = New AppReports
+        rpt.displayInIE("http://vendor.example/forgot-password/")
+    End Sub
+
     Private Sub CreateDuplicateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateDuplicateToolStripMenuItem.Click
         sendAnalytics("Company", "DuplicateCompany", "")
 
@@ -713,6 +718,16 @@ Partial Public Class frmNewMainMenu
     Public Sub contactusphone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles contactusphone.Click
         Dim appReport As AppReports = New AppReports
         appReport.displayInIE("https://vendor.example/contact-us/")
+    End Sub
+
+    Private Sub RemoteAssistantToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoteAssistantToolStripMenuItem.Click
+        Try
+            ' Windows Remote Assistance, inviting someone to help.
+            Process.Start("msra.exe", "/novice")
+        Catch ex As Exception
+            Dim logTextFile As New LogFile
+            logTextFile.writeExceptionToLogFile(ex)
+        End Try
     End Sub
 #End Region
 

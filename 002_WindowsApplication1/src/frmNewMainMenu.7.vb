@@ -82,6 +82,25 @@ Partial Public Class frmNewMainMenu
         End If
     End Sub
 
+    ''' <summary>
+    ''' Message Settings > Configure and Email Settings: the message (SMS) or e-mail settings the
+    ''' program reads when it sends, set in one grid.
+    ''' </summary>
+    Private Sub MessageEmailSettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConfigureToolStripMenuItem.Click, EmailSettingsToolStripMenuItem.Click
+        If fname = "" OrElse Not LicenseVerified Then Exit Sub
+        Dim frm As New frmMessageEmailSettings
+        If sender Is ConfigureToolStripMenuItem Then
+            frm.Text = MessageSettingsToolStripMenuItem.Text
+            frm.settingNames = {"MessageApiURL", "MessageAPIKey", "MessageSenderID", "MessageWebsite", "MessageInvoiceTemplate", "MessageReceiptTemplate",
+                "MessagePurchaseTemplate", "MessagePaymentTemplate", "MessageOutstandingBalanceTemplate"}
+        Else
+            frm.Text = EmailSettingsToolStripMenuItem.Text
+            frm.settingNames = {"Email_From", "Email_CC", "Email_BCC", "Email_Signature", "Email_InvoiceTemplate", "Email_ReceiptTemplate",
+                "Email_DebitNoteTemplate", "Email_CreditNoteTemplate", "Email_LedgerTemplate"}
+        End If
+        frm.ShowDialog(Me)
+    End Sub
+
     Private Sub SyncWithTallyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SyncWithTallyToolStripMenuItem.Click
         sendAnalytics("Tools", "SyncWithTally", "")
         If fname <> "" AndAlso LicenseVerified Then
