@@ -49,6 +49,6 @@ Public Class MessageJobTests
         Assert.Equal("5550111", sms.Value(Of String)("mobileno"))
         Assert.Equal("key-42", sms.Value(Of String)("apikey"))
         Assert.Equal("MSGCO", sms.Value(Of String)("sender"))
-        Assert.EndsWith(", this is Message Co. Outstanding amount is 250.00", sms.Value(Of String)("text"))
+        Assert.Equal("Hi Ravi Stores, this is Message Co. Outstanding amount is 250.00", sms.Value(Of String)("text"))
     End Sub
 End Class
