@@ -28,7 +28,7 @@ Public Class appPaymentLink
         paymentLink = ""
 
         If ConnectServerAPIs.CheckForInternetConnection() Then
-            If GlobalDefines.onlinePaymentMode = "Razor Pay" Then
+            If GlobalDefines.onlinePaymentMode = "Razor Pay" OrElse GlobalDefines.onlinePaymentMode = "Book Keeper" Then
                 'https://razorpay.com/docs/payment-links/create-links/
                 Dim amt_paise As Integer = Convert.ToInt32(amount * 100)
                 ' In web mode, the line item is named after the customer and the note carries a
