@@ -297,9 +297,10 @@ Partial Public Class frmCreateVoucher
                             txtNarration.Text = My.MySettings.Default.Footer_NarrationWhileConvertingEstimateToInvoice + ": " & rdr("vch_no") & ", " & narration
                         End If
 
-                        ' The voucher date is today when backdating is off; otherwise it is the
-                        ' latest voucher date in the database, not the order's own date.
-                        If allowBackdatedVouchers = False Then
+                        ' The voucher date is today when backdating is off or there is no voucher
+                        ' yet; otherwise it is the latest voucher date in the database, not the
+                        ' order's own date.
+                        If allowBackdatedVouchers = False OrElse DbTest.getMaxVoucherDate = "" Then
                             calVoucherDate.Value = Now.Date
                         Else
                             calVoucherDate.Value = DbTest.convertDateFromSqliteToDisplayFormat(DbTest.getMaxVoucherDate)

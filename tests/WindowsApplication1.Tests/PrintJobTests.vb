@@ -1,0 +1,141 @@
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.Reflection
+Imports ZXing
+
+''' <summary>
+''' Cheques and barcode labels. The machine has no printer, so each page the program would print is drawn by its own
+''' print document's PrintPage into a bitmap of the printer's resolution.
+''' </summary>
+<Collection("Program")>
+Public Class PrintJobTests
+    Private ReadOnly p As Program
+
+    Public Sub New(program As Program)
+        p = program
+    End Sub
+
+    <Fact>
+    Public Sub ChequeLayoutSavedAndChequePrintedForABankPayment()
+        p.NewCompany("Cheques Co")
+        Dim main = Function() Program.Forms.frmNewMainMenu
+        ' Tools > Cheque Printing: positions in dots of a 100 dpi printer.
+        p.InDialog(Of frmCustomizeChequePrinting)(Sub(f)
+                                                      f.chkCustomDPI.Checked = True
+                                                      f.nudDPI.Value = 100
+                                                      f.nudPayNameX.Value = 100 : f.nudPayNameY.Value = 60
+                                                      f.nudAmountX.Value = 600 : f.nudAmountY.Value = 120
+                                                      f.SaveToolStripButton.PerformClick()
+                                                  End Sub)
+        p.Run(Sub() main().ChequePrintingToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.Run(Sub() Program.Settings.Reload()) ' what was saved to the settings file
+        Assert.Equal({New Point(100, 60), New Point(600, 120)}, {Program.Settings.cheque_name, Program.Settings.cheque_amount})
+        Assert.Equal(100, Program.Settings.cheque_DPI)
+
+        ' A payment from the bank "by cheque": the program offers the cheque for it.
+        Dim page As Bitmap = Nothing
+        p.InDialog(Of frmCreateVoucher)(Sub(f)
+                                            f.cmbSearchByDebit1.Text = "Supplier A"
+                                            f.cmbSearchToCredit1.Text = "Bank"
+                                            f.txtAmount.Text = "2500"
+                                            f.txtNarration.Text = "by cheque 000123"
+                                            f.cmdSaveCreateVoucher.PerformClick()
+                                        End Sub)
+        p.Answer("Yes") ' to print the cheque
+        p.InDialog(Of frmChequePrinting)(Sub(f)
+                                             Assert.Equal({"Supplier A", "2500.00"}, {f.txtPartyName.Text, f.txtAmount.Text})
+                                             page = printedPage(CType(f.GetType().GetProperty("prndoc", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), PrintDocument), 100, 900, 400)
+                                             f.cmdCancel.PerformClick()
+                                         End Sub)
+        p.Run(Sub() main().PaymentToolStripMenuItem.PerformClick())
+        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick()) ' the next payment it offers
+        p.WaitForDialogs()
+        p.NoFailures()
+        Assert.Equal(2500.0, CDbl(Program.Query("SELECT amount FROM vouchers WHERE credit = 'Bank' AND debit = 'Supplier A'")))
+        ' The payee and the amount are printed where the layout puts them, and nothing lies above the payee.
+        Assert.True(inked(page, New Rectangle(100, 60, 150, 25)))
+        Assert.True(inked(page, New Rectangle(600, 120, 150, 25)))
+        Assert.False(inked(page, New Rectangle(0, 0, 900, 55)))
+    End Sub
+
+    <Fact>
+    Public Sub BarcodeLabelsOfAnItem()
+        p.NewCompany("Barcodes Co")
+        Dim main = Function() Program.Forms.frmNewMainMenu
+        newItem("Pen")
+        ' Tools > Item Barcode Printing: two labels of the pen, with a barcode the program makes for it.
+        Dim page As Bitmap = Nothing
+        p.InDialog(Of frmBarcodeGenerator)(Sub(f)
+                                               Dim row = f.dgInventoryItems.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("itemName").Value) = "Pen")
+                                               row.Cells("checkbox").Value = True
+                                               row.Cells("qty").Value = "2"
+                                               f.SaveToolStripButton.PerformClick()
+                                               f.PrintPreviewToolStripMenuItem.PerformClick() ' lays the labels out from the first
+                                               page = printedPage(f.prndoc, 600, 1900, 600)
+                                               f.CloseToolStripMenuItem.PerformClick()
+                                           End Sub)
+        p.Answer("Yes") ' to give the checked items barcodes
+        p.Run(Sub() main().ItemBarcodePrintingBetaToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Dim barcode = CStr(Program.Query("SELECT barcode FROM item_measure WHERE item = 'Pen'"))
+        Assert.NotEmpty(barcode)
+        ' Each of the first two label places on the sheet holds a Code 128 of that barcode.
+        Dim reader As New BarcodeReader With {.Options = New Common.DecodingOptions With {.PossibleFormats = {BarcodeFormat.CODE_128}, .TryHarder = True}}
+        For Each label In {New Rectangle(0, 0, 950, 600), New Rectangle(950, 0, 950, 600)}
+            Using part = page.Clone(label, page.PixelFormat)
+                Assert.Equal(barcode, reader.Decode(part)?.Text)
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The first page a print document draws, on a white sheet of the given size in dots at dpi (what its PrintPage
+    ''' would send to a printer of that resolution).
+    ''' </summary>
+    Private Shared Function printedPage(document As PrintDocument, dpi As Integer, width As Integer, height As Integer) As Bitmap
+        Dim page As New Bitmap(width, height)
+        page.SetResolution(dpi, dpi)
+        Using g = Graphics.FromImage(page)
+            g.Clear(Color.White)
+            Dim sheet As New Rectangle(0, 0, width, height)
+            GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(document, {New PrintPageEventArgs(g, sheet, sheet, document.DefaultPageSettings)})
+        End Using
+        Return page
+    End Function
+
+    ''' <summary>True when some pixel inside the area is dark.</summary>
+    Private Shared Function inked(page As Bitmap, area As Rectangle) As Boolean
+        For x = area.Left To area.Right - 1
+            For y = area.Top To area.Bottom - 1
+                If page.GetPixel(x, y).GetBrightness() < 0.5 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    ''' <summary>An item with its own unit and category, made in the item form as the main window opens it.</summary>
+    Private Sub newItem(name As String)
+        p.InDialog(Of frmCreateUnitsOfMeasure)(Sub(f)
+                                                   f.txtUnitsName.Text = "Piece"
+                                                   f.txtSymbol.Text = "pc"
+                                                   f.cmdSaveUnitsOfMeasure.PerformClick()
+                                               End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.ToolStripButton2.PerformClick())
+        p.InDialog(Of frmCreateInventoryItem)(Sub(f)
+                                                  f.txtItemName.Text = name
+                                                  f.cmbUOM.Text = "Piece"
+                                                  f.cmbItemCategory.Text = "Stock"
+                                                  f.cmbItemSubCategory.Text = "General"
+                                                  f.cmdSaveCreateInventoryItem.PerformClick()
+                                              End Sub)
+        p.Answer("Yes") ' to make the new category
+        p.Answer("Yes") ' and sub-category
+        p.Run(Sub() Program.Forms.frmNewMainMenu.ToolStripButton3.PerformClick())
+        ' A new category has no sub-categories yet (1100) until the save makes both.
+        Assert.Contains(p.TakeMessages(), Function(m) m.StartsWith("operation success: 1115"))
+        p.InDialog(Of frmCreateInventoryItem)(Sub(f) f.cmdCancel.PerformClick()) ' the next item it offers
+        p.WaitForDialogs()
+    End Sub
+End Class
