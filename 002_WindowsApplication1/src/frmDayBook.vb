@@ -668,7 +668,7 @@ Public Class frmDayBook
 	                                    (
 		                                    SELECT
 			                                    v.v_id, v.date, v.vch_no as vchNo, v.v_type as v_type, v.debit as debit, 
-			                                    IFNULL(v.detail3,IFNULL(a.address,'')+' ' + IFNULL(a.address2,'')) as address, 
+			                                    IFNULL(v.detail3,IFNULL(a.address,'') || ' ' || IFNULL(a.address2,'')) as address, 
 			                                    IFNULL(a.state,IFNULL(v.place_Of_supply,'')) state, 
 			                                    IFNULL(v.place_of_supply,'') as place_of_supply, 
 			                                    IFNULL(a.country,'') country, 

@@ -169,6 +169,8 @@ Namespace Microsoft.Office.Interop.Excel
                     c.SetBlank()
                 ElseIf TypeOf v Is Date Then
                     c.SetCellValue(CDate(v))
+                    ' Excel shows a date written into a cell in its short date format.
+                    If Not DateUtil.IsCellDateFormatted(c) Then restyle("date", Sub(style, font) style.DataFormat = BuiltinFormats.GetBuiltinFormat("m/d/yy"))
                 ElseIf TypeOf v Is Boolean Then
                     c.SetCellValue(CBool(v))
                 ElseIf TypeOf v Is String AndAlso Not Double.TryParse(CStr(v), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, number) Then

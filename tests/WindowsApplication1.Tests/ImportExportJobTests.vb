@@ -1,4 +1,7 @@
-''' <summary>Import and export jobs of the Tools menu, read back from the files they write.</summary>
+Imports System.Reflection
+Imports NPOI.SS.UserModel
+
+''' <summary>Import and export jobs of the Tools menu and the reports, read back from the files they write.</summary>
 <Collection("Program")>
 Public Class ImportExportJobTests
     Private ReadOnly p As Program
@@ -23,5 +26,140 @@ Public Class ImportExportJobTests
         Dim names = ledgers.Descendants("LEDGER").Select(Function(l) CStr(l.Attribute("NAME")).Trim()).ToList()
         Assert.Contains("Customer A", names)
         Assert.Contains("Rent paid", names)
+    End Sub
+
+    <Fact>
+    Public Sub ImportItemsAndSalesFromFilledTemplates()
+        p.NewCompany("Import Co")
+        import(Function(m) m.ImportInventoryFromExcelToolStripMenuItem, "Inventory Item", {"Ink", "", "Blue ink", "25", "40", "INK-1", "", "", "45"})
+        Assert.Equal(40.0, CDbl(Program.Query("SELECT defaultsellingprice FROM item_measure WHERE item = 'Ink'")))
+        import(Function(m) m.ImportTransactionsFromExcelToolStripMenuItem, "Sales", {Date.Today.ToString("yyyy-MM-dd"), "INV-7", "Customer A", "Sales", "Ink", "3", "40", "imported"})
+        Dim voucher = Program.Table("SELECT v_id, debit, credit, amount, vch_no FROM vouchers WHERE v_type = 'Sales'").Rows(0)
+        Assert.Equal({"Customer A", "Sales", "120", "INV-7"}, {voucher("debit"), voucher("credit"), CStr(CDbl(voucher("amount"))), voucher("vch_no")})
+        Assert.Equal(3.0, CDbl(Program.Query("SELECT units FROM sales WHERE v_id = @p0 AND item = 'Ink'", voucher("v_id"))))
+        Assert.Equal(120.0, CDbl(Program.Query("SELECT amount FROM bill WHERE v_id = @p0", voucher("v_id"))))
+    End Sub
+
+    <Fact>
+    Public Sub ImportSuppliersPastedFromTheTemplate()
+        p.NewCompany("Suppliers Co")
+        Dim file = Path.Combine(p.Desktop, "import_accounts.xlsx")
+        p.InDialog(Of frmImportCustomerSupplier)(Sub(f)
+                                                     f.cmdDownloadExcel.PerformClick()
+                                                     fill(file, {"Nila Traders", "1500", "4 Mill Lane", "", "30", "5550133", "", "", ""})
+                                                     Clipboard.SetText(copy(file)) ' the rows copied in Excel
+                                                     f.cmbAccountType.SelectedItem = "Supplier"
+                                                     f.PasteToolStripButton.PerformClick()
+                                                     f.SaveToolStripButton.PerformClick()
+                                                     f.quitToolbarButton.PerformClick()
+                                                 End Sub)
+        p.Answer("No") ' to opening the sheet in Excel
+        p.Run(Sub() Program.Forms.frmNewMainMenu.ImportCustomerSupplierFromExcelToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Dim account = Program.Table("SELECT a_type, op_bal, address, credit_period, phone FROM account_detail WHERE aname = 'Nila Traders'").Rows(0)
+        Assert.Equal({"Sundry Creditors", "1500", "4 Mill Lane", "30", "5550133"}, account.ItemArray.Select(Function(v) CStr(v)).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub DayBookSalesToExcel()
+        p.NewCompany("Day Book Co")
+        p.InDialog(Of frmCreateVoucher)(Sub(f)
+                                            f.cmbSearchByDebit1.Text = "Customer A"
+                                            f.cmbSearchToCredit1.Text = "Sales"
+                                            f.txtAmount.Text = "640"
+                                            f.txtNarration.Text = "counter sale"
+                                            f.cmdSaveCreateVoucher.PerformClick()
+                                        End Sub)
+        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick())
+        p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
+        p.WaitForDialogs()
+        Dim vchNo = CStr(Program.Query("SELECT vch_no FROM vouchers WHERE v_type = 'Sales'"))
+        For Each old In Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")
+            IO.File.Delete(old)
+        Next
+        p.InDialog(Of frmDayBook)(Sub(f)
+                                      f.InternalReportForBookkeeperOnlyToolStripMenuItem.PerformClick()
+                                      f.Close()
+                                  End Sub)
+        p.Answer("No") ' to opening it in Excel
+        p.Run(Sub()
+                  Dim main = Program.Forms.frmNewMainMenu
+                  main.DayBookToolStripMenuItem.PerformClick()
+                  ' The Display button's handler: a dialog left open by an earlier test disables the main window, where PerformClick does nothing.
+                  main.cmdDisplayReport_Click(main.cmdDisplayReport, EventArgs.Empty)
+              End Sub)
+        p.NoFailures()
+        Using s = IO.File.OpenRead(Assert.Single(Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")))
+            Dim row = WorkbookFactory.Create(s).GetSheet("Sheet1").GetRow(1)
+            Dim text = Function(c As Integer) row.GetCell(c).ToString()
+            Assert.Equal({vchNo, "Sales", "Customer A", "", "SALES & SERVICE-CENTRAL", "counter sale"}, {text(1), text(2), text(4), text(5).Trim(), text(17), text(79)})
+            Assert.Equal(640.0, row.GetCell(18).NumericCellValue)
+            Assert.True(DateUtil.IsCellDateFormatted(row.GetCell(0)))
+            Assert.Equal(Date.Today, CDate(row.GetCell(0).DateCellValue))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' On the import screen that the menu item opens: downloads the sheet of that kind, fills it in as a user does
+    ''' in Excel, picks it in the file dialog and starts the import.
+    ''' </summary>
+    Private Sub import(menu As Func(Of frmNewMainMenu, ToolStripMenuItem), kind As String, ParamArray rows As String()())
+        Dim file = Path.Combine(p.Desktop, "import_" & kind.Replace(" ", "_") & ".xlsx")
+        p.InDialog(Of frmImportTransactions)(Sub(f)
+                                                 f.cmbVoucherType.SelectedItem = kind
+                                                 click(f.lblDownloadExcel)
+                                                 fill(file, rows)
+                                                 chooseFile(file)
+                                                 f.cmdBrowse.PerformClick()
+                                                 f.cmdStartImport.PerformClick()
+                                                 f.quitToolbarButton.PerformClick()
+                                             End Sub)
+        p.Run(Sub() menu(Program.Forms.frmNewMainMenu).PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+    End Sub
+
+    Private Shared Sub click(link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    ''' <summary>Types the rows below the heading row of the downloaded sheet and saves it.</summary>
+    Private Shared Sub fill(file As String, ParamArray rows As String()())
+        Dim book As IWorkbook
+        Using s = IO.File.OpenRead(file)
+            book = WorkbookFactory.Create(s)
+        End Using
+        Dim sheet = book.GetSheet("Sheet1")
+        For Each values In rows
+            Dim row = sheet.CreateRow(sheet.LastRowNum + 1)
+            For c = 0 To values.Length - 1
+                row.CreateCell(c).SetCellValue(values(c))
+            Next
+        Next
+        Using s = IO.File.Create(file)
+            book.Write(s)
+        End Using
+    End Sub
+
+    ''' <summary>The rows below the heading row as Excel copies them: cells split by tabs, each row ending in a line break.</summary>
+    Private Shared Function copy(file As String) As String
+        Using s = IO.File.OpenRead(file)
+            Dim sheet = WorkbookFactory.Create(s).GetSheet("Sheet1")
+            Return String.Concat(Enumerable.Range(1, sheet.LastRowNum).Select(Function(r) String.Join(vbTab, Enumerable.Range(0, 9).Select(Function(c) If(sheet.GetRow(r).GetCell(c)?.ToString(), ""))) & vbCrLf))
+        End Using
+    End Function
+
+    ''' <summary>Types the file's path into the next file dialog and presses Open.</summary>
+    Private Shared Sub chooseFile(file As String)
+        Dim watch As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   watch.Dispose()
+                                   dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                   CType(dialog.AcceptButton, Button).PerformClick()
+                               End Sub
+        watch.Start()
     End Sub
 End Class
