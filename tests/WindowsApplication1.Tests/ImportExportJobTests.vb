@@ -86,8 +86,7 @@ Public Class ImportExportJobTests
         p.Run(Sub()
                   Dim main = Program.Forms.frmNewMainMenu
                   main.DayBookToolStripMenuItem.PerformClick()
-                  ' The Display button's handler: a dialog left open by an earlier test disables the main window, where PerformClick does nothing.
-                  main.cmdDisplayReport_Click(main.cmdDisplayReport, EventArgs.Empty)
+                  main.cmdDisplayReport.PerformClick()
               End Sub)
         p.NoFailures()
         Using s = IO.File.OpenRead(Assert.Single(Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")))
