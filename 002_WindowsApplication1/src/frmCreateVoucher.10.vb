@@ -327,7 +327,7 @@ Partial Public Class frmCreateVoucher
             End If
             If itemMode = 0 Then
                 cells("discount").Value = Format(0, decimalFormat)
-                If Not cmbSelectTaxAccount.Items.Contains(cells("tax").Value) Then cells("tax").Value = Nothing
+                If Not cmbSelectTaxAccount.Items.Contains(If(cells("tax").Value, "")) Then cells("tax").Value = Nothing
             End If
             cells("rate").Value = Format(rate, decimalFormat)
             cells("displayRate").Value = Format(convertRateToDisplayRate(rate, lineName, ""), decimalFormat)
@@ -400,6 +400,25 @@ Partial Public Class frmCreateVoucher
         ElseIf e.KeyCode = Keys.Escape Then
             txtAmount.Focus()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' With multiple discounts on, a line's read-only multi-discount cell is set on the multi-discount
+    ''' screen; the line's discount becomes what the discounts come to in percent of its value.
+    ''' </summary>
+    Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse DataGridView1.Columns(e.ColumnIndex).Name <> "multiDiscount" Then Exit Sub
+        Dim cells As DataGridViewCellCollection = DataGridView1.Rows(e.RowIndex).Cells
+        frmMultiDiscount.encodedDiscountString = CStr(cells("multiDiscount").Value)
+        frmMultiDiscount.isService = (CStr(cells("isItem").Value) = "False")
+        If frmMultiDiscount.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        cells("multiDiscount").Value = tempMultiDiscountString
+        Dim percent As Decimal = 0, fixedAmount As Decimal = 0
+        decodeMultiDiscount(tempMultiDiscountString, percent, fixedAmount)
+        Dim lineValue As Decimal = CDec(Val(cells("qty").Value)) * CDec(Val(cells("rate").Value))
+        If lineValue <> 0 Then percent += fixedAmount * 100 / lineValue
+        cells("discount").Value = Format(percent, decimalFormat)
+        DataGridView1_CellEndEdit(e.RowIndex, -1)
     End Sub
 
     ''' <summary>

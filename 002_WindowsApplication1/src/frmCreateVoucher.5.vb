@@ -100,6 +100,7 @@ Partial Public Class frmCreateVoucher
         End If
         Dim cashSelected As Boolean = False
         Dim bankSelected As Boolean = False
+        Dim buyerAccType As String = ""
         Me.Cursor = Cursors.WaitCursor
         Dim ap As New LogFile
         Dim ds As New AppDataHelper
@@ -128,6 +129,9 @@ Partial Public Class frmCreateVoucher
                     Exit Sub
                 End If
             End If
+            ' A sale to a cash or bank account is a direct sale, which takes the buyer's own details
+            ' (see the message party at the end of the save).
+            If cmbVoucherType.Text = "Sales" Then buyerAccType = ds.getAccountType(cmbSearchByDebit1.Text)
             ' These flags are set only for Sales with the POS tender option on. They decide
             ' whether the dialogs at 439 and 456 appear.
             If My.Settings.TransactionSettings_DisplayPOSCashTender Then
@@ -528,6 +532,28 @@ Partial Public Class frmCreateVoucher
                         error_flag = True
                     End If
                 End If
+            End If
+
+            ' The buyer details screen takes the direct sale's buyer and shipping details, its rate type
+            ' and the payment link choice, and writes them back here; Cancel blocks the save.
+            If error_flag = False AndAlso (buyerAccType = "Cash-in-hand" OrElse buyerAccType = "Bank A/Cs") Then
+                frmBuyerDetails.accType = buyerAccType
+                frmBuyerDetails.aname = cmbSearchByDebit1.Text
+                frmBuyerDetails.rateTypeForMultiplePricing = rateTypeForMultiplePricing
+                frmBuyerDetails.txtBuyerName.Text = buyerName
+                frmBuyerDetails.txtBuyerPhno.Text = buyerPhno
+                frmBuyerDetails.txtBuyerAddress.Text = buyerAddress
+                frmBuyerDetails.txtBuyerTaxRegnNo.Text = buyerTaxRegNo
+                frmBuyerDetails.txtShippingName.Text = shippingName
+                frmBuyerDetails.txtShippingPhno.Text = shippingPhno
+                frmBuyerDetails.txtShippingAddress.Text = shippingAddress
+                ' The link box shows only once online payment is set up, as the screen's own offer
+                ' button leaves it.
+                Dim paymentLinkSetUp As Boolean = My.Settings.onlinePaymentMode <> "None" AndAlso My.Settings.onlinePaymentUserId <> "" AndAlso My.Settings.onlinePaymentPassword <> ""
+                frmBuyerDetails.chkCreateOnlinePaymentLink.Visible = paymentLinkSetUp
+                frmBuyerDetails.chkCreateOnlinePaymentLink.Checked = paymentLinkSetUp AndAlso My.Settings.onlinePaymentPreferredMode
+                frmBuyerDetails.btnAcceptOnlinePayment.Visible = Not paymentLinkSetUp
+                If frmBuyerDetails.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then error_flag = True
             End If
 
             If error_flag = False Then

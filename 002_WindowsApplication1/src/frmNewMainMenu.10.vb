@@ -440,6 +440,8 @@ Partial Public Class frmNewMainMenu
     Private Sub SyncAcrossDevicesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SyncAcrossDevicesToolStripMenuItem.Click
         sendAnalytics("Settings", "SyncAcrossDevices", "")
         If fname = "" OrElse Not LicenseVerified Then Exit Sub
+        ' The sync options screen chooses Dropbox or web sync; the screen of the chosen way opens next.
+        frmSyncOptions.ShowDialog(Me)
         If My.Settings.syncMethod = 0 Then
             frmAutoSync.ShowDialog(Me)
         Else

@@ -29,15 +29,14 @@ Public Class OnlineJobTests
     End Sub
 
     ''' <summary>
-    ''' A sales invoice entered from the transaction menu. Inside voucher entry, before the save, extra runs; answer
-    ''' queues what the user does in the dialogs that extra opens.
+    ''' A sales invoice entered from the transaction menu; answer queues what the user does in the dialogs that the save
+    ''' opens.
     ''' </summary>
-    Private Function sell(party As String, amount As String, Optional extra As Action(Of frmCreateVoucher) = Nothing, Optional answer As Action = Nothing) As String
+    Private Function sell(party As String, amount As String, Optional answer As Action = Nothing) As String
         p.InDialog(Of frmCreateVoucher)(Sub(f)
                                             f.cmbSearchByDebit1.Text = party
                                             f.cmbSearchToCredit1.Text = "Sales"
                                             f.txtAmount.Text = amount
-                                            If extra IsNot Nothing Then extra(f)
                                             f.cmdSaveCreateVoucher.PerformClick()
                                         End Sub)
         If answer IsNot Nothing Then answer()
@@ -121,15 +120,15 @@ Public Class OnlineJobTests
                                                End Sub)
         p.Run(Sub() main().OnlineInvoicePaymentToolStripMenuItem.PerformClick())
 
-        ' The buyer details screen, where the link is asked for, has no opener in voucher entry; it is opened there as
-        ' the entry would open it.
-        Dim vId = sell("Customer A", "1180", Sub(f) Program.Forms.frmBuyerDetails.ShowDialog(f),
-                       Sub() p.InDialog(Of frmBuyerDetails)(Sub(f)
-                                                                f.txtBuyerName.Text = "Walk-in Buyer"
-                                                                f.txtBuyerPhno.Text = "9876543210"
-                                                                f.chkCreateOnlinePaymentLink.Checked = True
-                                                                f.cmdContinue.PerformClick()
-                                                            End Sub))
+        ' A cash sale asks for its buyer on the buyer details screen, where the link is asked for (without the
+        ' cash tender screen that POS sales ask for first).
+        Program.Settings.TransactionSettings_DisplayPOSCashTender = False
+        Dim vId = sell("Cash", "1180", Sub() p.InDialog(Of frmBuyerDetails)(Sub(f)
+                                                                             f.txtBuyerName.Text = "Walk-in Buyer"
+                                                                             f.txtBuyerPhno.Text = "9876543210"
+                                                                             f.chkCreateOnlinePaymentLink.Checked = True
+                                                                             f.cmdContinue.PerformClick()
+                                                                         End Sub))
         p.NoFailures()
         Dim order = JObject.Parse(StandIn.Sent("cashfree/api/v1/order/create").Last())
         Assert.Equal({"app-1001", "1180", "Walk-in Buyer", "9876543210"}, {order("appId").ToString(), order("orderAmount").ToString(), order("customerName").ToString(), order("customerPhone").ToString()})
@@ -153,14 +152,11 @@ Public Class OnlineJobTests
     Public Sub SyncAcrossDevicesPairsTheCompanyByQRCode()
         p.NewCompany("Devices Co")
         Dim main = Function() Program.Forms.frmNewMainMenu
-        ' The sync options screen, which chooses web sync over Dropbox, has no opener in the main window.
+        ' Sync Across Devices first asks for the way to sync: web sync over Dropbox.
         p.InDialog(Of frmSyncOptions)(Sub(f)
                                           f.optBKWeb.Checked = True
                                           f.cmdSaveCreateVoucher.PerformClick()
                                       End Sub)
-        p.Run(Sub() Program.Forms.frmSyncOptions.ShowDialog(main()))
-        p.TakeMessages()
-
         Dim code As String = Nothing, image As Drawing.Image = Nothing
         p.InDialog(Of frmSyncCompanyQRCode)(Sub(f)
                                                 code = f.txtQrCodeValue.Text

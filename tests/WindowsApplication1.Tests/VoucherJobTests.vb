@@ -99,6 +99,40 @@ Public Class VoucherJobTests
     End Sub
 
     <Fact>
+    Public Sub SalesLineWithMultipleDiscounts()
+        p.NewCompany("Discount Co")
+        itemAndTax()
+        Dim multiDiscount = Program.Settings.ItemTable_enableMultiDiscount
+        p.InDialog(Of frmInvoiceSettings)(Sub(f)
+                                              f.chkEnableMultipleDiscount.Checked = True
+                                              f.cmdSaveCreateVoucher.PerformClick()
+                                          End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.TemplateSettingsToolStripMenuItem.PerformClick())
+        Try
+            ' A double-click on the line's multi-discount cell opens the multi-discount screen: 10% and 10% more.
+            Dim row = enter(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Customer A", "Sales", Nothing,
+                            Sub(f)
+                                f.optSeparateDiscount.Checked = True
+                                f.cmbInventoryItem1.Text = "Pen"
+                                f.cmdAddInventoryItem.PerformClick()
+                                p.InDialog(Of frmMultiDiscount)(Sub(d)
+                                                                    d.txtDiscount1.Text = "10"
+                                                                    d.txtDiscount2.Text = "10"
+                                                                    d.cmdContinue.PerformClick()
+                                                                End Sub)
+                                GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+                                    f.DataGridView1, {New DataGridViewCellEventArgs(f.DataGridView1.Columns("multiDiscount").Index, 0)})
+                            End Sub)
+            Assert.Equal("81", CStr(CDbl(row("amount"))))
+            Dim line = Program.Table("SELECT discount, qty_type FROM sales WHERE v_id = @p0", row("v_id")).Rows(0)
+            Assert.Equal({"19", "10%+10%+0%"}, {CStr(CDbl(line("discount"))), line("qty_type")})
+        Finally
+            Program.Settings.ItemTable_enableMultiDiscount = multiDiscount
+            Program.Settings.Save()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PurchaseWithItem()
         p.NewCompany("Purchase Co")
         itemAndTax()
