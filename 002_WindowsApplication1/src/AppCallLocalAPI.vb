@@ -26,6 +26,7 @@ Public Class AppCallLocalAPI
             Dim dataStream As Stream = response.GetResponseStream()
             Dim reader As New StreamReader(dataStream)
             rseponse = reader.ReadToEnd()
+            response.Close()
 
         Catch ex As Exception
             callGETAPIFromLocalServr = -1 ' -1 reperesents server is not online
@@ -91,6 +92,7 @@ Public Class AppCallLocalAPI
                 result = reader.ReadToEnd()
                 callLocalAPI = True
             End If
+            reponse.Close()
         Catch exp As Exception
             Dim WriteLogFile As New LogFile
             WriteLogFile.writeExceptionToLogFile(exp, convertToSecondryLanguage("1143") + vbCrLf + exp.Message + vbCrLf + convertToSecondryLanguage("1144") + vbCrLf + vbCrLf + "ERRCODE: " + getErrorCode("1143", 1075), "Operation Failed")
@@ -138,7 +140,7 @@ Public Class AppCallLocalAPI
         Dim proc As New Process
 
         Try
-            Dim str As String = System.Windows.Forms.Application.StartupPath + "\ZalreMex.exe"
+            Dim str As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "ZalreMex.exe")
 
             With psi
                 ' Verb "runas" only takes effect with shell execute. It raises the elevation

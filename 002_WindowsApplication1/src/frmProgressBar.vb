@@ -45,7 +45,7 @@ Public Class frmProgressBar
 
             'If registration is complete the progress bar is set to 100% and the control is handed to the "Corresponding caller"
             BackgroundWorker1.ReportProgress(100)
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            e.Result = System.Windows.Forms.DialogResult.OK
 
         Else
             'Check if there is an error in the activation process and act accordingly
@@ -75,11 +75,11 @@ Public Class frmProgressBar
                         readLogFileUntilComplete = False
 
                         If (TryWithBlankDb = False) Then
-                            Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+                            e.Result = System.Windows.Forms.DialogResult.Abort
                             'do things in the calling form to revert activation   
                         Else
                             'do kind of what you do in fresh install
-                            Me.DialogResult = System.Windows.Forms.DialogResult.Retry
+                            e.Result = System.Windows.Forms.DialogResult.Retry
                         End If
 
 
@@ -90,13 +90,13 @@ Public Class frmProgressBar
                         'progress is = 100
                         BackgroundWorker1.ReportProgress(100)
                         readLogFileUntilComplete = False
-                        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                        e.Result = System.Windows.Forms.DialogResult.OK
                     End If
 
                 Else
                     'Status file does not exist, something went wrong with the updation process. #19
                     readLogFileUntilComplete = False
-                    Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+                    e.Result = System.Windows.Forms.DialogResult.Abort
                     'do things in the calling form such as login with older data     
                 End If
 
@@ -105,12 +105,12 @@ Public Class frmProgressBar
     End Sub
 
     ''' <summary>
-    ''' The FormClosed handler is called directly, on the UI thread, once the worker finishes.
+    ''' The worker's result becomes the dialog's on the UI thread, which closes it there.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         'The process has finished, so just close the progress bar screen
         'and pass control to the CALLER (typically login process) #13
-        frmProgressBar_FormClosed(Nothing, Nothing)
+        Me.DialogResult = CType(e.Result, DialogResult)
 
     End Sub
 

@@ -1,0 +1,75 @@
+Imports System.Net
+Imports System.Reflection
+Imports Newtonsoft.Json.Linq
+
+''' <summary>
+''' Web sync: a company kept on the web, made from the main window. The program sends it to the web and then fetches
+''' it through ZalreMex, which it starts from its own folder and which reads the web services stand-in.
+''' </summary>
+<Collection("Program")>
+Public Class SyncJobTests
+    Implements IDisposable
+    Private ReadOnly p As Program
+
+    Public Sub New(program As Program)
+        p = program
+        StandIn.Start()
+    End Sub
+
+    ''' <summary>A click on a link label, as the user gives it.</summary>
+    Private Shared Sub click(link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    <Fact>
+    Public Sub CompanyOnWebIsSentAndSyncsAnotherDevicesRecord()
+        Dim main = Function() Program.Forms.frmNewMainMenu
+        p.InDialog(Of frmCreateCompany)(Sub(f)
+                                            f.txtCompanyName.Text = "Web Co"
+                                            f.txtAddress1.Text = "1 Market Road"
+                                            f.txtEmailId.Text = "owner@web.test"
+                                            click(f.lblValidateEmailID) ' the web takes a company whose e-mail was checked online
+                                            f.chkCreateCompanyOnWeb.Checked = True
+                                            f.txtSubscriptionEmailId.Text = "owner@web.test"
+                                            f.chkEnableCompanyPassword.Checked = True ' and that has a password
+                                            f.txtNewPassword.Text = "secret1"
+                                            f.txtRepeatPassword.Text = "secret1"
+                                            f.cmdSaveCreateCompany.PerformClick()
+                                        End Sub)
+        p.Run(Sub() main().NewToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Dim key = GlobalDefines.companyKeyForBKWeb
+        Dim sent = JObject.Parse(StandIn.Sent("v1/createcompanybase").Last())
+        Assert.Equal(key, sent("company_key").ToString())
+        Assert.Equal("Web Co", sent("company")(0)("c_name").ToString())
+        ' The company opened is the copy ZalreMex fetched: only the fetch stamps it.
+        Assert.NotNull(Program.Query("SELECT label FROM settings2 WHERE name = 'BKW_Windows_timestamp'"))
+
+        ' A customer that another device stored on the web comes into the company at the next sync.
+        Using client As New WebClient
+            client.Headers(HttpRequestHeader.ContentType) = "application/json"
+            client.UploadString("http://127.0.0.1:" & StandIn.Port & "/v1/mastersync/account_detail?company_key=" & key,
+                                "[{""action_status"":""1"",""aname"":""Ravi Traders"",""a_type"":""Sundry Debtors"",""unique_server_id"":""phone-1""}]")
+        End Using
+        p.Run(Sub() main().toolStripBookKeeperWebFetch.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Assert.Equal("Sundry Debtors", Program.Query("SELECT a_type FROM account_detail WHERE aname = @p0", "Ravi Traders"))
+    End Sub
+
+    ''' <summary>Closes the company (Company > Close) and stops ZalreMex with the program's own call.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        p.Answer("Yes")
+        p.InDialog(Of frmOpenFileDialogForDropbox)(Sub(f) f.cmdCancel.PerformClick())
+        p.Run(Sub() Program.Forms.frmNewMainMenu.CloseToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.TakeMessages()
+        Dim server As New AppCallLocalAPI
+        server.closeServer()
+        For i = 1 To 50
+            If server.GetLocalServerStatus() = -1 Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+    End Sub
+End Class
