@@ -106,6 +106,18 @@ Module WebServices
             Dim given = find(path, New Specialized.NameValueCollection From {{"company_key", record.Value(Of String)("company_key")}, {"timestamp", registered?.Value(Of String)("server_timestamp")}}).Count
             add(path, record)
             reply(context, 200, New JObject From {{"error", False}, {"serial", registered?.Value(Of String)("series") & (CLng(Val(registered?.Value(Of String)("col_sr_no"))) + given + 1)}})
+        ElseIf path.EndsWith("/createcompanybase") Then
+            ' A company made on the web: its base tables become its first records for mastersync.
+            add(path, record)
+            For Each table In record.Properties().Where(Function(t) TypeOf t.Value Is JArray).ToList()
+                For Each row As JObject In table.Value.ToList()
+                    Dim copy = CType(row.DeepClone(), JObject)
+                    copy("action_status") = "1"
+                    copy("company_key") = record("company_key")
+                    add(path.Replace("/createcompanybase", "/mastersync/" & If(table.Name = "groups", "groupss", table.Name)), copy)
+                Next
+            Next
+            reply(context, 200, New JObject From {{"error", False}, {"message", "sucess"}})
         Else
             Dim rows As JArray = If(TryCast(record("data"), JArray), New JArray(record))
             For Each row As JObject In rows

@@ -120,9 +120,7 @@ Public Class OnlineJobTests
                                                End Sub)
         p.Run(Sub() main().OnlineInvoicePaymentToolStripMenuItem.PerformClick())
 
-        ' A cash sale asks for its buyer on the buyer details screen, where the link is asked for (without the
-        ' cash tender screen that POS sales ask for first).
-        Program.Settings.TransactionSettings_DisplayPOSCashTender = False
+        ' A cash sale asks for its buyer on the buyer details screen, where the link is asked for.
         Dim vId = sell("Cash", "1180", Sub() p.InDialog(Of frmBuyerDetails)(Sub(f)
                                                                              f.txtBuyerName.Text = "Walk-in Buyer"
                                                                              f.txtBuyerPhno.Text = "9876543210"

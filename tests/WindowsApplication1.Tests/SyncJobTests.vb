@@ -56,6 +56,19 @@ Public Class SyncJobTests
         p.WaitForDialogs()
         p.NoFailures()
         Assert.Equal("Sundry Debtors", Program.Query("SELECT a_type FROM account_detail WHERE aname = @p0", "Ravi Traders"))
+        ' A voucher saved in the web company goes to the web with its company's key.
+        p.InDialog(Of frmCreateVoucher)(Sub(f)
+                                            f.cmbSearchByDebit1.Text = "Ravi Traders"
+                                            f.cmbSearchToCredit1.Text = "Sales"
+                                            f.txtAmount.Text = "1500"
+                                            f.cmdSaveCreateVoucher.PerformClick()
+                                        End Sub)
+        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick())
+        p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
+        p.WaitForDialogs()
+        p.NoFailures()
+        Dim voucher = JObject.Parse(StandIn.Sent("v1/voucher").Last())
+        Assert.Equal({key, "Ravi Traders", "Sales", "1500"}, {voucher("company_key").ToString(), voucher("debit").ToString(), voucher("credit").ToString(), voucher("amount").ToString()})
     End Sub
 
     ''' <summary>Closes the company (Company > Close) and stops ZalreMex with the program's own call.</summary>
