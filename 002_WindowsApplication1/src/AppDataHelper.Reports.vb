@@ -384,13 +384,26 @@ Partial Public Class AppDataHelper
     ''' One item's stock register for the period: opening units, each movement (filtered by
     ''' voucher type, account, warehouse and salesperson) with its running balance, and closing
     ''' units and value; options add the profit percentage on sales, the item image and the stock
-    ''' per warehouse.
+    ''' per warehouse. For a service (the service details report) its sales are listed instead.
     ''' </summary>
     Public Function generateInvItemDetailsReport(ByVal fromDate As Date, ByVal toDate As Date, ByVal itemName As String, ByVal showProfitPercent As Boolean, ByVal accountName As String,
                                                  ByVal showItemImage As Boolean, ByVal voucherType As String, ByVal warehouseName As String, ByVal showZeroStock As Boolean,
                                                  ByVal warehouseWise As Boolean, ByVal salesPerson As String, ByVal filterSalesPerson As Boolean) As String
         Dim fromStr As String = convertDateFromDisplayToSqliteFormat(fromDate)
         Dim toStr As String = convertDateFromDisplayToSqliteFormat(toDate)
+        If vchValue("SELECT 1 FROM service WHERE service_name=@item;", "@item", itemName) IsNot Nothing Then
+            ' A service keeps no stock: its sales of the period, filtered like the services summary.
+            Dim lines As DataTable = reportTable("SELECT v.v_id, v.date, v.vch_no, v.v_type, v.debit, s.units, s.rate_per_unit FROM service_sales s JOIN vouchers v ON v.v_id=s.v_id WHERE s.service=@item AND v.date BETWEEN @from AND @to" &
+                " AND (@vtype='ALL' OR v.v_type=@vtype) AND (@acc IN ('','ALL') OR v.debit=@acc OR v.credit=@acc) AND (@sp='' OR IFNULL(v.detail4,'')=@sp) ORDER BY v.date, v.v_id;",
+                "@item", itemName, "@from", fromStr, "@to", toStr, "@vtype", voucherType, "@acc", accountName, "@sp", If(filterSalesPerson, salesPerson, ""))
+            Dim rows As String = reportPageHeader(itemName, periodText(fromDate, toDate)) & "<table width='100%' cellpadding=3><tr><th align=left>" & _date & "</th><th align=left>" & _v_no & "</th><th align=left>" & _v_type & "</th><th align=left>" & _particulars &
+                "</th><th align=right>" & convertToSecondryLanguage("quantity") & "</th><th align=right>" & convertToSecondryLanguage("rate_unit") & "</th><th align=right>" & _amount & "</th></tr>"
+            For Each l As DataRow In lines.Rows
+                rows &= "<tr><td>" & convertDateFromSqliteToDisplayFormat(l("date").ToString()).ToString(frmNewMainMenu.cmbDateFormat.Text) & "</td><td><a href='bk://v_id?" & l("v_id").ToString() & "'>" & l("vch_no").ToString() & "</a></td><td>" & l("v_type").ToString() &
+                    "</td><td>" & l("debit").ToString() & "</td><td align=right>" & CDec(l("units")).ToString("n", cur) & "</td><td align=right>" & CDec(l("rate_per_unit")).ToString("c", cur) & "</td><td align=right>" & (CDec(l("units")) * CDec(l("rate_per_unit"))).ToString("c", cur) & "</td></tr>"
+            Next
+            Return rows & amountRow(_total, lines.Rows.Cast(Of DataRow)().Sum(Function(l) CDec(l("units")) * CDec(l("rate_per_unit")))).Replace("<td>", "<td colspan=6>") & "</table></body></html>"
+        End If
         Dim wh As String = If(warehouseName = "ALL", "", warehouseName)
         Dim balance As Decimal = getItemUnitsLeft(itemName, fromStr, True, wh)
         Dim cost As Decimal = averageCost(itemName, toStr)
