@@ -1489,6 +1489,7 @@ Partial Class frmCreateVoucher
         Me.cmbInvoiceType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ErrorProvider1.SetError(Me.cmbInvoiceType, resources.GetString("cmbInvoiceType.Error"))
         Me.cmbInvoiceType.FormattingEnabled = True
+        Me.cmbInvoiceType.Items.AddRange(New Object() {resources.GetString("cmbInvoiceType.Items"), resources.GetString("cmbInvoiceType.Items1"), resources.GetString("cmbInvoiceType.Items2")})
         Me.ErrorProvider1.SetIconAlignment(Me.cmbInvoiceType, CType(resources.GetObject("cmbInvoiceType.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
         Me.ErrorProvider1.SetIconPadding(Me.cmbInvoiceType, CType(resources.GetObject("cmbInvoiceType.IconPadding"), Integer))
         Me.cmbInvoiceType.Name = "cmbInvoiceType"

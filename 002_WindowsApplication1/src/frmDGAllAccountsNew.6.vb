@@ -222,7 +222,7 @@ Partial Public Class frmDGAllAccountsNew
     End Sub
 
     Private Sub ConvertDeliveryChallanToInvoiceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConvertDeliveryChallanToInvoiceToolStripMenuItem.Click
-        If currentVoucher() <> "" Then processDGTransactionClickEvent(currentVoucher(), 0, "1", dgTransactions.CurrentRow.Index, True)
+        If currentVoucher() <> "" Then processDGTransactionClickEvent(currentVoucher(), 0, "1", dgTransactions.CurrentRow.Index, True, New ArrayList From {currentVoucher() & "," & dgTransactions.CurrentRow.Index})
     End Sub
 
     Private Sub recurringToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NoneToolStripMenuItem.Click, EveryDayToolStripMenuItem.Click, EveryWeekToolStripMenuItem.Click, EveryMonthToolStripMenuItem.Click,
