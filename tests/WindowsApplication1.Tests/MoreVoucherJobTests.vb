@@ -49,8 +49,6 @@ Public Class MoreVoucherJobTests
     End Sub
 
     Private Sub openTransactions()
-        ' A new window each time: the program keeps the last one, and the test host allows a window it has seen a few seconds.
-        p.Run(Sub() Program.Forms.frmDGAllAccountsNew = Nothing)
         p.Run(Sub() main().ViewAllAccountsToolStripMenuItem.PerformClick())
         p.WaitForDialogs()
     End Sub

@@ -113,6 +113,10 @@ Public Class Program
 
     Private Shared Sub closeMessageBoxes(sender As Object, e As EventArgs)
         ' The answers are posted, so this tick returns before any window they open waits for the user.
+        ' A window shown again (a default instance) waits anew.
+        For Each f In seen.Keys.Where(Function(w) w.IsDisposed OrElse Not w.Visible).ToList()
+            seen.Remove(f)
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If dialogs.Count > 0 AndAlso f.GetType() Is dialogs.Peek().Item1 AndAlso f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f) AndAlso userWaits() Then
                 Dim user = dialogs.Dequeue().Item2
