@@ -320,9 +320,11 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' An account with only a name, group and opening balance, dated from the financial year.
+    ''' An account with only a name, group and opening balance, dated from the financial year. An
+    ''' account of that name already there is left as it is.
     ''' </summary>
     Public Function createAccount(aname As String, group As String, opBal As Decimal, uniqueServerId As String) As Boolean
+        If accountExists(aname) Then Return False
         Return insertAccountDetail(aname, "", "", group, getFinYr(), "", "", "", "", opBal, isAccountDebitOrCredit(group), 0, "", "", "", "", "", "", "", "", "", "", "", "", 0, "", "", uniqueServerId)
     End Function
 

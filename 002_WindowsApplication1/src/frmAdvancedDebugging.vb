@@ -40,9 +40,10 @@ Public Class frmAdvancedDebugging
                 addLog("status: " & _status)
                 addLog("hasrows: " & _sqliteData.HasRows)
                 addLog("records affected: " & _sqliteData.RecordsAffected)
-                addLog("isDBNull: " & IsDBNull(_sqliteData.Item(0)))
+                ' No row is current before the first Read, so only whether any row came back is known here.
+                addLog("isDBNull: " & Not _sqliteData.HasRows)
 
-                If IsDBNull(_sqliteData.Item(0)) = False Then
+                If _sqliteData.HasRows Then
                     If chkLoop.Checked Then
                         While _sqliteData.Read
                             Dim cc As String = ""

@@ -72,7 +72,13 @@ Public Class frmEnvelopPrinting
         Dim font As New Font("Arial", 11)
         ' Positions are saved in printer dots; the page is drawn in inches.
         e.Graphics.PageUnit = GraphicsUnit.Inch
-        Dim draw = Sub(text As String, p As Point) e.Graphics.DrawString(text, font, Brushes.Black, (p.X + adj.X) / dpi, (p.Y + adj.Y) / dpi)
+        ' Each text is moved to its place rather than drawn at it: Mono places text drawn at a point in
+        ' pixels whatever the page unit.
+        Dim draw = Sub(text As String, p As Point)
+                       e.Graphics.TranslateTransform((p.X + adj.X) / dpi, (p.Y + adj.Y) / dpi)
+                       e.Graphics.DrawString(text, font, Brushes.Black, 0, 0)
+                       e.Graphics.ResetTransform()
+                   End Sub
         If My.Settings.EnvelopePrintingPrintFromBlock Then draw(companyBlock, My.Settings.EnvelopePrintingFromBlockCoordinates)
         If My.Settings.EnvelopPrintingToPrint Then draw(receivers(pageIndex), My.Settings.EnvelopPrintingToLocation)
         If My.Settings.EnvelopePrintingPrintCompanyLogo AndAlso logoPath <> "" AndAlso IO.File.Exists(logoPath) Then
