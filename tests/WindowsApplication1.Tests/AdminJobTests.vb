@@ -304,7 +304,7 @@ Public Class AdminJobTests
             ' Two envelopes, each with the party at the receiver's place and the company at the sender's, nothing between.
             Assert.Equal({True, False}, pages.Select(Function(page) page.Item2))
             For Each page In pages.Select(Function(pg) pg.Item1)
-                Assert.Equal({True, True, False}, {New Rectangle(450, 200, 300, 40), New Rectangle(50, 40, 300, 40), New Rectangle(450, 40, 400, 150)}.Select(Function(area) inked(page, area)))
+                Assert.Equal({True, True, False}, {New Rectangle(450, 200, 300, 40), New Rectangle(50, 40, 300, 40), New Rectangle(450, 40, 400, 150)}.Select(Function(area) PrintJobTests.inked(p, page, area)))
             Next
         Finally
             putBack()
@@ -359,10 +359,5 @@ Public Class AdminJobTests
             GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(document, {args})
             Return Tuple.Create(page, args.HasMorePages)
         End Using
-    End Function
-
-    ''' <summary>True when some pixel inside the area is dark.</summary>
-    Private Shared Function inked(page As Bitmap, area As Rectangle) As Boolean
-        Return Enumerable.Range(area.Left, area.Width).Any(Function(x) Enumerable.Range(area.Top, area.Height).Any(Function(y) page.GetPixel(x, y).GetBrightness() < 0.5))
     End Function
 End Class

@@ -77,7 +77,7 @@ Public Class MoreReportJobTests
 
     <Fact>
     Public Sub TaxInventoryAndServiceReports()
-        saleAndPurchase("Stock Co")
+        saleAndPurchase("Stock Reports Co")
         Assert.Contains("INV1 Sales Customer A 0.00 10.00 Total 0.00 10.00 Tax Payable 10.00", report(Of frmTaxReport)(Function(m) m.TaxComputationReportToolStripMenuItem, "webTaxReport"))
         Assert.Contains("INV1 Sales Customer A 110.00 10.00 Total 110.00 10.00",
                         report(Of frmTaxComputationDetailed)(Function(m) m.TaxComputationDetailedToolStripMenuItem, "webTaxComputationDetailed", Sub(f) f.cmdFetchDetails.PerformClick()))
@@ -133,7 +133,7 @@ Public Class MoreReportJobTests
 
     <Fact>
     Public Sub PayrollReportShowsTheSalaryCredited()
-        p.NewCompany("Payroll Co")
+        p.NewCompany("Payroll Reports Co")
         ' Asha: basic 5000 and HRA at 40% of it, credited from Cash.
         p.InDialog(Of frmCreateEmployee)(Sub(f)
                                              f.NewToolStripMenuItem.PerformClick()

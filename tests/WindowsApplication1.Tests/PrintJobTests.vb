@@ -54,9 +54,9 @@ Public Class PrintJobTests
         p.NoFailures()
         Assert.Equal(2500.0, CDbl(Program.Query("SELECT amount FROM vouchers WHERE credit = 'Bank' AND debit = 'Supplier A'")))
         ' The payee and the amount are printed where the layout puts them, and nothing lies above the payee.
-        Assert.True(inked(page, New Rectangle(100, 60, 150, 25)))
-        Assert.True(inked(page, New Rectangle(600, 120, 150, 25)))
-        Assert.False(inked(page, New Rectangle(0, 0, 900, 55)))
+        Assert.True(inked(p, page, New Rectangle(100, 60, 150, 25)))
+        Assert.True(inked(p, page, New Rectangle(600, 120, 150, 25)))
+        Assert.False(inked(p, page, New Rectangle(0, 0, 900, 55)))
     End Sub
 
     <Fact>
@@ -84,9 +84,11 @@ Public Class PrintJobTests
         ' Each of the first two label places on the sheet holds a Code 128 of that barcode.
         Dim reader As New BarcodeReader With {.Options = New Common.DecodingOptions With {.PossibleFormats = {BarcodeFormat.CODE_128}, .TryHarder = True}}
         For Each label In {New Rectangle(0, 0, 950, 600), New Rectangle(950, 0, 950, 600)}
-            Using part = page.Clone(label, page.PixelFormat)
-                Assert.Equal(barcode, reader.Decode(part)?.Text)
-            End Using
+            Assert.Equal(barcode, p.Run(Function()
+                                            Using part = page.Clone(label, page.PixelFormat)
+                                                Return reader.Decode(part)?.Text
+                                            End Using
+                                        End Function))
         Next
     End Sub
 
@@ -105,14 +107,9 @@ Public Class PrintJobTests
         Return page
     End Function
 
-    ''' <summary>True when some pixel inside the area is dark.</summary>
-    Private Shared Function inked(page As Bitmap, area As Rectangle) As Boolean
-        For x = area.Left To area.Right - 1
-            For y = area.Top To area.Bottom - 1
-                If page.GetPixel(x, y).GetBrightness() < 0.5 Then Return True
-            Next
-        Next
-        Return False
+    ''' <summary>True when some pixel inside the area is dark (read on the program's thread, as the drawing library wants).</summary>
+    Friend Shared Function inked(p As Program, page As Bitmap, area As Rectangle) As Boolean
+        Return p.Run(Function() Enumerable.Range(area.Left, area.Width).Any(Function(x) Enumerable.Range(area.Top, area.Height).Any(Function(y) page.GetPixel(x, y).GetBrightness() < 0.5)))
     End Function
 
     ''' <summary>An item with its own unit and category, made in the item form as the main window opens it.</summary>
