@@ -256,4 +256,18 @@ Module AppReportForms
         Return New Label With {.Text = text, .AutoSize = True, .Padding = New Padding(0, 6, 0, 0)}
     End Function
 
+    ''' <summary>
+    ''' Sets a print page to inches and gives the writer of its texts, each placed at a point in printer dots (dpi, shifted
+    ''' by the printer adjustment). Each text is moved to its place rather than drawn at it: Mono places text drawn at a
+    ''' point in pixels whatever the page unit.
+    ''' </summary>
+    Public Function printTextAtDots(g As Graphics, dpi As Single, adj As Point) As Action(Of String, Point)
+        Dim font As New Font("Arial", 11)
+        g.PageUnit = GraphicsUnit.Inch
+        Return Sub(text As String, p As Point)
+                   g.TranslateTransform((p.X + adj.X) / dpi, (p.Y + adj.Y) / dpi)
+                   g.DrawString(text, font, Brushes.Black, 0, 0)
+                   g.ResetTransform()
+               End Sub
+    End Function
 End Module

@@ -38,16 +38,8 @@ Public Class frmChequePrinting
     Private Sub prndoc_PrintPage(sender As Object, e As PrintPageEventArgs) Handles prndoc.PrintPage
         Dim dpi As Single = If(My.Settings.cheque_PrinterCustomDpi OrElse e.PageSettings.PrinterResolution.X <= 0, My.Settings.cheque_DPI, e.PageSettings.PrinterResolution.X)
         Dim adj As Point = My.Settings.cheque_PrinterAdjustment
-        Dim font As New Font("Arial", 11)
         ' Positions are saved in printer dots; the page is drawn in inches.
-        e.Graphics.PageUnit = GraphicsUnit.Inch
-        ' Each text is moved to its place rather than drawn at it: Mono places text drawn at a point in
-        ' pixels whatever the page unit.
-        Dim draw = Sub(text As String, p As Point)
-                       e.Graphics.TranslateTransform((p.X + adj.X) / dpi, (p.Y + adj.Y) / dpi)
-                       e.Graphics.DrawString(text, font, Brushes.Black, 0, 0)
-                       e.Graphics.ResetTransform()
-                   End Sub
+        Dim draw = printTextAtDots(e.Graphics, dpi, adj)
         Dim digits As String = calChequeDate.Value.ToString("ddMMyyyy")
         For i As Integer = 0 To digits.Length - 1
             draw(digits(i), New Point(My.Settings.cheque_date.X + i * My.Settings.cheque_GapBwDates, My.Settings.cheque_date.Y))

@@ -69,16 +69,8 @@ Public Class frmEnvelopPrinting
     Private Sub prndoc_PrintPage(sender As Object, e As PrintPageEventArgs) Handles prndoc.PrintPage
         Dim dpi As Single = If(My.Settings.EnvelopePrintingCustomDPI OrElse e.PageSettings.PrinterResolution.X <= 0, My.Settings.EnvelopePrintingDPI, e.PageSettings.PrinterResolution.X)
         Dim adj As Point = My.Settings.EnvelopePrintingPrinterAdjustment
-        Dim font As New Font("Arial", 11)
         ' Positions are saved in printer dots; the page is drawn in inches.
-        e.Graphics.PageUnit = GraphicsUnit.Inch
-        ' Each text is moved to its place rather than drawn at it: Mono places text drawn at a point in
-        ' pixels whatever the page unit.
-        Dim draw = Sub(text As String, p As Point)
-                       e.Graphics.TranslateTransform((p.X + adj.X) / dpi, (p.Y + adj.Y) / dpi)
-                       e.Graphics.DrawString(text, font, Brushes.Black, 0, 0)
-                       e.Graphics.ResetTransform()
-                   End Sub
+        Dim draw = printTextAtDots(e.Graphics, dpi, adj)
         If My.Settings.EnvelopePrintingPrintFromBlock Then draw(companyBlock, My.Settings.EnvelopePrintingFromBlockCoordinates)
         If My.Settings.EnvelopPrintingToPrint Then draw(receivers(pageIndex), My.Settings.EnvelopPrintingToLocation)
         If My.Settings.EnvelopePrintingPrintCompanyLogo AndAlso logoPath <> "" AndAlso IO.File.Exists(logoPath) Then

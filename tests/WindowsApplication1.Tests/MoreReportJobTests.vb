@@ -11,20 +11,7 @@ Public Class MoreReportJobTests
 
     ''' <summary>Runs the report of that menu item and returns the text of the HTML its form shows, one space between cells.</summary>
     Private Function report(Of T As Form)(item As Func(Of frmNewMainMenu, ToolStripMenuItem), browser As String, Optional display As Action(Of T) = Nothing) As String
-        Dim file = Path.Combine(Path.GetTempPath(), browser & ".html")
-        IO.File.Delete(file)
-        p.InDialog(Of T)(Sub(f)
-                             If display IsNot Nothing Then display(f)
-                             f.Close()
-                         End Sub)
-        p.Run(Sub()
-                  Dim main = Program.Forms.frmNewMainMenu
-                  item(main).PerformClick()
-                  main.cmdDisplayReport.PerformClick()
-              End Sub)
-        p.WaitForDialogs()
-        p.NoFailures()
-        Return Regex.Replace(Regex.Replace(IO.File.ReadAllText(file), "<[^>]*>", " "), "\s+", " ")
+        Return Regex.Replace(Regex.Replace(New ReportJobTests(p).report(item, browser, display), "<[^>]*>", " "), "\s+", " ")
     End Function
 
     ''' <summary>A company with the Pen (10 in stock at 60) and its 10% tax, a taxed sale of a Pen to Customer A (100 + 10) and a purchase of a Pen from Supplier A (60).</summary>

@@ -13,10 +13,11 @@ Public Class OrderJobTests
     Public Sub PurchaseOrderMadeAndConvertedToPurchase()
         p.NewCompany("Orders Co")
         Dim main = Function() Program.Forms.frmNewMainMenu
-        newItem("Ink", "40")
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
         p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
                                                 f.cmbSearchByDebit1.Text = "Supplier A"
-                                                f.cmbInventoryItem1.Text = "Ink"
+                                                f.cmbInventoryItem1.Text = "Pen"
                                                 press(f.cmbInventoryItem1, Keys.Enter) ' puts the item on a line of its own
                                                 f.txtNarration.Text = "restock"
                                                 f.cmdSaveCreateVoucher.PerformClick()
@@ -25,9 +26,9 @@ Public Class OrderJobTests
         p.WaitForDialogs()
         p.NoFailures()
         Dim order = Program.Table("SELECT v_id, aname, amount, v_type, narration FROM po_so_vouchers").Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"Supplier A", "40", "PO", "restock"}, {order("aname"), CStr(CDbl(order("amount"))), order("v_type"), order("narration")})
+        Assert.Equal({"Supplier A", "60", "PO", "restock"}, {order("aname"), CStr(CDbl(order("amount"))), order("v_type"), order("narration")})
         Dim line = Program.Table("SELECT item, units, rate_per_unit FROM po_so_item WHERE v_id = @p0", order("v_id")).Rows(0)
-        Assert.Equal({"Ink", "1", "40"}, {line("item"), CStr(CDbl(line("units"))), CStr(CDbl(line("rate_per_unit")))})
+        Assert.Equal({"Pen", "1", "60"}, {line("item"), CStr(CDbl(line("units"))), CStr(CDbl(line("rate_per_unit")))})
 
         ' The order list's Make Purchase opens voucher entry filled from the order; the user saves it.
         p.InDialog(Of frmPOSOList)(Sub(f)
@@ -43,34 +44,9 @@ Public Class OrderJobTests
         p.WaitForDialogs()
         p.NoFailures()
         Dim voucher = Program.Table("SELECT v_id, debit, credit, amount, v_type FROM vouchers").Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"Purchase", "Supplier A", "40", "Purchase"}, {voucher("debit"), voucher("credit"), CStr(CDbl(voucher("amount"))), voucher("v_type")})
-        Assert.Equal(1.0, CDbl(Program.Query("SELECT units FROM purchases WHERE item = 'Ink' AND v_id = @p0", voucher("v_id"))))
+        Assert.Equal({"Purchase", "Supplier A", "60", "Purchase"}, {voucher("debit"), voucher("credit"), CStr(CDbl(voucher("amount"))), voucher("v_type")})
+        Assert.Equal(1.0, CDbl(Program.Query("SELECT units FROM purchases WHERE item = 'Pen' AND v_id = @p0", voucher("v_id"))))
         Assert.Equal("1", Program.Query("SELECT status FROM po_so_vouchers WHERE v_id = @p0", order("v_id")).ToString()) ' closed
-    End Sub
-
-    ''' <summary>An item with its own unit and category, made in the item form as the main window opens it.</summary>
-    Private Sub newItem(name As String, purchasePrice As String)
-        p.InDialog(Of frmCreateUnitsOfMeasure)(Sub(f)
-                                                   f.txtUnitsName.Text = "Piece"
-                                                   f.txtSymbol.Text = "pc"
-                                                   f.cmdSaveUnitsOfMeasure.PerformClick()
-                                               End Sub)
-        p.Run(Sub() Program.Forms.frmNewMainMenu.ToolStripButton2.PerformClick())
-        p.InDialog(Of frmCreateInventoryItem)(Sub(f)
-                                                  f.txtItemName.Text = name
-                                                  f.cmbUOM.Text = "Piece"
-                                                  f.cmbItemCategory.Text = "Stock"
-                                                  f.cmbItemSubCategory.Text = "General"
-                                                  f.txtDefaultPurchasePrice.Text = purchasePrice
-                                                  f.cmdSaveCreateInventoryItem.PerformClick()
-                                              End Sub)
-        p.Answer("Yes") ' to make the new category
-        p.Answer("Yes") ' and sub-category
-        p.Run(Sub() Program.Forms.frmNewMainMenu.ToolStripButton3.PerformClick())
-        ' A new category has no sub-categories yet (1100) until the save makes both.
-        Assert.Contains(p.TakeMessages(), Function(m) m.StartsWith("operation success: 1115"))
-        p.InDialog(Of frmCreateInventoryItem)(Sub(f) f.cmdCancel.PerformClick()) ' the next item it offers
-        p.WaitForDialogs()
     End Sub
 
     ''' <summary>A key pressed in the control that has the focus.</summary>

@@ -63,7 +63,8 @@ Public Class PrintJobTests
     Public Sub BarcodeLabelsOfAnItem()
         p.NewCompany("Barcodes Co")
         Dim main = Function() Program.Forms.frmNewMainMenu
-        newItem("Pen")
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
         ' Tools > Item Barcode Printing: two labels of the pen, with a barcode the program makes for it.
         Dim page As Bitmap = Nothing
         p.InDialog(Of frmBarcodeGenerator)(Sub(f)
@@ -111,28 +112,4 @@ Public Class PrintJobTests
     Friend Shared Function inked(p As Program, page As Bitmap, area As Rectangle) As Boolean
         Return p.Run(Function() Enumerable.Range(area.Left, area.Width).Any(Function(x) Enumerable.Range(area.Top, area.Height).Any(Function(y) page.GetPixel(x, y).GetBrightness() < 0.5)))
     End Function
-
-    ''' <summary>An item with its own unit and category, made in the item form as the main window opens it.</summary>
-    Private Sub newItem(name As String)
-        p.InDialog(Of frmCreateUnitsOfMeasure)(Sub(f)
-                                                   f.txtUnitsName.Text = "Piece"
-                                                   f.txtSymbol.Text = "pc"
-                                                   f.cmdSaveUnitsOfMeasure.PerformClick()
-                                               End Sub)
-        p.Run(Sub() Program.Forms.frmNewMainMenu.ToolStripButton2.PerformClick())
-        p.InDialog(Of frmCreateInventoryItem)(Sub(f)
-                                                  f.txtItemName.Text = name
-                                                  f.cmbUOM.Text = "Piece"
-                                                  f.cmbItemCategory.Text = "Stock"
-                                                  f.cmbItemSubCategory.Text = "General"
-                                                  f.cmdSaveCreateInventoryItem.PerformClick()
-                                              End Sub)
-        p.Answer("Yes") ' to make the new category
-        p.Answer("Yes") ' and sub-category
-        p.Run(Sub() Program.Forms.frmNewMainMenu.ToolStripButton3.PerformClick())
-        ' A new category has no sub-categories yet (1100) until the save makes both.
-        Assert.Contains(p.TakeMessages(), Function(m) m.StartsWith("operation success: 1115"))
-        p.InDialog(Of frmCreateInventoryItem)(Sub(f) f.cmdCancel.PerformClick()) ' the next item it offers
-        p.WaitForDialogs()
-    End Sub
 End Class

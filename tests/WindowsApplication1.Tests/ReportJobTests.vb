@@ -8,7 +8,7 @@ Public Class ReportJobTests
     End Sub
 
     ''' <summary>Runs the report of that menu item and returns the HTML its form shows.</summary>
-    Private Function report(Of T As Form)(item As Func(Of frmNewMainMenu, ToolStripMenuItem), browser As String, Optional display As Action(Of T) = Nothing) As String
+    Friend Function report(Of T As Form)(item As Func(Of frmNewMainMenu, ToolStripMenuItem), browser As String, Optional display As Action(Of T) = Nothing) As String
         Dim file = Path.Combine(Path.GetTempPath(), browser & ".html")
         IO.File.Delete(file)
         p.InDialog(Of T)(Sub(f)
@@ -20,6 +20,7 @@ Public Class ReportJobTests
                   item(main).PerformClick()
                   main.cmdDisplayReport.PerformClick()
               End Sub)
+        p.WaitForDialogs()
         p.NoFailures()
         Return IO.File.ReadAllText(file)
     End Function
