@@ -143,6 +143,8 @@ Public Class frmImportExcel
             Dim s As String = ""
             'unit of measures
             For row As Integer = 0 To dgData.Rows.Count - 1
+                ' The row for new records, always last, holds no data; its cells read Nothing.
+                If dgData.Rows(row).IsNewRow Then Exit For
                 For col As Integer = 0 To dgData.ColumnCount - 1
 
                     ' This pass turns every Nothing or blank cell into a trimmed string. The item
@@ -200,6 +202,7 @@ Public Class frmImportExcel
                 txtLog.Text &= vbNewLine & "Creating inventory items:"
 
                 For row As Integer = 0 To dgData.Rows.Count - 1
+                    If dgData.Rows(row).IsNewRow Then Exit For
                     str = dgData(0, row).Value.ToString
                     itemName = str.Replace(vbCr, "").Replace(vbLf, "")
 
@@ -308,6 +311,7 @@ Public Class frmImportExcel
                 objDB.openDatabase()
 
                 For row As Integer = 0 To dgData.Rows.Count - 1
+                    If dgData.Rows(row).IsNewRow Then Exit For
 
                     If IsNothing(dgData(0, row).Value) Then
                         dgData(0, row).Value = ""
