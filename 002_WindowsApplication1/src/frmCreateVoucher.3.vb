@@ -195,6 +195,10 @@ Partial Public Class frmCreateVoucher
                 panelGSTTaxLocalInterstate.Visible = False
                 If voucherTypeForCreateVoucher = "Sales" OrElse voucherTypeForCreateVoucher = "Purchase" OrElse voucherTypeForCreateVoucher = "Sales Return" OrElse voucherTypeForCreateVoucher = "Purchases Return" Then
                     panelGSTTaxLocalInterstate.Visible = True
+                    ' The natures of transaction the voucher type offers; an edited voucher's own is set later.
+                    cmbNatureOfTransaction.Items.Clear()
+                    cmbNatureOfTransaction.Items.AddRange(getListOfNatureOfTransaction(voucherTypeForCreateVoucher).ToArray())
+                    cmbNatureOfTransaction.SelectedIndex = 0
                 End If
             End If
 
