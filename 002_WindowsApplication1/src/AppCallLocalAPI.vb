@@ -229,7 +229,7 @@ Public Class AppCallLocalAPI
                             adb.openDatabase("")
                             ' Single quotes are doubled because the returned password is placed
                             ' inside an SQL string literal.
-                            If (adb.nativeInsertUpdateDelete("update passwords set pwd= '" + json.Item("data").ToString.Replace("'", "''") + "' where uname='admin';", False, Nothing, False)) Then
+                            If (adb.nativeInsertUpdateDelete("update passwords set pwd= '" + encryptPassword(json.Item("data").ToString).Replace("'", "''") + "' where uname='admin';", False, Nothing, False)) Then
                                 MsgBox("Password has been sent to the company email id " + companyEmailId)
                             End If
                         Catch ex As Exception

@@ -1087,7 +1087,7 @@ Partial Public Class AppDataHelper
     ''' <summary>
     ''' Fills frmSalesInvoice's mail fields from a voucher: its number, amount, date, type and
     ''' the e-mail of its party, the debit or credit account; "" takes an order's party instead.
-    ''' emailOnly fills the e-mail alone.
+    ''' emailOnly fills the e-mail alone; otherwise the form's e-mail button shows as well.
     ''' </summary>
     Public Sub fetchAndFillEmailDetails(partySide As String, vId As Integer, emailOnly As Boolean)
         Dim sql As String = If(partySide = "", "SELECT aname AS party, vch_no, amount, date, v_type FROM po_so_vouchers",
@@ -1096,10 +1096,7 @@ Partial Public Class AppDataHelper
             If Not rs.Read() Then Return
             frmSalesInvoice._emailid = CStr(vchValue("SELECT email_id FROM account_detail WHERE aname = @aname;", "@aname", rs("party").ToString()))
             If emailOnly Then Return
-            frmSalesInvoice.vch_no = rs("vch_no").ToString()
-            frmSalesInvoice.amt = vchDecimal(rs("amount"))
-            frmSalesInvoice._date = convertDateFromSqliteToDisplayFormat(rs("date").ToString())
-            frmSalesInvoice._v_type = rs("v_type").ToString()
+            fillEmailDetailsInInvoiceForm(rs("vch_no").ToString(), vchDecimal(rs("amount")), convertDateFromSqliteToDisplayFormat(rs("date").ToString()), frmSalesInvoice._emailid, rs("v_type").ToString(), frmSalesInvoice.Name)
         End Using
     End Sub
 

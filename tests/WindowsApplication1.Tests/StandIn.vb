@@ -28,6 +28,16 @@ Public Class StandIn
         Throw New TimeoutException("the web services stand-in did not start")
     End Sub
 
+    ''' <summary>Stops ZalreMex, which the program started, with the program's own call, and waits until it is gone.</summary>
+    Public Shared Sub StopZalreMex()
+        Dim server As New AppCallLocalAPI
+        server.closeServer()
+        For i = 1 To 50
+            If server.GetLocalServerStatus() = -1 Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+    End Sub
+
     ''' <summary>Every record the stand-in stored under that address (e.g. "api/push.json"), oldest first.</summary>
     Public Shared Function Sent(address As String) As String()
         Dim file = Path.Combine(Data, address.Trim("/"c).Replace("/", "_").ToLower() & ".jsonl")

@@ -78,11 +78,6 @@ Public Class SyncJobTests
         p.Run(Sub() Program.Forms.frmNewMainMenu.CloseToolStripMenuItem.PerformClick())
         p.WaitForDialogs()
         p.TakeMessages()
-        Dim server As New AppCallLocalAPI
-        server.closeServer()
-        For i = 1 To 50
-            If server.GetLocalServerStatus() = -1 Then Exit For
-            Threading.Thread.Sleep(200)
-        Next
+        StandIn.StopZalreMex()
     End Sub
 End Class
