@@ -26,13 +26,13 @@ Public Class AdminJobTests
                                             f.cmdSaveAccount.PerformClick()
                                         End Sub)
         p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateCustomerToolStripMenuItem.PerformClick())
-        Dim putBack = kept("DateFormat", "DecimalPlace", "currencyFormat", "CurrencySymbol")
+        Dim putBack = Program.KeptSettings()
         Try
             p.Run(Sub()
                       main().cmbDateFormat.SelectedItem = "dd.MM.yyyy" : main().cmbDecimalPlace.SelectedItem = "3"
                       main().cmbCurrencyFormat.SelectedItem = "12,34,56,789.89" : main().txtCurrencySymbol.Text = "Rs"
                   End Sub)
-            closeCompany() ' which saves them
+            p.CloseCompany() ' which saves them
             p.Run(Sub() Program.Settings.Reload())
             Assert.Equal({"dd.MM.yyyy", "3", "12,34,56,789.89", "Rs"}, {Program.Settings.DateFormat, CStr(Program.Settings.DecimalPlace), Program.Settings.currencyFormat, Program.Settings.CurrencySymbol})
             ' Opened again, the company shows them; the first financial year chosen dates the balance sheet.
@@ -88,7 +88,7 @@ Public Class AdminJobTests
         Assert.Equal("-3------0-----ALL-", Program.Query("SELECT role FROM passwords WHERE uname = 'clerk'"))
 
         ' Opened again, the company asks who logs in; a wrong password is refused.
-        Dim putBack = kept("lastLoginUserName")
+        Dim putBack = Program.KeptSettings()
         Try
             p.InDialog(Of frmCompanyLogin)(Sub(f)
                                                Assert.Contains("clerk", f.cmbUserName.Items.Cast(Of String)())
@@ -116,7 +116,7 @@ Public Class AdminJobTests
     Public Sub InvoiceTemplateSettingsAreSavedAndReloaded()
         p.NewCompany("Template Co")
         Dim footer = "Goods once sold are not taken back"
-        Dim putBack = kept("GeneratedBy")
+        Dim putBack = Program.KeptSettings()
         Try
             Dim shown As New List(Of String)
             p.InDialog(Of frmInvoiceSettings)(Sub(f)
@@ -144,7 +144,7 @@ Public Class AdminJobTests
     Public Sub CloseFinancialYearSetsTheNewYearsVoucherDate()
         p.NewCompany("Year End Co")
         Dim newYear = CDate(Program.Query("SELECT fin_yr FROM company")).AddYears(1)
-        Dim putBack = kept("UseCurrentDateAsDefaultTransactionDate", "TransactionSettings_UseCustomDate", "TransactionSettings_CustomDate")
+        Dim putBack = Program.KeptSettings()
         Try
             p.InDialog(Of frmCloseFinancialYear)(Sub(f)
                                                      Assert.False(f.cmdSaveCreateVoucher.Enabled)
@@ -188,7 +188,7 @@ Public Class AdminJobTests
         Dim backups = Path.Combine(bkFolder, "Backups")
         Array.ForEach(Directory.GetFiles(backups, "Backup Co_*"), AddressOf IO.File.Delete) ' from earlier runs
         Assert.True(p.Run(Function() main().EnableAutoBackupToolStripMenuItem.Checked))
-        closeCompany()
+        p.CloseCompany()
         Assert.Equal({"", "Company"}, {frmNewMainMenu.fname, p.Run(Function() main().BusinessToolStripMenuItem.Text)})
         Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(Assert.Single(Directory.GetFiles(backups, "Backup Co_*.db_BookKeeper_Backup"))))
     End Sub
@@ -276,7 +276,7 @@ Public Class AdminJobTests
     <Fact>
     Public Sub EnvelopesPrintedForTheTickedParties()
         p.NewCompany("Envelope Co")
-        Dim putBack = kept("EnvelopePrintingPaperWidth", "EnvelopePrintingPaperHeight", "EnvelopePrintingFromBlockCoordinates", "EnvelopPrintingToLocation", "EnvelopePrintingCustomDPI", "EnvelopePrintingDPI")
+        Dim putBack = Program.KeptSettings()
         Try
             ' The layout, in dots of a 100 dpi printer; the screen has no menu item: it is shown over the main window.
             p.InDialog(Of frmCustomizeEnvelopePrinting)(Sub(f)
@@ -327,26 +327,6 @@ Public Class AdminJobTests
         p.WaitForDialogs()
         Assert.Equal("WindowsApplication1: inward_cheque_status_update" & vbLf & "success__1" & vbLf & "failed___0", Assert.Single(p.TakeMessages()).Replace(vbCr, ""))
         Assert.Equal("Deposited", Program.Query("SELECT port_code FROM vouchers WHERE vch_no = 'R-1'"))
-    End Sub
-
-    ''' <summary>The values of those settings now; the action puts them back and saves them.</summary>
-    Private Shared Function kept(ParamArray names As String()) As Action
-        Dim values = names.Select(Function(n) Program.Settings(n)).ToArray()
-        Return Sub()
-                   For i = 0 To names.Length - 1
-                       Program.Settings(names(i)) = values(i)
-                   Next
-                   Program.Settings.Save()
-               End Sub
-    End Function
-
-    ''' <summary>Company > Close, agreed to; the company chooser it offers next is closed.</summary>
-    Private Sub closeCompany()
-        p.Answer("Yes")
-        p.InDialog(Of frmOpenFileDialogForDropbox)(Sub(f) f.cmdCancel.PerformClick())
-        p.Run(Sub() main().CloseToolStripMenuItem.PerformClick())
-        p.WaitForDialogs()
-        p.NoFailures()
     End Sub
 
     ''' <summary>The next envelope a print document draws, on a white sheet at the layout's dots per inch; and whether more follow.</summary>

@@ -181,23 +181,16 @@ Public Class EntryJobTests
     End Sub
 
     ''' <summary>Turns the voucher options of the transaction settings on or off as the user does, and back.</summary>
-    Private Function withSettings(change As Action(Of frmTransactionSettings)) As Dictionary(Of String, Object)
-        Dim before = Program.Settings.Properties.Cast(Of Configuration.SettingsProperty).ToDictionary(Function(s) s.Name, Function(s) Program.Settings(s.Name))
+    Private Function withSettings(change As Action(Of frmTransactionSettings)) As Action
+        Dim putBack = Program.KeptSettings()
         p.InDialog(Of frmTransactionSettings)(Sub(f)
                                                   change(f)
                                                   f.cmdSaveCreateVoucher.PerformClick()
                                               End Sub)
         p.Run(Sub() main().TransactionsSettingsToolStripMenuItem.PerformClick())
         p.WaitForDialogs()
-        Return before
+        Return putBack
     End Function
-
-    Private Shared Sub restore(before As Dictionary(Of String, Object))
-        For Each setting In before
-            Program.Settings(setting.Key) = setting.Value
-        Next
-        Program.Settings.Save()
-    End Sub
 
     <Fact>
     Public Sub PosCashTenderAndChequeDetailsOnDirectSales()
@@ -232,7 +225,7 @@ Public Class EntryJobTests
             Dim cheque = Program.Table("SELECT payment_mode, bank_name, card_number, transaction_remarks FROM vouchers WHERE v_id = @p0", bank("v_id")).Rows(0)
             Assert.Equal({"Cheque", "City Bank", "000777", "post-dated"}, cheque.ItemArray.Select(Function(v) CStr(v)).ToArray())
         Finally
-            restore(before)
+            before()
         End Try
     End Sub
 

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports NPOI.SS.UserModel
 
 ''' <summary>Import and export jobs of the Tools menu and the reports, read back from the files they write.</summary>
@@ -107,9 +106,9 @@ Public Class ImportExportJobTests
         Dim file = Path.Combine(p.Desktop, "import_" & kind.Replace(" ", "_") & ".xlsx")
         p.InDialog(Of frmImportTransactions)(Sub(f)
                                                  f.cmbVoucherType.SelectedItem = kind
-                                                 click(f.lblDownloadExcel)
+                                                 Program.Click(f.lblDownloadExcel)
                                                  fill(file, rows)
-                                                 chooseFile(file)
+                                                 Program.ChooseFile(file)
                                                  f.cmdBrowse.PerformClick()
                                                  f.cmdStartImport.PerformClick()
                                                  f.quitToolbarButton.PerformClick()
@@ -117,10 +116,6 @@ Public Class ImportExportJobTests
         p.Run(Sub() menu(Program.Forms.frmNewMainMenu).PerformClick())
         p.WaitForDialogs()
         p.NoFailures()
-    End Sub
-
-    Private Shared Sub click(link As LinkLabel)
-        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
     ''' <summary>Types the rows below the heading row of the downloaded sheet and saves it.</summary>
@@ -148,17 +143,4 @@ Public Class ImportExportJobTests
             Return String.Concat(Enumerable.Range(1, sheet.LastRowNum).Select(Function(r) String.Join(vbTab, Enumerable.Range(0, 9).Select(Function(c) If(sheet.GetRow(r).GetCell(c)?.ToString(), ""))) & vbCrLf))
         End Using
     End Function
-
-    ''' <summary>Types the file's path into the next file dialog and presses Open.</summary>
-    Private Shared Sub chooseFile(file As String)
-        Dim watch As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler watch.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
-                                   If dialog Is Nothing Then Return
-                                   watch.Dispose()
-                                   dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                   CType(dialog.AcceptButton, Button).PerformClick()
-                               End Sub
-        watch.Start()
-    End Sub
 End Class

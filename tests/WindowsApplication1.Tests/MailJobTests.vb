@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Newtonsoft.Json.Linq
 
 ''' <summary>
@@ -14,11 +13,6 @@ Public Class MailJobTests
     Public Sub New(program As Program)
         p = program
         StandIn.Start()
-    End Sub
-
-    ''' <summary>A click on a link label, as the user gives it.</summary>
-    Private Shared Sub click(link As LinkLabel)
-        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
     <Fact>
@@ -82,7 +76,7 @@ Public Class MailJobTests
             Dim reset As JObject = Nothing
             p.InDialog(Of frmCompanyLogin)(Sub(f)
                                                p.Answer("Yes") ' to have a new password sent to the company's address
-                                               click(f.lnkForgotPassword)
+                                               Program.Click(f.lnkForgotPassword)
                                                reset = JObject.Parse(StandIn.Sent("resetcompanypassword").Last())
                                                f.cmbUserName.SelectedItem = "admin"
                                                f.txtPassword.Text = reset.Value(Of String)("password")

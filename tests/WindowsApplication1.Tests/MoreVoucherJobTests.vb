@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The item, order and many-line vouchers, and what the transactions list (All Accounts) does to a voucher.</summary>
 <Collection("Program")>
 Public Class MoreVoucherJobTests
@@ -10,11 +8,6 @@ Public Class MoreVoucherJobTests
     Public Sub New(program As Program)
         p = program
         vouchers = New VoucherJobTests(program)
-    End Sub
-
-    ''' <summary>A key pressed in the control that has the focus.</summary>
-    Private Shared Sub press(box As Control, key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(key)})
     End Sub
 
     ''' <summary>Text typed into a grid cell, ending the edit as the user's Tab would.</summary>
@@ -60,10 +53,10 @@ Public Class MoreVoucherJobTests
         newItem("Pen Set")
         p.InDialog(Of frmManufacturingJournal)(Sub(f)
                                                    f.cmbSourceItems1.Text = "Pen"
-                                                   press(f.cmbSourceItems1, Keys.Enter)
+                                                   Program.Press(f.cmbSourceItems1, Keys.Enter)
                                                    type(f.dgSourceItems, 0, "displayQty", "2")
                                                    f.cmbManufacturedItems1.Text = "Pen Set"
-                                                   press(f.cmbManufacturedItems1, Keys.Enter)
+                                                   Program.Press(f.cmbManufacturedItems1, Keys.Enter)
                                                    type(f.dgManufacturedItems, 0, "mfgdisplayQty", "1")
                                                    f.txtNarration.Text = "assembly"
                                                    f.cmdSaveCreateVoucher.PerformClick()
@@ -184,7 +177,7 @@ Public Class MoreVoucherJobTests
         p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
                                                 f.cmbSearchByDebit1.Text = "Customer B"
                                                 f.cmbInventoryItem1.Text = "Pen"
-                                                press(f.cmbInventoryItem1, Keys.Enter)
+                                                Program.Press(f.cmbInventoryItem1, Keys.Enter)
                                                 f.txtNarration.Text = "quote"
                                                 f.cmdSaveCreateVoucher.PerformClick()
                                             End Sub)

@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Reflection
 Imports Newtonsoft.Json.Linq
 
 ''' <summary>
@@ -21,11 +20,6 @@ Public Class OnlineJobTests
             client.Headers(HttpRequestHeader.ContentType) = "application/json"
             client.UploadString("http://127.0.0.1:" & StandIn.Port & "/" & address, record.ToString())
         End Using
-    End Sub
-
-    ''' <summary>A click on a link label, as the user gives it.</summary>
-    Private Shared Sub click(link As LinkLabel)
-        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
 
     ''' <summary>
@@ -56,7 +50,7 @@ Public Class OnlineJobTests
                                      f.chkEnableGSTIndia.Checked = True
                                      f.txtRegnNumber.Text = gstin
                                      p.Answer("Yes") ' to take the name and address the check found
-                                     click(f.lblValidateGST)
+                                     Program.Click(f.lblValidateGST)
                                      Assert.Equal("Apex Fabrics", f.txtCompanyName.Text)
                                  End Sub)
         Dim company = Program.Table("SELECT c_name, address1, phone, email_id, tax_regn FROM company").Rows(0)

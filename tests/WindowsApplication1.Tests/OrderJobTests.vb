@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>A purchase order made in the order screen, then turned into a purchase from the order list.</summary>
 <Collection("Program")>
 Public Class OrderJobTests
@@ -18,7 +16,7 @@ Public Class OrderJobTests
         p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
                                                 f.cmbSearchByDebit1.Text = "Supplier A"
                                                 f.cmbInventoryItem1.Text = "Pen"
-                                                press(f.cmbInventoryItem1, Keys.Enter) ' puts the item on a line of its own
+                                                Program.Press(f.cmbInventoryItem1, Keys.Enter) ' puts the item on a line of its own
                                                 f.txtNarration.Text = "restock"
                                                 f.cmdSaveCreateVoucher.PerformClick()
                                             End Sub)
@@ -47,10 +45,5 @@ Public Class OrderJobTests
         Assert.Equal({"Purchase", "Supplier A", "60", "Purchase"}, {voucher("debit"), voucher("credit"), CStr(CDbl(voucher("amount"))), voucher("v_type")})
         Assert.Equal(1.0, CDbl(Program.Query("SELECT units FROM purchases WHERE item = 'Pen' AND v_id = @p0", voucher("v_id"))))
         Assert.Equal("1", Program.Query("SELECT status FROM po_so_vouchers WHERE v_id = @p0", order("v_id")).ToString()) ' closed
-    End Sub
-
-    ''' <summary>A key pressed in the control that has the focus.</summary>
-    Private Shared Sub press(box As Control, key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(key)})
     End Sub
 End Class

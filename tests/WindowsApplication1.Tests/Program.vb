@@ -222,6 +222,48 @@ Public Class Program
         Return TakeMessages()
     End Function
 
+    ''' <summary>A click on a link label, as the user gives it.</summary>
+    Public Shared Sub Click(link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
+
+    ''' <summary>A key pressed in the control that has the focus.</summary>
+    Public Shared Sub Press(box As Control, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>Types the file's path into the next file dialog and presses Open.</summary>
+    Public Shared Sub ChooseFile(file As String)
+        Dim watch As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler watch.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   watch.Dispose()
+                                   dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                   CType(dialog.AcceptButton, Button).PerformClick()
+                               End Sub
+        watch.Start()
+    End Sub
+
+    ''' <summary>Every setting's value now; the action puts them all back and saves them, for the tests that follow.</summary>
+    Public Shared Function KeptSettings() As Action
+        Dim before = Settings.Properties.Cast(Of Configuration.SettingsProperty).ToDictionary(Function(s) s.Name, Function(s) Settings(s.Name))
+        Return Sub()
+                   For Each setting In before
+                       Settings(setting.Key) = setting.Value
+                   Next
+                   Settings.Save()
+               End Sub
+    End Function
+
+    ''' <summary>Company > Close, agreed to; the company chooser it offers next is closed.</summary>
+    Public Sub CloseCompany()
+        Answer("Yes")
+        InDialog(Of frmOpenFileDialogForDropbox)(Sub(f) f.cmdCancel.PerformClick())
+        Run(Sub() Forms.frmNewMainMenu.CloseToolStripMenuItem.PerformClick())
+        WaitForDialogs()
+    End Sub
+
     ''' <summary>Fails on any message shown since the last call that tells of a failure or an error.</summary>
     Public Sub NoFailures()
         Assert.DoesNotContain(TakeMessages(), Function(m) m.Contains("failed") OrElse m.Contains("Exception"))

@@ -10,7 +10,7 @@ Public Class SettingJobTests
     <Fact>
     Public Sub TransactionSettingsAreSaved()
         p.NewCompany("Settings Co")
-        Dim before = Program.Settings.Properties.Cast(Of Configuration.SettingsProperty).ToDictionary(Function(s) s.Name, Function(s) Program.Settings(s.Name))
+        Dim putBack = Program.KeptSettings()
         Dim pos = Program.Settings.TransactionSettings_EnablePOS
         Dim roundOff = Program.Settings.EnableAutoRoundoff
         p.InDialog(Of frmTransactionSettings)(Sub(f)
@@ -25,9 +25,6 @@ Public Class SettingJobTests
         Assert.Equal(Not pos, Program.Settings.TransactionSettings_EnablePOS)
         Assert.Equal(Not roundOff, Program.Settings.EnableAutoRoundoff)
         ' Back as they were (the POS option turns on others too), for the vouchers of the other tests.
-        For Each setting In before
-            Program.Settings(setting.Key) = setting.Value
-        Next
-        Program.Settings.Save()
+        putBack()
     End Sub
 End Class

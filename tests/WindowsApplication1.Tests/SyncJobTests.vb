@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Reflection
 Imports Newtonsoft.Json.Linq
 
 ''' <summary>
@@ -16,11 +15,6 @@ Public Class SyncJobTests
         StandIn.Start()
     End Sub
 
-    ''' <summary>A click on a link label, as the user gives it.</summary>
-    Private Shared Sub click(link As LinkLabel)
-        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
-    End Sub
-
     <Fact>
     Public Sub CompanyOnWebIsSentAndSyncsAnotherDevicesRecord()
         Dim main = Function() Program.Forms.frmNewMainMenu
@@ -28,7 +22,7 @@ Public Class SyncJobTests
                                             f.txtCompanyName.Text = "Web Co"
                                             f.txtAddress1.Text = "1 Market Road"
                                             f.txtEmailId.Text = "owner@web.test"
-                                            click(f.lblValidateEmailID) ' the web takes a company whose e-mail was checked online
+                                            Program.Click(f.lblValidateEmailID) ' the web takes a company whose e-mail was checked online
                                             f.chkCreateCompanyOnWeb.Checked = True
                                             f.txtSubscriptionEmailId.Text = "owner@web.test"
                                             f.chkEnableCompanyPassword.Checked = True ' and that has a password
@@ -73,10 +67,7 @@ Public Class SyncJobTests
 
     ''' <summary>Closes the company (Company > Close) and stops ZalreMex with the program's own call.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        p.Answer("Yes")
-        p.InDialog(Of frmOpenFileDialogForDropbox)(Sub(f) f.cmdCancel.PerformClick())
-        p.Run(Sub() Program.Forms.frmNewMainMenu.CloseToolStripMenuItem.PerformClick())
-        p.WaitForDialogs()
+        p.CloseCompany()
         p.TakeMessages()
         StandIn.StopZalreMex()
     End Sub

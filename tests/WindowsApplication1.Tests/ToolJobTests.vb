@@ -26,7 +26,7 @@ Public Class ToolJobTests
             "</REQUESTDATA></IMPORTDATA></BODY></ENVELOPE>")
         Dim log = ""
         p.InDialog(Of frmSyncWithTallyImport)(Sub(f)
-                                                  chooseFile(file)
+                                                  Program.ChooseFile(file)
                                                   f.cmdBrowse.PerformClick()
                                                   f.cmdStartImport.PerformClick()
                                                   log = f.txtLog.Text
@@ -58,7 +58,7 @@ Public Class ToolJobTests
             "<Address><Address1>9 Grain Market</Address1><Mobile>5550188</Mobile></Address><CreditDaysForPurc>15</CreditDaysForPurc></Account></Accounts>" &
             "</BusyData>")
         p.InDialog(Of frmSyncWithBusyImport)(Sub(f)
-                                                 chooseFile(file)
+                                                 Program.ChooseFile(file)
                                                  f.cmdBrowse.PerformClick()
                                                  f.cmdStartImport.PerformClick()
                                                  f.quitToolbarButton.PerformClick()
@@ -214,18 +214,5 @@ Public Class ToolJobTests
         p.NoFailures()
         Assert.Contains(": " & currentVersion, about)
         Assert.Contains(": " & expiry, about)
-    End Sub
-
-    ''' <summary>Types the file's path into the next file dialog and presses Open.</summary>
-    Private Shared Sub chooseFile(file As String)
-        Dim watch As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler watch.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
-                                   If dialog Is Nothing Then Return
-                                   watch.Dispose()
-                                   dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                   CType(dialog.AcceptButton, Button).PerformClick()
-                               End Sub
-        watch.Start()
     End Sub
 End Class
