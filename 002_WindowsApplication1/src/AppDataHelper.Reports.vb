@@ -392,9 +392,8 @@ Partial Public Class AppDataHelper
         Dim fromStr As String = convertDateFromDisplayToSqliteFormat(fromDate)
         Dim toStr As String = convertDateFromDisplayToSqliteFormat(toDate)
         If vchValue("SELECT 1 FROM service WHERE service_name=@item;", "@item", itemName) IsNot Nothing Then
-            ' A service keeps no stock: its sales of the period, filtered like the services summary.
-            Dim lines As DataTable = reportTable("SELECT v.v_id, v.date, v.vch_no, v.v_type, v.debit, s.units, s.rate_per_unit FROM service_sales s JOIN vouchers v ON v.v_id=s.v_id WHERE s.service=@item AND v.date BETWEEN @from AND @to" &
-                " AND (@vtype='ALL' OR v.v_type=@vtype) AND (@acc IN ('','ALL') OR v.debit=@acc OR v.credit=@acc) AND (@sp='' OR IFNULL(v.detail4,'')=@sp) ORDER BY v.date, v.v_id;",
+            ' A service keeps no stock: its sales of the period, filtered as the services summary is.
+            Dim lines As DataTable = reportTable("SELECT v.v_id, v.date, v.vch_no, v.v_type, v.debit, s.units, s.rate_per_unit" & SERVICE_SALES_IN_PERIOD_SQL & " AND s.service=@item ORDER BY v.date, v.v_id;",
                 "@item", itemName, "@from", fromStr, "@to", toStr, "@vtype", voucherType, "@acc", accountName, "@sp", If(filterSalesPerson, salesPerson, ""))
             Dim rows As String = reportPageHeader(itemName, periodText(fromDate, toDate)) & "<table width='100%' cellpadding=3><tr><th align=left>" & _date & "</th><th align=left>" & _v_no & "</th><th align=left>" & _v_type & "</th><th align=left>" & _particulars &
                 "</th><th align=right>" & convertToSecondryLanguage("quantity") & "</th><th align=right>" & convertToSecondryLanguage("rate_unit") & "</th><th align=right>" & _amount & "</th></tr>"
@@ -460,8 +459,7 @@ Partial Public Class AppDataHelper
         Dim toStr As String = convertDateFromDisplayToSqliteFormat(toDate)
         Dim html As String = reportPageHeader(frmNewMainMenu.cmbReports.Text, periodText(fromDate, toDate)) & "<table width='100%' cellpadding=3>"
         If isServiceReport Then
-            Dim services As DataTable = reportTable("SELECT s.service, SUM(s.units) AS units, SUM(s.units * s.rate_per_unit) AS amount FROM service_sales s JOIN vouchers v ON v.v_id=s.v_id WHERE v.date BETWEEN @from AND @to" &
-                " AND (@vtype='ALL' OR v.v_type=@vtype) AND (@acc IN ('','ALL') OR v.debit=@acc OR v.credit=@acc) AND (@sp='' OR IFNULL(v.detail4,'')=@sp) GROUP BY s.service ORDER BY s.service;",
+            Dim services As DataTable = reportTable("SELECT s.service, SUM(s.units) AS units, SUM(s.units * s.rate_per_unit) AS amount" & SERVICE_SALES_IN_PERIOD_SQL & " GROUP BY s.service ORDER BY s.service;",
                 "@from", fromStr, "@to", toStr, "@vtype", voucherType, "@acc", accountName, "@sp", If(filterSalesPerson, salesPerson, ""))
             html &= "<tr><th align=left>" & convertToSecondryLanguage("product") & "</th><th align=right>" & convertToSecondryLanguage("quantity") & "</th><th align=right>" & _amount & "</th></tr>"
             For Each s As DataRow In services.Rows
@@ -705,6 +703,10 @@ Partial Public Class AppDataHelper
 #End Region
 
 #Region "Vouchers as documents"
+
+    ' Service lines sold in the period, filtered by voucher type, account and salesperson (@from, @to, @vtype, @acc, @sp).
+    Private Const SERVICE_SALES_IN_PERIOD_SQL As String = " FROM service_sales s JOIN vouchers v ON v.v_id=s.v_id WHERE v.date BETWEEN @from AND @to" &
+        " AND (@vtype='ALL' OR v.v_type=@vtype) AND (@acc IN ('','ALL') OR v.debit=@acc OR v.credit=@acc) AND (@sp='' OR IFNULL(v.detail4,'')=@sp)"
 
     ' Item lines of a voucher in one shape: item, descr, units, rate, discount (percent), scheme_name.
     Private Const SALES_ITEMS_SQL As String = "SELECT item, ""desc"" AS descr, units, sp_per_unit AS rate, IFNULL(discount,0) AS discount, IFNULL(scheme_name,'') AS scheme_name FROM sales WHERE v_id=@vid"

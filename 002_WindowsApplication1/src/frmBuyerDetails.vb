@@ -889,19 +889,26 @@ Public Class frmBuyerDetails
     Private Sub btnAcceptOnlinePayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcceptOnlinePayment.Click
         sendAnalytics("OnlinePayments", "Interested", "")
         If frmOnlineInvoicePayment.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            'this is to hide the chkCreateOnlinePaymentLink field if user has not configured the environment.
-            If My.Settings.onlinePaymentMode <> "None" AndAlso My.Settings.onlinePaymentUserId <> "" AndAlso My.Settings.onlinePaymentPassword <> "" Then
-                ' The link box shows only when a mode other than "None", a user id and a password
-                ' are all set; its ticked state follows the preferred mode setting.
-                chkCreateOnlinePaymentLink.Visible = True
-                btnAcceptOnlinePayment.Visible = False
-                chkCreateOnlinePaymentLink.Checked = My.Settings.onlinePaymentPreferredMode
-            Else
-                chkCreateOnlinePaymentLink.Visible = False
-                btnAcceptOnlinePayment.Visible = True
-                ' Otherwise the link box is hidden and unticked and the offer button stays.
-                chkCreateOnlinePaymentLink.Checked = False
-            End If
+            showPaymentLinkChoice()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The payment link box, or the offer to set online payment up; voucher entry calls it too before it shows this screen.
+    ''' </summary>
+    Public Sub showPaymentLinkChoice()
+        'this is to hide the chkCreateOnlinePaymentLink field if user has not configured the environment.
+        If My.Settings.onlinePaymentMode <> "None" AndAlso My.Settings.onlinePaymentUserId <> "" AndAlso My.Settings.onlinePaymentPassword <> "" Then
+            ' The link box shows only when a mode other than "None", a user id and a password
+            ' are all set; its ticked state follows the preferred mode setting.
+            chkCreateOnlinePaymentLink.Visible = True
+            btnAcceptOnlinePayment.Visible = False
+            chkCreateOnlinePaymentLink.Checked = My.Settings.onlinePaymentPreferredMode
+        Else
+            chkCreateOnlinePaymentLink.Visible = False
+            btnAcceptOnlinePayment.Visible = True
+            ' Otherwise the link box is hidden and unticked and the offer button stays.
+            chkCreateOnlinePaymentLink.Checked = False
         End If
     End Sub
 End Class

@@ -304,10 +304,11 @@ Partial Public Class frmCreateVoucher
                         ' The voucher date is today when backdating is off or there is no voucher
                         ' yet; otherwise it is the latest voucher date in the database, not the
                         ' order's own date.
-                        If allowBackdatedVouchers = False OrElse DbTest.getMaxVoucherDate = "" Then
+                        Dim maxVoucherDate As String = If(allowBackdatedVouchers, DbTest.getMaxVoucherDate, "")
+                        If maxVoucherDate = "" Then
                             calVoucherDate.Value = Now.Date
                         Else
-                            calVoucherDate.Value = DbTest.convertDateFromSqliteToDisplayFormat(DbTest.getMaxVoucherDate)
+                            calVoucherDate.Value = DbTest.convertDateFromSqliteToDisplayFormat(maxVoucherDate)
                         End If
                         ' MinDate is set before Value so that the value assigned on the next line
                         ' is always within range.

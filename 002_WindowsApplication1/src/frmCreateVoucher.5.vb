@@ -547,12 +547,7 @@ Partial Public Class frmCreateVoucher
                 frmBuyerDetails.txtShippingName.Text = shippingName
                 frmBuyerDetails.txtShippingPhno.Text = shippingPhno
                 frmBuyerDetails.txtShippingAddress.Text = shippingAddress
-                ' The link box shows only once online payment is set up, as the screen's own offer
-                ' button leaves it.
-                Dim paymentLinkSetUp As Boolean = My.Settings.onlinePaymentMode <> "None" AndAlso My.Settings.onlinePaymentUserId <> "" AndAlso My.Settings.onlinePaymentPassword <> ""
-                frmBuyerDetails.chkCreateOnlinePaymentLink.Visible = paymentLinkSetUp
-                frmBuyerDetails.chkCreateOnlinePaymentLink.Checked = paymentLinkSetUp AndAlso My.Settings.onlinePaymentPreferredMode
-                frmBuyerDetails.btnAcceptOnlinePayment.Visible = Not paymentLinkSetUp
+                frmBuyerDetails.showPaymentLinkChoice()
                 If frmBuyerDetails.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then error_flag = True
             End If
 
