@@ -12,7 +12,9 @@ Partial Public Class frmCreateInventoryItem
         loadControlsLanguage(Me)
         loadItemCategories()
         loadUOM()
-        pnlMultipleRates.Visible = My.Settings.TransactionSettings_enableMultiRate
+        For Each pnlRate In {pnlRate1, pnlRate2, pnlRate3, pnlRate4}
+            pnlRate.Visible = My.Settings.TransactionSettings_enableMultiRate
+        Next
         Dim db As New AppDataHelper
         Try
             db.openDatabase("")

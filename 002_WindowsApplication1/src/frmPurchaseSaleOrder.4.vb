@@ -319,12 +319,16 @@ Partial Public Class frmPurchaseSaleOrder
             frmSalesInvoice.ShowDialog(Me)
         End If
         Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Hide()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click, ExitToolStripMenuItem.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Hide()
         Me.Close()
+        Me.Dispose()
     End Sub
 #End Region
 

@@ -27,6 +27,7 @@ Partial Class frmTransactionTypeMenu
         Me.CreateExpenseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CreateIncomeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SalesInvoiceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DeliveryChallanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PurchaseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ReceiptFromCustomerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PaymentToSupplierToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -50,7 +51,7 @@ Partial Class frmTransactionTypeMenu
         '
         'TransactionsToolStripMenuItem
         '
-        Me.TransactionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CreateExpenseToolStripMenuItem, Me.CreateIncomeToolStripMenuItem, Me.SalesInvoiceToolStripMenuItem, Me.PurchaseToolStripMenuItem, Me.ReceiptFromCustomerToolStripMenuItem, Me.PaymentToSupplierToolStripMenuItem, Me.ViewAllTransactionsToolStripMenuItem})
+        Me.TransactionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CreateExpenseToolStripMenuItem, Me.CreateIncomeToolStripMenuItem, Me.SalesInvoiceToolStripMenuItem, Me.DeliveryChallanToolStripMenuItem, Me.PurchaseToolStripMenuItem, Me.ReceiptFromCustomerToolStripMenuItem, Me.PaymentToSupplierToolStripMenuItem, Me.ViewAllTransactionsToolStripMenuItem})
         Me.TransactionsToolStripMenuItem.Name = "TransactionsToolStripMenuItem"
         Me.TransactionsToolStripMenuItem.Text = "Transactions"
         '
@@ -68,6 +69,11 @@ Partial Class frmTransactionTypeMenu
         '
         Me.SalesInvoiceToolStripMenuItem.Name = "SalesInvoiceToolStripMenuItem"
         Me.SalesInvoiceToolStripMenuItem.Text = "Sales Invoice"
+        '
+        'DeliveryChallanToolStripMenuItem
+        '
+        Me.DeliveryChallanToolStripMenuItem.Name = "DeliveryChallanToolStripMenuItem"
+        Me.DeliveryChallanToolStripMenuItem.Text = "Delivery Challan"
         '
         'PurchaseToolStripMenuItem
         '
@@ -147,6 +153,7 @@ Partial Class frmTransactionTypeMenu
     Friend WithEvents CreateExpenseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CreateIncomeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SalesInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeliveryChallanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PurchaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ReceiptFromCustomerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PaymentToSupplierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

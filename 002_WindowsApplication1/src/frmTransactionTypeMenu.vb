@@ -5,9 +5,9 @@
 ''' </summary>
 Public Class frmTransactionTypeMenu
 
-    Private Sub createVoucher(vType As String, vSubType As String)
+    Private Sub createVoucher(vType As String, vSubType As String, Optional deliveryChallan As Boolean = False)
         setValuesForCreateVoucher(vType, vSubType)
-        frmNewMainMenu.callCreateVoucher(False)
+        frmNewMainMenu.callCreateVoucher(deliveryChallan)
     End Sub
 
     Public Sub createExpense(sender As Object, e As EventArgs) Handles CreateExpenseToolStripMenuItem.Click
@@ -28,6 +28,10 @@ Public Class frmTransactionTypeMenu
 
     Public Sub recordGoodsInvoice_Invoice(sender As Object, e As EventArgs) Handles SalesInvoiceToolStripMenuItem.Click
         createVoucher(_v_type_sales, "-1")
+    End Sub
+
+    Public Sub recordDeliveryChallan(sender As Object, e As EventArgs) Handles DeliveryChallanToolStripMenuItem.Click
+        createVoucher(_v_type_sales, "-1", True)
     End Sub
 
     Public Sub recordPurchaseOfGoods_purchase(sender As Object, e As EventArgs) Handles PurchaseToolStripMenuItem.Click

@@ -80,4 +80,30 @@ Public Class MasterJobTests
         Assert.Equal(18.0, CDbl(Program.Query("SELECT percentage FROM tax WHERE scheme_name = 'GST 18%'")))
         p.NoFailures()
     End Sub
+
+    <Fact>
+    Public Sub ItemKeepsItsPricesAndTaxWithoutMultiplePricing()
+        p.NewCompany("Prices Co")
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
+        Dim shown As Boolean() = Nothing
+        p.InDialog(Of frmCreateInventoryItem)(Sub(f)
+                                                  shown = {f.txtDefaultSalePrice.Visible, f.txtDefaultPurchasePrice.Visible, f.cmbDefaultTaxAccount.Visible, f.txtRate1.Visible}
+                                                  f.txtItemName.Text = "Ink"
+                                                  f.cmbUOM.Text = "Nos"
+                                                  f.cmbItemCategory.Text = "Stationery"
+                                                  f.cmbItemSubCategory.Text = "Pens"
+                                                  f.txtDefaultSalePrice.Text = "40"
+                                                  f.txtDefaultPurchasePrice.Text = "25"
+                                                  f.cmbDefaultTaxAccount.Text = "VAT 10%"
+                                                  f.cmdSaveCreateInventoryItem.PerformClick()
+                                                  p.InDialog(Of frmCreateInventoryItem)(Sub(n) n.cmdCancel.PerformClick())
+                                              End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.ToolStripButton3.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Assert.Equal({True, True, True, False}, shown) ' the multiple rates only follow the setting
+        Dim item = Program.Table("SELECT defaultsellingprice, defaultpurchaseprice, scheme_name FROM item_measure WHERE item = 'Ink'").Rows(0)
+        Assert.Equal({"40", "25", "VAT 10%"}, {CStr(CDbl(item(0))), CStr(CDbl(item(1))), item(2)})
+    End Sub
 End Class

@@ -154,11 +154,15 @@ Public Class MoreVoucherJobTests
     Public Sub DeliveryChallanConvertedToInvoice()
         p.NewCompany("Challan Co")
         vouchers.itemAndTax()
-        ' No menu opens a new delivery challan; it is opened as voucher entry opens the next one after a challan.
-        Dim challan = vouchers.enterPen(Sub(m)
-                                            GlobalDefines.setValuesForCreateVoucher("Sales", "-1")
-                                            main().callCreateVoucher(True)
-                                        End Sub, "Customer A", "Sales", False)
+        newItem("Pen Refill")
+        Dim challan = vouchers.enter(Sub(m) m.DeliveryChallanToolStripMenuItem.PerformClick(), "Customer A", "Sales", Nothing,
+                                     Sub(f)
+                                         f.optCommonDiscount.Checked = True
+                                         For Each item In {"Pen", "Pen Refill"}
+                                             f.cmbInventoryItem1.Text = item
+                                             f.cmdAddInventoryItem.PerformClick()
+                                         Next
+                                     End Sub)
         Assert.Equal(2L, CLng(Program.Query("SELECT invoice_type FROM vouchers WHERE v_id = @p0", challan("v_id"))))
         inTransactions(challan("v_id"), Sub(f) f.ConvertDeliveryChallanToInvoiceToolStripMenuItem.PerformClick())
         p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdSaveCreateVoucher.PerformClick())
@@ -167,7 +171,7 @@ Public Class MoreVoucherJobTests
         p.NoFailures()
         Dim invoice = Program.Table("SELECT v_id, debit, amount, invoice_type FROM vouchers").Rows.Cast(Of DataRow).Single()
         Assert.Equal({"Customer A", "100", "0"}, {invoice("debit"), CStr(CDbl(invoice("amount"))), CStr(invoice("invoice_type"))})
-        Assert.Equal(1.0, CDbl(Program.Query("SELECT units FROM sales WHERE v_id = @p0 AND item = 'Pen'", invoice("v_id"))))
+        Assert.Equal(2L, CLng(Program.Query("SELECT COUNT(*) FROM sales WHERE v_id = @p0 AND units = 1", invoice("v_id"))))
     End Sub
 
     <Fact>

@@ -46,4 +46,29 @@ Public Class OrderJobTests
         Assert.Equal(1.0, CDbl(Program.Query("SELECT units FROM purchases WHERE item = 'Pen' AND v_id = @p0", voucher("v_id"))))
         Assert.Equal("1", Program.Query("SELECT status FROM po_so_vouchers WHERE v_id = @p0", order("v_id")).ToString()) ' closed
     End Sub
+
+    <Fact>
+    Public Sub NewEstimateAfterAPurchaseOrderStartsEmpty()
+        p.NewCompany("Quotes Co")
+        Dim main = Function() Program.Forms.frmNewMainMenu
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
+        p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
+                                                f.cmbSearchByDebit1.Text = "Supplier A"
+                                                f.cmbInventoryItem1.Text = "Pen"
+                                                Program.Press(f.cmbInventoryItem1, Keys.Enter)
+                                                f.txtNarration.Text = "restock"
+                                                f.cmdSaveCreateVoucher.PerformClick()
+                                            End Sub)
+        p.Run(Sub() main().PurchaseOrderToolStripMenuItem.PerformClick())
+        Dim shown As String() = Nothing
+        p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
+                                                shown = {f.cmbSearchByDebit1.Text, f.txtNarration.Text, CStr(f.DataGridView1.Rows.Count)}
+                                                f.cmdCancel.PerformClick()
+                                            End Sub)
+        p.Run(Sub() main().SalesOrderToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Assert.Equal({"", "", "0"}, shown)
+    End Sub
 End Class
