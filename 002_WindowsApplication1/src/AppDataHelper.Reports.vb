@@ -133,19 +133,21 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' As on toDate: the liability groups (g_post bs_l) and the asset groups (every other balance
-    ''' sheet group) with the closing stock, and the profit or loss of the books up to toDate.
+    ''' As on toDate: the liability groups (g_post bs_l) with the opening stock's counterpart, the
+    ''' asset groups (every other balance sheet group) with the closing stock, and the profit or
+    ''' loss of the books up to toDate.
     ''' </summary>
     Public Function generateBalanceSheetReport(ByVal detailed As Boolean, ByVal fromDate As Date, ByVal toDate As Date) As String
         Dim toStr As String = convertDateFromDisplayToSqliteFormat(toDate)
         Dim balances As DataTable = accountBalances("0000-01-01", toStr)
         Dim closingStock As Decimal = getInvValue(toStr, False)
-        Dim netProfit As Decimal = computeNetProfitOrLoss("0000-01-01", toDate, True, openingStockValue("0000-01-01", toStr), closingStock)
+        Dim openingStock As Decimal = openingStockValue("0000-01-01", toStr)
+        Dim netProfit As Decimal = computeNetProfitOrLoss("0000-01-01", toDate, True, openingStock, closingStock)
 
-        Dim liabilities As Decimal = 0
+        Dim liabilities As Decimal = openingStock
         Dim assets As Decimal = 0
         Dim html As String = reportPageHeader(frmNewMainMenu.cmbReports.Text, _as_on & " " & toDate.ToString(frmNewMainMenu.cmbDateFormat.Text)) & "<table width='100%' cellpadding=3>"
-        html &= "<tr><th align=left>Liabilities</th><th></th></tr>" & groupRows(balances.Select("g_post='bs_l'"), 1, detailed, liabilities)
+        html &= "<tr><th align=left>Liabilities</th><th></th></tr>" & If(openingStock <> 0, amountRow(_diff_in_opening_balance, openingStock), "") & groupRows(balances.Select("g_post='bs_l'"), 1, detailed, liabilities)
         If netProfit > 0 Then html &= amountRow("Net Profit", netProfit)
         html &= amountRow(_total, liabilities + Math.Max(netProfit, 0))
         html &= "<tr><th align=left>Assets</th><th></th></tr>" & groupRows(balances.Select("g_post NOT IN ('bs_l','t_d','t_c','pl_d','pl_c')"), -1, detailed, assets)
@@ -602,9 +604,10 @@ Partial Public Class AppDataHelper
 
     ''' <summary>
     ''' Sales (taxCategory "sale"), purchase ("purchase") or all vouchers of the period, of one
-    ''' party when given, with their taxable value and the amount of each chosen tax. Vouchers with
-    ''' none of the chosen taxes are listed only with displayNonTax; with applyAmountFilter only
-    ''' vouchers whose amount compares to amountValue by operation (=, &lt;&gt;, &gt;, &lt;, &gt;=, &lt;=).
+    ''' party when given, with their taxable value and the amount of each chosen tax; a tax group's
+    ''' amount counts under its accounts, each by its share of the group's rate, as the voucher
+    ''' posts it. Vouchers with none of the chosen taxes are listed only with displayNonTax; with
+    ''' applyAmountFilter only vouchers whose amount compares to amountValue by operation (=, &lt;&gt;, &gt;, &lt;, &gt;=, &lt;=).
     ''' </summary>
     Public Function generateTaxComputationDetailedReport(ByVal fromDate As Date, ByVal toDate As Date, ByVal taxCategory As String, ByVal displayNonTax As Boolean, ByVal taxAccounts As ArrayList,
                                                          ByVal applyAmountFilter As Boolean, ByVal operation As String, ByVal amountValue As Decimal, ByVal partyName As String) As String
@@ -620,7 +623,8 @@ Partial Public Class AppDataHelper
             "</th><th align=left>" & _particulars & "</th><th align=right>" & _amount & "</th>" & String.Concat(taxAccounts.Cast(Of String)().Select(Function(t) "<th align=right>" & t & "</th>")) & "</tr>"
         Dim totals(taxAccounts.Count) As Decimal
         For Each v As DataRow In vouchers.Rows
-            Dim taxes As DataTable = reportTable("SELECT scheme_name, SUM(amount) AS amount FROM voucher_tax WHERE voucher_id=@vid GROUP BY scheme_name;", "@vid", v("v_id"))
+            Dim taxes As DataTable = reportTable("SELECT IFNULL(g.scheme_name, t.scheme_name) AS scheme_name, t.amount * IFNULL(x.percentage * 1.0 / p.percentage, 1.0) AS amount FROM voucher_tax t" &
+                " LEFT JOIN tax_group g ON g.group_name=t.scheme_name LEFT JOIN tax x ON x.scheme_name=g.scheme_name LEFT JOIN tax p ON p.scheme_name=t.scheme_name WHERE t.voucher_id=@vid;", "@vid", v("v_id"))
             Dim amounts As Decimal() = taxAccounts.Cast(Of String)().Select(Function(t) taxes.Rows.Cast(Of DataRow)().Where(Function(x) x("scheme_name").ToString() = t).Sum(Function(x) CDec(x("amount")))).ToArray()
             If amounts.All(Function(a) a = 0) AndAlso Not displayNonTax Then Continue For
             html &= "<tr><td>" & convertDateFromSqliteToDisplayFormat(v("date").ToString()).ToString(frmNewMainMenu.cmbDateFormat.Text) & "</td><td><a href='bk://v_id?" & v("v_id").ToString() & "'>" & v("vch_no").ToString() & "</a></td><td>" & v("v_type").ToString() &

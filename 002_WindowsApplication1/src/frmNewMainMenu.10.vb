@@ -468,13 +468,16 @@ Partial Public Class frmNewMainMenu
 
     ''' <summary>
     ''' Menu items and report buttons select their report in the reports panel; its Display button
-    ''' (or Enter) runs it for the chosen dates.
+    ''' (or Enter) runs it for the chosen dates. The audit trail is in the list while the company
+    ''' keeps one.
     ''' </summary>
     Public Sub processReportClickEvent(reportName As String)
         If fname = "" OrElse Not LicenseVerified Then Exit Sub
         hideAllPanelsExceptMenu()
         panelReports.Visible = True
         currentPanelName = "Reports"
+        cmbReports.Items.Remove(auditTrailReport)
+        If My.Settings.enableAuditTrail Then cmbReports.Items.Add(auditTrailReport)
         If Not cmbReports.Items.Contains(reportName) Then cmbReports.Items.Add(reportName)
         cmbReports.Text = reportName
         cmbReports.Focus()

@@ -29,8 +29,8 @@ Public Class frmOnlinePaymentStatus
     End Sub
 
     ''' <summary>
-    ''' A link with a payment id is paid. Asking stops at the first link the gateway does not answer
-    ''' for, which has already shown why.
+    ''' A link with a payment id is paid. A link the gateway does not answer for (one made with
+    ''' another gateway) is left blank, and the rest are still asked.
     ''' </summary>
     Private Sub cmdCheckStatus_Click(sender As Object, e As EventArgs) Handles cmdCheckStatus.Click
         Me.Cursor = Cursors.WaitCursor
@@ -40,7 +40,7 @@ Public Class frmOnlinePaymentStatus
             Dim status As String = ""
             Dim paymentId As String = ""
             If gateway.getPaymentLinkStatus(link("payment_link").ToString, response, status, paymentId) = False Then
-                Exit For
+                Continue For
             End If
             link("status") = IIf(paymentId <> "", "paid", IIf(status <> "", status, "unpaid"))
         Next
