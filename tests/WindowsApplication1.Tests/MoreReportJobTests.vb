@@ -102,6 +102,41 @@ Public Class MoreReportJobTests
     End Sub
 
     <Fact>
+    Public Sub BalanceSheetAgreesWithTheOpeningStock()
+        saleAndPurchase("Balance Co")
+        ' Opening stock 600 against VAT 10, Supplier A 60 and profit 40; Customer A 110 and closing stock 600.
+        Assert.Matches("Difference In Opening Balance 600.00 .* Total 710.00 .* Total 710.00 $", report(Of frmBalanceSheet)(Function(m) m.BalanceSheetToolStripMenuItem, "webBalanceSheet"))
+    End Sub
+
+    <Fact>
+    Public Sub TaxRegisterCountsATaxGroupUnderItsAccounts()
+        p.NewCompany("Tax Group Co", Sub(f)
+                                         f.cmbCountryList.Text = "India"
+                                         f.chkEnableGSTIndia.Checked = True
+                                         f.txtRegnNumber.Text = "27AAPFU0939F1ZV"
+                                     End Sub)
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
+        ' One Pen at 100 with GST@18%, the group of CGST@9% and SGST@9%.
+        Dim gst = Sub(f As frmCreateVoucher)
+                      f.optCommonDiscount.Checked = True
+                      f.cmbInventoryItem1.Text = "Pen"
+                      f.cmdAddInventoryItem.PerformClick()
+                      f.chkTax.Checked = True
+                      f.cmbSelectTaxAccount.Text = "GST@18%"
+                  End Sub
+        vouchers.enter(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Customer A", "Sales", Nothing, gst)
+        Dim cgstAndSgst = Sub(f As frmTaxComputationDetailed)
+                              For i = 0 To f.lstTaxAccountNames.Items.Count - 1
+                                  f.lstTaxAccountNames.SetItemChecked(i, {"CGST@9%", "SGST@9%"}.Contains(f.lstTaxAccountNames.Items(i)))
+                              Next
+                              f.cmdFetchDetails.PerformClick()
+                          End Sub
+        Assert.Contains("INV1 Sales Customer A 118.00 9.00 9.00 Total 118.00 9.00 9.00",
+                        report(Of frmTaxComputationDetailed)(Function(m) m.TaxComputationDetailedToolStripMenuItem, "webTaxComputationDetailed", cgstAndSgst))
+    End Sub
+
+    <Fact>
     Public Sub MonthlyCashFlowRatioChartAndUserTransactions()
         p.NewCompany("Overview Co")
         Dim vouchers As New VoucherJobTests(p)

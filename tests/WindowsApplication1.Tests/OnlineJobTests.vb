@@ -101,20 +101,20 @@ Public Class OnlineJobTests
         Assert.Equal("Hi Ravi Stores, this is Dispatch Co. Outstanding amount is 2500.00", message("text").ToString())
     End Sub
 
-    <Fact>
-    Public Sub PaymentLinkOnASalesInvoiceReadsUnpaid()
-        p.NewCompany("Payments Co")
-        Dim main = Function() Program.Forms.frmNewMainMenu
+    ''' <summary>The payment gateway chosen on the Online Invoice Payment screen.</summary>
+    Private Sub gateway(mode As String)
         p.InDialog(Of frmOnlineInvoicePayment)(Sub(f)
-                                                   f.cmbOnlinePaymentMode.SelectedItem = "Cashfree"
+                                                   f.cmbOnlinePaymentMode.SelectedItem = mode
                                                    f.txtUserId.Text = "app-1001"
                                                    f.txtPassword.Text = "secret-1001"
                                                    f.chkPreferredMode.Checked = True
                                                    f.cmdSave.PerformClick()
                                                End Sub)
-        p.Run(Sub() main().OnlineInvoicePaymentToolStripMenuItem.PerformClick())
+        p.Run(Sub() Program.Forms.frmNewMainMenu.OnlineInvoicePaymentToolStripMenuItem.PerformClick())
+    End Sub
 
-        ' A cash sale asks for its buyer on the buyer details screen, where the link is asked for.
+    ''' <summary>A cash sale asks for its buyer on the buyer details screen, where the link is asked for.</summary>
+    Private Function sellWithLink() As String
         Dim vId = sell("Cash", "1180", Sub() p.InDialog(Of frmBuyerDetails)(Sub(f)
                                                                              f.txtBuyerName.Text = "Walk-in Buyer"
                                                                              f.txtBuyerPhno.Text = "9876543210"
@@ -122,22 +122,47 @@ Public Class OnlineJobTests
                                                                              f.cmdContinue.PerformClick()
                                                                          End Sub))
         p.NoFailures()
+        Return vId
+    End Function
+
+    ''' <summary>The status of each link, newest first, as the Online Invoice Payment Status screen reads it.</summary>
+    Private Function statuses() As String()
+        Dim read As String() = Nothing
+        p.InDialog(Of frmOnlinePaymentStatus)(Sub(f)
+                                                  f.cmdCheckStatus.PerformClick()
+                                                  read = CType(f.dgPaymentLinks.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("status").ToString()).ToArray()
+                                                  f.Close()
+                                              End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.OnlineInvoicePaymentStatusToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Return read
+    End Function
+
+    <Fact>
+    Public Sub PaymentLinkOnASalesInvoiceReadsUnpaid()
+        p.NewCompany("Payments Co")
+        gateway("Cashfree")
+        Dim vId = sellWithLink()
         Dim order = JObject.Parse(StandIn.Sent("cashfree/api/v1/order/create").Last())
         Assert.Equal({"app-1001", "1180", "Walk-in Buyer", "9876543210"}, {order("appId").ToString(), order("orderAmount").ToString(), order("customerName").ToString(), order("customerPhone").ToString()})
         Dim link = Program.Table("SELECT payment_link, payment_gateway FROM vouchers WHERE v_id = @p0", vId).Rows(0)
         Assert.Equal(order("orderId").ToString(), link("payment_link"))
         Assert.Equal(order("paymentLink").ToString(), link("payment_gateway"))
 
-        Dim status As String = Nothing
-        p.InDialog(Of frmOnlinePaymentStatus)(Sub(f)
-                                                  f.cmdCheckStatus.PerformClick()
-                                                  status = CStr(f.dgPaymentLinks.Rows(0).Cells("status").Value)
-                                                  f.Close()
-                                              End Sub)
-        p.Run(Sub() main().OnlineInvoicePaymentStatusToolStripMenuItem.PerformClick())
-        p.WaitForDialogs()
-        p.NoFailures()
-        Assert.Equal("unpaid", status)
+        Assert.Equal({"unpaid"}, statuses())
+    End Sub
+
+    <Fact>
+    Public Sub PaymentStatusAsksEveryLinkOfTheGateway()
+        p.NewCompany("Gateways Co")
+        gateway("Cashfree")
+        sellWithLink()
+        gateway("Book Keeper") ' its shared Razorpay account
+        sellWithLink()
+        ' Back on Cashfree, the newer Razorpay link goes unanswered and the Cashfree one is still asked.
+        gateway("Cashfree")
+        Assert.Equal({"", "unpaid"}, statuses())
     End Sub
 
     <Fact>

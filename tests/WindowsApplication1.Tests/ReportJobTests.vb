@@ -61,4 +61,32 @@ Public Class ReportJobTests
         Assert.Contains("<td>Payment</td><td>Rent paid</td><td>Cash</td><td align=right>1,234.00</td>", day)
         Assert.Contains("<b>1,290.00</b>", day)
     End Sub
+
+    <Fact>
+    Public Sub AuditTrailIsOfferedWhileTheCompanyKeepsOne()
+        Dim putBack = Program.KeptSettings()
+        Try
+            p.NewCompany("Audit Co", Sub(f) f.chkEnableAuditTrail.Checked = True)
+            Dim vouchers As New VoucherJobTests(p)
+            vouchers.enter(Sub(m) m.createExpense(Nothing, Nothing), "Rent paid", "Cash", "1000")
+            ' The reports panel, opened from a report's menu item, offers the audit trail in its list; its Exit closes it.
+            Dim file = Path.Combine(Path.GetTempPath(), "webTaxReport.html")
+            IO.File.Delete(file)
+            p.InDialog(Of frmTaxReport)(Sub(f)
+                                            f.cmdFetchDetails.PerformClick()
+                                            f.ExitToolStripMenuItem.PerformClick()
+                                        End Sub)
+            p.Run(Sub()
+                      Dim main = Program.Forms.frmNewMainMenu
+                      main.DayBookToolStripMenuItem.PerformClick()
+                      main.cmbReports.SelectedItem = auditTrailReport
+                      main.cmdDisplayReport.PerformClick()
+                  End Sub)
+            p.WaitForDialogs()
+            p.NoFailures()
+            Assert.Matches("PAY1</a></td><td>Payment</td><td>[^<]*</td><td>created</td>", IO.File.ReadAllText(file))
+        Finally
+            putBack()
+        End Try
+    End Sub
 End Class
