@@ -365,6 +365,11 @@ Partial Public Class AppDataHelper
         Return vchExecute("UPDATE vouchers SET ecom_gstin = @eway WHERE v_id = @v_id;", "@eway", ewayBillNo, "@v_id", v_id)
     End Function
 
+    Friend Function updateEInvoiceDetailsInVoucher(v_id As String, details As eInvoiceStruct) As Boolean
+        Return vchExecute("UPDATE vouchers SET e_invoice_ack_no = @ack_no, e_invoice_ack_date = @ack_date, e_invoice_irn = @irn, e_invoice_signed_invoice = @invoice, e_invoice_signed_qrcode = @qrcode WHERE v_id = @v_id;",
+            "@ack_no", details.e_invoice_ack_no, "@ack_date", details.e_invoice_ack_date, "@irn", details.e_invoice_irn, "@invoice", details.e_invoice_signed_invoice, "@qrcode", details.e_invoice_signed_qrcode, "@v_id", v_id)
+    End Function
+
     ''' <summary>
     ''' Sets off each bill in vidList by the amount at the same index in amountList against the
     ''' receipt, payment or return rpVId (-1 and -2 stand for advance and opening balance).

@@ -260,6 +260,38 @@ Partial Public Class frmDGAllAccountsNew
     End Sub
 
     ''' <summary>
+    ''' Registers the sales voucher with the e-invoice service and stores its acknowledgement, IRN and
+    ''' signed invoice and QR code on the voucher.
+    ''' </summary>
+    Private Sub EInvoiceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EInvoiceToolStripMenuItem.Click
+        If currentVoucher() = "" Then Exit Sub
+        If Not My.Settings.isEInvoiceActive OrElse CStr(dgTransactions.CurrentRow.Cells(2).Value) <> _v_type_sales Then
+            MsgBox(convertToSecondryLanguage("1081") & vbCrLf & vbCrLf & "ERRCODE: " & getErrorCode("1081", DGAllAccountsNew_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+            Exit Sub
+        End If
+        Dim invoice As New clsEWayBillGenerationRequest
+        Dim details As New eInvoiceStruct
+        Dim response As New structEWayResponse
+        Dim db As New AppDataHelper
+        Try
+            db.openDatabase("")
+            invoice.readVoucher(db, currentVoucher())
+            response = New clsEwayBillGeneration With {.gstin = invoice.fromGstin}.GenerateEInvoice(invoice, details)
+            If response.success Then db.updateEInvoiceDetailsInVoucher(currentVoucher(), details)
+        Catch ex As Exception
+            Dim logError As New LogFile
+            logError.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")
+        Finally
+            db.closeDatabase()
+        End Try
+        If response.success Then
+            MsgBox(convertToSecondryLanguage("1020") & vbCrLf & details.e_invoice_irn, MsgBoxStyle.Information, _msgBoxOperationSuccess)
+        ElseIf response.message <> "" Then
+            MsgBox(response.message, MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' A purchase's lines open in the manufacturing journal as a new landing cost entry.
     ''' </summary>
     Private Sub AddLandingCostToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddLandingCostToolStripMenuItem.Click
@@ -279,6 +311,7 @@ Partial Public Class frmDGAllAccountsNew
     ''' </summary>
     Private Sub sendReminder_Click(sender As Object, e As EventArgs) Handles SendOutstandingBalanceReminderToolStripMenuItem.Click, SendReminderEmailToolStripMenuItem.Click, SendReminderOnWhatsAppToolStripMenuItem.Click
         Dim contact As Object() = Nothing
+        Dim compEmail As String = ""
         Dim db As New AppDataHelper
         Try
             db.openDatabase("")
@@ -291,6 +324,8 @@ Partial Public Class frmDGAllAccountsNew
             db.selectFromDatabase("", reader, cmd)
             If reader.Read() Then contact = {reader(0).ToString, reader(1).ToString, reader(2).ToString, "", reader(3).ToString,
                 Format(Math.Abs(db.getOpeningOrClosingBalanceGivenDate(reader(0).ToString, "", db.convertDateFromDisplayToSqliteFormat(Now.Date), False, True)), decimalFormat), ""}
+            db.selectFromDatabase("SELECT email_id FROM company;", reader, Nothing)
+            If reader.Read() Then compEmail = reader(0).ToString
         Catch ex As Exception
             Dim logError As New LogFile
             logError.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")
@@ -307,6 +342,11 @@ Partial Public Class frmDGAllAccountsNew
             frmSendMultipleSMS.isSendViaSMS = sender IsNot SendReminderEmailToolStripMenuItem
             frmSendMultipleSMS.compName = frmNewMainMenu.BusinessToolStripMenuItem.Text
             frmSendMultipleSMS.defaultMessageTemplate = If(frmSendMultipleSMS.isSendViaSMS, My.Settings.MessageOutstandingBalanceTemplate, My.Settings.Email_LedgerTemplate)
+            If Not frmSendMultipleSMS.isSendViaSMS Then
+                frmSendMultipleSMS.compEmail = compEmail
+                frmSendMultipleSMS.defaultSubjectTemplate = My.Settings.MessageOutstandingBalanceTemplate
+                contact(6) = New frmLedgerReport().ledgerPdf(CStr(contact(0)))
+            End If
             frmSendMultipleSMS.dgContactDetails.Rows.Add(contact)
             frmSendMultipleSMS.ShowDialog(Me)
         End If

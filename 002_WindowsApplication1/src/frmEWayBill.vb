@@ -29,56 +29,10 @@ Public Class frmEWayBill
             Dim rdr As SQLiteDataReader = Nothing
             db.getVoucherDetails(v_id, rdr, Nothing)
             If Not rdr.Read() Then Exit Try
-            With request
-                .supplyType = "O"
-                .subSupplyType = CStr(EWAY_BILL_SUB_SUPPLY_TYPE.SUPPLY)
-                .docType = "INV"
-                .docNo = rdr("vch_no").ToString
-                .docDate = db.convertDateFromSqliteToDisplayFormat(rdr("date").ToString).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
-                .totInvValue = CDec(rdr("amount"))
-                .toTrdName = rdr("debit").ToString
-                txtEwayBillNo.Text = rdr("ecom_gstin").ToString
-                lblVoucherDetail.Text = .docNo & "   " & .docDate & "   " & .toTrdName & "   " & .totInvValue.ToString("0.00")
-                .fromGstin = db.returnCompanyGSTIN()
-                .fromStateCode = CInt(Val(db.findCompanyState()))
-                .toStateCode = CInt(Val(db.findPartyState(.toTrdName)))
-            End With
+            txtEwayBillNo.Text = rdr("ecom_gstin").ToString
             rdr.Close()
-            db.selectFromDatabase("SELECT c_name, address1, address2 FROM company;", rdr, Nothing)
-            If rdr.Read() Then
-                request.fromTrdName = rdr(0).ToString : request.fromAddr1 = rdr(1).ToString : request.fromPlace = rdr(2).ToString
-            End If
-            rdr.Close()
-            Dim cmd As New SQLiteCommand("SELECT IFNULL(tax_regn,''), IFNULL(address,''), IFNULL(address2,''), IFNULL(pincode,'') FROM account_detail WHERE aname=@aname;")
-            cmd.Parameters.AddWithValue("@aname", request.toTrdName)
-            db.selectFromDatabase("", rdr, cmd)
-            If rdr.Read() Then
-                request.toGstin = rdr(0).ToString : request.toAddr1 = rdr(1).ToString : request.toPlace = rdr(2).ToString : request.toPincode = CInt(Val(rdr(3).ToString))
-            End If
-            rdr.Close()
-            db.getVoucherDetailsFromSales(v_id, rdr, False, Nothing)
-            Do While rdr.Read()
-                Dim line As New clsEWayBillGenerationRequest.clsEWayBillItem With {.productName = rdr("item").ToString, .productDesc = rdr("desc").ToString,
-                    .quantity = CDec(rdr("units")), .taxableAmount = CDec(rdr("units")) * CDec(rdr("sp_per_unit"))}
-                request.itemList.Add(line)
-                request.totalValue += line.taxableAmount
-            Loop
-            rdr.Close()
-            ' Tax totals by kind, from the voucher's tax lines.
-            db.getDetailsFromVoucherTaxGivenVchID(v_id, rdr)
-            Do While rdr.Read()
-                Dim scheme As String = rdr("scheme_name").ToString.ToUpper, amt As Decimal = CDec(rdr("amount"))
-                If scheme.Contains("CGST") Then
-                    request.cgstValue += amt
-                ElseIf scheme.Contains("SGST") OrElse scheme.Contains("UTGST") Then
-                    request.sgstValue += amt
-                ElseIf scheme.Contains("IGST") Then
-                    request.igstValue += amt
-                ElseIf scheme.Contains("CESS") Then
-                    request.cessValue += amt
-                End If
-            Loop
-            rdr.Close()
+            request.readVoucher(db, v_id)
+            lblVoucherDetail.Text = request.docNo & "   " & request.docDate & "   " & request.toTrdName & "   " & request.totInvValue.ToString("0.00")
         Catch ex As Exception
             Dim log As New LogFile
             log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")

@@ -111,6 +111,19 @@ Public Class frmLedgerReport
         fillEmailDetailsInInvoiceForm("", balance, calToDate.Value, emailId, "", Me.Name)
     End Sub
 
+    ''' <summary>
+    ''' The account's ledger for the main menu's period as a PDF in Documents\BookKeeperApp, the list of
+    ''' transactions that the reminder e-mail attaches; returns its path.
+    ''' </summary>
+    Public Function ledgerPdf(accName As String) As String
+        cmbAccountName.Text = accName
+        openReportForm(Me, calToDate, calFromDate)
+        generateReport()
+        Dim rep As New AppReports
+        rep.convertToPDF(reportUrl(webLedgerReport).AbsolutePath, Me.Text & " - " & accName & ".pdf")
+        Return IO.Path.Combine(myDocumentBKPath, Me.Text & " - " & accName & ".pdf")
+    End Function
+
     Private Sub cmdSendEmail_Click(sender As Object, e As EventArgs) Handles cmdSendEmail.Click
         Me.Cursor = Cursors.WaitCursor
         emailReport(Me, webLedgerReport, _emailid, Me.Text & " - " & cmbAccountName.Text, My.Settings.Email_LedgerTemplate)

@@ -36,8 +36,8 @@ Public Class frmSendMultipleSMS
         Dim senderID As String = My.Settings.MessageSenderID
         Dim websiteName As String = My.Settings.MessageWebsite
 
-        ' All three settings must be non-empty, or the form closes before anything can be sent.
-        If (My.Settings.MessageApiURL = "") Or (senderID = "") Or websiteName = "" Then
+        ' For SMS all three settings must be non-empty, or the form closes before anything can be sent.
+        If isSendViaSMS AndAlso ((My.Settings.MessageApiURL = "") Or (senderID = "") Or websiteName = "") Then
             MsgBox(convertToSecondryLanguage("1354") & vbCrLf & vbCrLf & "ERRCODE: " & getErrorCode("1354", SendMultipleSMS_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             Call QuitToolStripMenuItem_Click(sender, e)
             Exit Sub
@@ -114,7 +114,6 @@ Public Class frmSendMultipleSMS
     Private Sub cmdSend_Click(sender As System.Object, e As System.EventArgs) Handles cmdSend.Click
         Me.Cursor = Cursors.WaitCursor
 
-        ' When isSendViaSMS is False, the button only toggles the cursor.
         If isSendViaSMS = True Then
 
             ProgressBar1.Visible = True
@@ -175,8 +174,25 @@ Public Class frmSendMultipleSMS
             lblStatus.Visible = False
 
         Else
+            lblFailedCount.Text = 0
+            lblSendCount.Text = 0
+            lblProcesssiongCount.Text = dgContactDetails.Rows.Count
+            txtLog.Text = ""
+            For clientCount = 0 To dgContactDetails.Rows.Count - 1
+                Dim row As DataGridViewRow = dgContactDetails.Rows(clientCount)
+                Dim fill = Function(template As String) template.Replace("%%amount%%", row.Cells("amountString").Value).Replace("%%name%%", row.Cells("displayName").Value).Replace("%%company%%", compName)
+                Dim successX As Boolean = False
+                Try
+                    If row.Cells("email").Value <> "" Then
+                        sendEmail(row.Cells("email").Value, compEmail, fill(IIf(rdoSendOutstandingMessage.Checked, defaultSubjectTemplate, customSubjectTemplate)),
+                                  fill(IIf(rdoSendOutstandingMessage.Checked, defaultMessageTemplate, customMessageTemplate)), row.Cells("emailAttachement").Value)
+                        successX = True
+                    End If
+                Catch ex As Exception
 
-
+                End Try
+                Call updateStatus(row.Cells("accName").Value, "", clientCount, successX, False)
+            Next
         End If
 
 

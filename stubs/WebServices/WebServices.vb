@@ -1,6 +1,6 @@
 ' Stand-in for the outside web services that ZalreMex and the desktop program call (mail,
 ' password reset, company upload, the data and mastersync hosts, web sync, single-series
-' invoice numbers, GSTIN search, e-way bills, SMS, WhatsApp, QR pairing and the Razorpay and
+' invoice numbers, GSTIN search, e-way bills, e-invoices, SMS, WhatsApp, QR pairing and the Razorpay and
 ' Cashfree payment links; settings point each host at this server). Every POST, and every GET
 ' that sends a message, is stored under its path, with its fields and files; every other GET
 ' answers from what is stored. Run: mono WebServices.exe [port] [dataFolder]
@@ -95,6 +95,21 @@ Module WebServices
             reply(context, 200, eWayBill(record))
         ElseIf path.EndsWith("/getewaybillbyewbno") Then
             reply(context, 200, eWayBill(findOne(path.Replace("/getewaybillbyewbno", "/ewaybillapi"), "ewayBillNo", record.Value(Of String)("ewbNo"))))
+        ElseIf path.EndsWith("/einvoiceapi") Then
+            ' A new e-invoice for the document sent: acknowledged now; its IRN is the hash of the seller's
+            ' GSTIN, the document's year, type and number; its signed QR code carries the invoice's figures.
+            Dim doc = CType(record("data"), JObject)
+            record("username") = req.Headers("username")
+            record("gstin") = req.Headers("gstin")
+            record("e_invoice_ack_no") = (DateTimeOffset.UtcNow.ToUnixTimeMilliseconds() Mod 1000000000000000L).ToString("D15")
+            record("e_invoice_ack_date") = Now.ToString("yyyy-MM-dd HH:mm:ss")
+            record("e_invoice_irn") = BitConverter.ToString(hash(doc.Value(Of String)("fromGstin") & doc.Value(Of String)("docDate").Split("/"c).Last() & doc.Value(Of String)("docType") & doc.Value(Of String)("docNo"))).Replace("-", "").ToLower()
+            record("e_invoice_signed_invoice") = signed(doc)
+            record("e_invoice_signed_qrcode") = signed(New JObject From {{"SellerGstin", doc("fromGstin")}, {"BuyerGstin", doc("toGstin")}, {"DocNo", doc("docNo")}, {"DocDt", doc("docDate")},
+                {"TotInvVal", doc("totInvValue")}, {"ItemCnt", doc("itemList").Count()}, {"Irn", record("e_invoice_irn")}, {"IrnDt", record("e_invoice_ack_date")}})
+            add(path, record)
+            Dim body As New JObject From {{"success", True}, {"result", New JObject(record.Properties().Where(Function(f) f.Name.StartsWith("e_invoice_")))}}
+            reply(context, 200, New JObject From {{"statusCode", "200"}, {"body", body.ToString(Formatting.None)}})
         ElseIf path.EndsWith("/addqrcode") Then
             ' The code a mobile device scans to pair with the company sent.
             record("qr_code") = Guid.NewGuid().ToString("N")
@@ -155,6 +170,18 @@ Module WebServices
         Dim body = If(bill Is Nothing, New JObject From {{"success", False}, {"message", "E-way bill not found"}},
             New JObject From {{"success", True}, {"result", New JObject From {{"ewayBillNo", bill("ewayBillNo")}, {"ewayBillDate", bill("ewayBillDate")}, {"validUpto", bill("validUpto")}}}})
         Return New JObject From {{"statusCode", "200"}, {"body", body.ToString(Formatting.None)}}
+    End Function
+
+    Private Function hash(content As String) As Byte()
+        Using sha = System.Security.Cryptography.SHA256.Create()
+            Return sha.ComputeHash(System.Text.Encoding.UTF8.GetBytes(content))
+        End Using
+    End Function
+
+    ' A signed text as the e-invoice service gives it: the content, then the hash that signs it.
+    Private Function signed(content As JObject) As String
+        Dim json As String = content.ToString(Formatting.None)
+        Return Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(json)) & "." & Convert.ToBase64String(hash(json))
     End Function
 
     Private Function findOne(path As String, key As String, value As String) As JObject
