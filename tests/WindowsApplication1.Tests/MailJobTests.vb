@@ -93,6 +93,57 @@ Public Class MailJobTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ReminderEmailFromAllAccountsGoesToEachPartyWithItsFigures()
+        p.NewCompany("Remind Co")
+        Dim parties As New Dictionary(Of String, String) From {{"Ravi Stores", "1800"}, {"Asha Traders", "950"}}
+        For Each party In parties
+            p.InDialog(Of frmCreateAccount)(Sub(f)
+                                                f.txtAccountName.Text = party.Key
+                                                f.txtEmail.Text = party.Key.Split(" "c)(0).ToLower() & "@shop.test"
+                                                f.cmdSaveAccount.PerformClick()
+                                            End Sub)
+            p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateCustomerToolStripMenuItem.PerformClick())
+        Next
+        For Each party In parties
+            p.InDialog(Of frmCreateVoucher)(Sub(f)
+                                                f.cmbSearchByDebit1.Text = party.Key
+                                                f.cmbSearchToCredit1.Text = "Sales"
+                                                f.txtAmount.Text = party.Value
+                                                f.cmdSaveCreateVoucher.PerformClick()
+                                            End Sub)
+        Next
+        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick())
+        p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
+        p.WaitForDialogs()
+
+        ' All Accounts: Send Reminder Email on each party's sale.
+        p.InDialog(Of frmDGAllAccountsNew)(Sub(f)
+                                               For Each party In parties.Keys
+                                                   f.dgTransactions.CurrentCell = f.dgTransactions.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(3).Value).StartsWith(party)).Cells(0)
+                                                   f.SendReminderEmailToolStripMenuItem.PerformClick()
+                                               Next
+                                               f.quitToolbarButton.PerformClick()
+                                           End Sub)
+        For Each party In parties
+            p.InDialog(Of frmSendMultipleSMS)(Sub(f)
+                                                  f.cmdSend.PerformClick()
+                                                  Assert.Equal("1", f.lblSendCount.Text)
+                                                  f.quitToolbarButton.PerformClick()
+                                              End Sub)
+        Next
+        p.Run(Sub() main().ViewAllAccountsToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Dim mails = StandIn.Sent("mailinvoice").Reverse().Take(2).Reverse().Select(Function(m) JObject.Parse(m)).ToArray()
+        Assert.Equal({"ravi@shop.test", "asha@shop.test"}, mails.Select(Function(m) m.Value(Of String)("customer_emailid")))
+        Assert.Equal({"Hi Ravi Stores, this is Remind Co. Outstanding amount is 1800.00", "Hi Asha Traders, this is Remind Co. Outstanding amount is 950.00"}, mails.Select(Function(m) m.Value(Of String)("mail_subject")))
+        Assert.All(mails, Sub(m)
+                              Assert.Equal("owner@acme.test", m.Value(Of String)("reply_to"))
+                              Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(m.Value(Of String)("invoice_file")), 0, 4))
+                          End Sub)
+    End Sub
+
     ''' <summary>Stops the ZalreMex that the program started.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         StandIn.StopZalreMex()

@@ -1,6 +1,9 @@
 Imports Newtonsoft.Json.Linq
 
-''' <summary>Messages to customers, sent through the SMS provider set in Settings > Message Settings > Configure.</summary>
+''' <summary>
+''' Messages to customers, sent through the SMS provider set in Settings > Message Settings > Configure, and a sale's
+''' e-invoice, registered through the partner API: both against the web services stand-in.
+''' </summary>
 <Collection("Program")>
 Public Class MessageJobTests
     Private ReadOnly p As Program
@@ -50,5 +53,66 @@ Public Class MessageJobTests
         Assert.Equal("key-42", sms.Value(Of String)("apikey"))
         Assert.Equal("MSGCO", sms.Value(Of String)("sender"))
         Assert.Equal("Hi Ravi Stores, this is Message Co. Outstanding amount is 250.00", sms.Value(Of String)("text"))
+    End Sub
+    <Fact>
+    Public Sub EInvoiceOfASaleIsStoredOnTheVoucherOnceEInvoicingIsOn()
+        StandIn.Start()
+        p.NewCompany("EInvoice Co", Sub(f)
+                                        f.cmbCountryList.Text = "India"
+                                        f.chkEnableGSTIndia.Checked = True
+                                        f.txtRegnNumber.Text = "27AAPFU0939F1ZV"
+                                    End Sub)
+        p.InDialog(Of frmCreateAccount)(Sub(f)
+                                            f.txtAccountName.Text = "Ravi Stores"
+                                            f.txtTaxRegn.Text = "29AABCR1234F1Z5"
+                                            f.cmdSaveAccount.PerformClick()
+                                        End Sub)
+        p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateCustomerToolStripMenuItem.PerformClick())
+        p.InDialog(Of frmCreateVoucher)(Sub(f)
+                                            f.cmbSearchByDebit1.Text = "Ravi Stores"
+                                            f.cmbSearchToCredit1.Text = "Sales"
+                                            f.txtAmount.Text = "2500"
+                                            f.cmdSaveCreateVoucher.PerformClick()
+                                        End Sub)
+        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick())
+        p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
+        p.WaitForDialogs()
+        Dim vId = CStr(Program.Query("SELECT MAX(v_id) FROM vouchers WHERE v_type = 'Sales'"))
+        Dim onSale = Sub(user As Action(Of frmDGAllAccountsNew))
+                         p.InDialog(Of frmDGAllAccountsNew)(Sub(f)
+                                                                f.dgTransactions.CurrentCell = f.dgTransactions.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(5).Value) = vId).Cells(0)
+                                                                user(f)
+                                                                f.quitToolbarButton.PerformClick()
+                                                            End Sub)
+                         p.Run(Sub() Program.Forms.frmNewMainMenu.ViewAllAccountsToolStripMenuItem.PerformClick())
+                         p.WaitForDialogs()
+                     End Sub
+
+        ' E-invoicing is off: the sale's EInvoice is refused.
+        onSale(Sub(f) f.EInvoiceToolStripMenuItem.PerformClick())
+        Assert.Contains(p.TakeMessages(), Function(m) m.StartsWith("operation failed: 1081"))
+        Assert.Empty(StandIn.Sent("einvoiceapi"))
+
+        ' Company settings turn it on; the e-invoice is stored on the sale, which then warns before an edit.
+        p.InDialog(Of frmCreateCompany)(Sub(f)
+                                            f.chkEnableEInvoice.Checked = True
+                                            f.cmdSaveCreateCompany.PerformClick()
+                                        End Sub)
+        p.Answer("Yes") ' to go on with an e-mail address not verified online
+        p.Run(Sub() Program.Forms.frmNewMainMenu.CompanySettingsToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.Answer("No") ' not to edit the e-invoiced sale
+        onSale(Sub(f)
+                   f.EInvoiceToolStripMenuItem.PerformClick()
+                   f.EditToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim shown = p.TakeMessages()
+        Assert.Contains(shown, Function(m) m.StartsWith("operation success: 1020"))
+        Assert.Contains(shown, Function(m) m.Contains("e-invoice has already generated"))
+        Dim sent = JObject.Parse(StandIn.Sent("einvoiceapi").Last())
+        Assert.Equal({"27AAPFU0939F1ZV", "29AABCR1234F1Z5"}, {sent.SelectToken("data.fromGstin").ToString(), sent.SelectToken("data.toGstin").ToString()})
+        Assert.Equal(2500D, sent.SelectToken("data.totInvValue").Value(Of Decimal)())
+        Dim stored = Program.Table("SELECT e_invoice_ack_no, e_invoice_ack_date, e_invoice_irn, e_invoice_signed_invoice, e_invoice_signed_qrcode FROM vouchers WHERE v_id = @p0", vId)
+        Assert.Equal(stored.Columns.Cast(Of DataColumn).Select(Function(c) sent.Value(Of String)(c.ColumnName)), stored.Rows(0).ItemArray.Select(Function(v) CStr(v)))
     End Sub
 End Class
