@@ -67,7 +67,10 @@ Public Class PrintJobTests
         vouchers.itemAndTax()
         ' Tools > Item Barcode Printing: two labels of the pen, with a barcode the program makes for it.
         Dim page As Bitmap = Nothing
+        Dim fits As Boolean, captions As String() = Nothing
         p.InDialog(Of frmBarcodeGenerator)(Sub(f)
+                                               fits = f.MenuStrip1.Top = 0 AndAlso f.SplitContainer1.Top >= f.ToolStrip1.Bottom AndAlso f.SplitContainer1.Bottom <= f.ClientSize.Height
+                                               captions = {f.Label1.Text, f.Label2.Text, f.Label3.Text, f.Label4.Text, f.Label6.Text, f.Label8.Text}
                                                Dim row = f.dgInventoryItems.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("itemName").Value) = "Pen")
                                                row.Cells("checkbox").Value = True
                                                row.Cells("qty").Value = "2"
@@ -80,6 +83,9 @@ Public Class PrintJobTests
         p.Run(Sub() main().ItemBarcodePrintingBetaToolStripMenuItem.PerformClick())
         p.WaitForDialogs()
         p.NoFailures()
+        ' The screen opens with its menu and toolbar on top and the rest below them inside the form, each field captioned.
+        Assert.True(fits)
+        Assert.DoesNotContain("", captions)
         Dim barcode = CStr(Program.Query("SELECT barcode FROM item_measure WHERE item = 'Pen'"))
         Assert.NotEmpty(barcode)
         ' Each of the first two label places on the sheet holds a Code 128 of that barcode.
