@@ -46,12 +46,12 @@ Public Class frmBankReconciliation
 
     Private Sub frmBankReconciliation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Without permission the form hides, closes and disposes itself during Load, and no
+        ' Without permission the form hides and closes itself during Load, and no
         ' transactions are loaded.
         If checkPermisions(Me.Name, "", "", "", True) = False Then
             Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
             loadControlsLanguage(Me)
             dgPayments.DefaultCellStyle.WrapMode = DataGridViewTriState.True

@@ -10,7 +10,7 @@ Public Class frmChequeManager
         If checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 

@@ -20,7 +20,7 @@ Public Class frmCreateAccount
         If AppUserPermissions.checkPermisions(Me.Name, oldAccountName, "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         cmbDrCr.Items.AddRange(New String() {"Dr", "Cr"})

@@ -25,7 +25,7 @@ Partial Public Class frmCreateCompany
         If checkPermisions(Me.Name, alteration, "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 

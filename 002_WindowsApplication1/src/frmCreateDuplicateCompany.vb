@@ -23,7 +23,7 @@ Public Class frmCreateDuplicateCompany
         If AppUserPermissions.checkPermisions(Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         adjustForm(Me, False, True)

@@ -57,7 +57,7 @@ Partial Public Class frmCreateEmployee
         If Not checkPermisions(Me.Name, "", "", "", True) Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
 
             Dim objCmgr As New AppCountryDetails.CountryDetails

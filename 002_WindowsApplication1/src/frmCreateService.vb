@@ -17,7 +17,7 @@ Public Class frmCreateService
         If AppUserPermissions.checkPermisions(Me.Name, oldServiceName, "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         cmdDeleteService.Visible = (oldServiceName <> "")

@@ -17,7 +17,7 @@ Public Class frmCreateUnitsOfMeasure
         If AppUserPermissions.checkPermisions(Me.Name, oldUOM, "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         For Each u As struct_unit In loadUnits().Values

@@ -28,7 +28,7 @@ Partial Public Class frmCreateVoucher
         If Not checkPermisions(Me.Name, voucherValueToBeSendToCheckPermission, voucherTypeForCreateVoucher, voucherSubTypeForCreateVoucher, True) Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 
@@ -46,7 +46,7 @@ Partial Public Class frmCreateVoucher
                 End If
                 Me.Hide()
                 Me.Close()
-                Me.Dispose()
+                Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
                 Exit Sub
             End If
         Else

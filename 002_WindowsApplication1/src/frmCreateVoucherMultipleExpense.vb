@@ -23,7 +23,7 @@ Public Class frmCreateVoucherMultipleExpense
         If AppUserPermissions.checkPermisions(Me.Name, If(createDuplicate, "", edit_voucher_no_string), vType, voucherSubTypeForCreateVoucher, True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         Me.Text = vType

@@ -75,13 +75,13 @@ Public Class frmCreateWarehouse
         If oldWId <> -1 Then
             ss = oldWId
         End If
-        ' If permission is denied, the form disposes itself during Load. Exit Sub stops the rest
-        ' of Load from touching the disposed controls.
+        ' If permission is denied, the form closes itself during Load. Exit Sub stops the rest
+        ' of Load from touching the closed form.
         Dim r As Boolean = AppUserPermissions.checkPermisions(Me.Name, ss, "", "", True)
         If r = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         If oldWId <> "-1" Then

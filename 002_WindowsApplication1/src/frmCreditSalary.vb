@@ -20,7 +20,7 @@ Public Class frmCreditSalary
         If AppUserPermissions.checkPermisions(Me.Name, If(createDuplicate OrElse edit_s_v_id = 0, "", CStr(edit_s_v_id)), _v_type_journal, "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         dgSalary.Columns.Add("salaryHead", convertToSecondryLanguage("salary_head"))

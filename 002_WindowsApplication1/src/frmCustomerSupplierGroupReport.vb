@@ -221,7 +221,7 @@ Public Class frmCustomerSupplierGroupReport
         If Not checkPermisions(Me.Name, "", "", "", True) Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Return
         End If
         Dim gn As New AppDataHelper

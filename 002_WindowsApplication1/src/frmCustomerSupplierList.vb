@@ -88,7 +88,7 @@ Public Class frmCustomerSupplierList
         If checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         loadControlsLanguage(Me)

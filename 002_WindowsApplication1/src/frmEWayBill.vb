@@ -17,7 +17,7 @@ Public Class frmEWayBill
         If AppUserPermissions.checkPermisions(Me.Name, v_id, _v_type_sales, "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         ' Transport modes in the order of their codes 1 to 4.

@@ -56,7 +56,7 @@ Public Class frmGSTR2AReconcilanciliationReport
         If Not AppUserPermissions.checkPermisions(Me.Name, Me.Text) Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
             Me.KeyPreview = True
             'set field language

@@ -83,7 +83,7 @@ Public Class frmImportCustomerSupplier
         If Not AppUserPermissions.checkPermisions(Me.Name, "", "", "") Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Return
         End If
         ' Save treats only the text "Supplier" as a creditor, so index 0 must be the customer

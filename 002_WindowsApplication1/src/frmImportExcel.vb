@@ -415,7 +415,7 @@ Public Class frmImportExcel
         If AppUserPermissions.checkPermisions(Me.Name) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         ' Must be set before any paste, because pasteButton validates line width against it.

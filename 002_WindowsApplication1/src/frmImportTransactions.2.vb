@@ -11,7 +11,7 @@ Partial Public Class frmImportTransactions
         If AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
 
             If importType = 0 Then

@@ -12,7 +12,7 @@ Public Class frmItemCategorySubcategory
         If AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         loadCategories()

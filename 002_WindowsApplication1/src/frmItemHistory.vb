@@ -113,7 +113,7 @@ Public Class frmItemHistory
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 

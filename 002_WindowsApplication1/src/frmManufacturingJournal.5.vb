@@ -16,7 +16,7 @@ Partial Public Class frmManufacturingJournal
         If checkPermisions(Me.Name, voucherNumber, "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 
@@ -31,7 +31,7 @@ Partial Public Class frmManufacturingJournal
                        getErrorCode("1022", ManufacturingJournal_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                 Me.Hide()
                 Me.Close()
-                Me.Dispose()
+                Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
                 Exit Sub
             End If
         Else

@@ -77,7 +77,12 @@ Partial Public Class frmNewMainMenu
             Dim frm As New frmBetaSoftwareProgram()
             frm.ShowDialog(Me)
         ElseIf sender Is CalcToolStripMenuItem Then
-            Process.Start("calc.exe")
+            Try
+                Process.Start("calc.exe")
+            Catch ex As Exception
+                Dim logTextFile As New LogFile
+                logTextFile.writeExceptionToLogFile(ex)
+            End Try
         ElseIf fname = "" OrElse Not LicenseVerified Then
             Exit Sub
         ElseIf sender Is CompanySettingsToolStripMenuItem Then

@@ -158,7 +158,7 @@ Public Class frmOtherChargesExtendedCreateVoucher
         If Not AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 

@@ -35,7 +35,7 @@ Public Class frmPOSOList
         If AppUserPermissions.checkPermisions(Me.Name, "", permission, "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
             isFirstTimeLoad = True
 

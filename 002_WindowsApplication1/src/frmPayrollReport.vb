@@ -48,7 +48,7 @@ Public Class frmPayrollReport
         If Not AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 

@@ -8,8 +8,8 @@ Public Class frmRatioAnalysis
         ' The permission for this viewer depends on the report title.
         If checkPermisions(Me.Name, Me.Text, "", "", True) = False Then
             Me.Hide()
-            Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Close))
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Return
         End If
 

@@ -8,8 +8,8 @@ Public Class frmReconcile
     Private Sub frmReconcile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
-            Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Close))
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Return
         End If
         loadControlsLanguage(Me)

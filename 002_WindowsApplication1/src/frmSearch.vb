@@ -15,7 +15,7 @@ Public Class frmSearch
         If AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         chkSearchInAccounts.Checked = searchInAccounts

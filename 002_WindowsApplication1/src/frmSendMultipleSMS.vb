@@ -39,7 +39,7 @@ Public Class frmSendMultipleSMS
         ' All three settings must be non-empty, or the form closes before anything can be sent.
         If (My.Settings.MessageApiURL = "") Or (senderID = "") Or websiteName = "" Then
             MsgBox(convertToSecondryLanguage("1354") & vbCrLf & vbCrLf & "ERRCODE: " & getErrorCode("1354", SendMultipleSMS_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
-            Call QuitToolStripMenuItem_Click(sender, e)
+            Me.BeginInvoke(New MethodInvoker(Sub() QuitToolStripMenuItem_Click(sender, e)))
             Exit Sub
         End If
 

@@ -445,7 +445,7 @@ Public Class frmSplitCompany
         If AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         txtFileName.Text = frmNewMainMenu.fname

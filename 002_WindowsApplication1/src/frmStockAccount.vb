@@ -41,7 +41,7 @@ Public Class frmStockAccount
         If Not AppUserPermissions.checkPermisions(Me.Name, uniqueId, "", "", True) Then
             Me.Hide()
             Me.Close()
-            MyBase.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Return
         End If
 

@@ -16,7 +16,7 @@ Public Class frmStockJournal
         If AppUserPermissions.checkPermisions(Me.Name, If(createDuplicate, "", edit_voucher_no), v_type, "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         Me.Text = v_type

@@ -23,7 +23,7 @@ Public Class frmSyncWithTallyExport
         If AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
             loadControlsLanguage(Me)
             With frmNewMainMenu

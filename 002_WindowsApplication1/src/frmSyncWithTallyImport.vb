@@ -100,7 +100,7 @@ Public Class frmSyncWithTallyImport
         If checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
             loadControlsLanguage(Me)
             Dim arr = New String() {"Ledger", "Inventory"}

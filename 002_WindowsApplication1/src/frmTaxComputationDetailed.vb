@@ -145,7 +145,7 @@ Public Class frmTaxComputationDetailed
         If checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 

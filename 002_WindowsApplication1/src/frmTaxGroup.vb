@@ -104,7 +104,7 @@ Public Class frmTaxGroup
         If checkPermisions(Me.Name, "", "", "", True) = False Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
         Else
             init()
             loadControlsLanguage(Me)

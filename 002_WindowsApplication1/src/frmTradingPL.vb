@@ -50,7 +50,7 @@ Public Class frmTradingPL
         If Not AppUserPermissions.checkPermisions(Me.Name, "", "", "", True) Then
             Me.Hide()
             Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
 
