@@ -188,8 +188,8 @@ Module AppReportForms
     Public Function openReportForm(ByVal frm As Form, ByVal calToDate As DateTimePicker, Optional ByVal calFromDate As DateTimePicker = Nothing) As Boolean
         If checkPermisions(frm.Name, "", "", "", True) = False Then
             frm.Hide()
-            frm.Close()
-            frm.Dispose()
+            frm.BeginInvoke(New MethodInvoker(AddressOf frm.Close))
+            frm.BeginInvoke(New MethodInvoker(AddressOf frm.Dispose))
             Return False
         End If
         loadControlsLanguage(frm)
