@@ -17,13 +17,15 @@ Public Class RefusalTests
                       Dim main = Program.Forms.frmNewMainMenu
                       main.BalanceSheetToolStripMenuItem.PerformClick()
                       main.cmdDisplayReport.PerformClick()
+                      main.SalesRegisterToolStripMenuItem.PerformClick() ' refused in the shared report opening
+                      main.cmdDisplayReport.PerformClick()
                       main.UserManagementToolStripMenuItem.PerformClick()
                       main.CalcToolStripMenuItem.PerformClick()
                   End Sub)
         Finally
             p.Run(Sub() AppUserPermissions.setPermissions("admin", "admin", ""))
         End Try
-        Assert.Equal(2, p.TakeMessages().Count(Function(m) m.Contains(": 1523")))
+        Assert.Equal(3, p.TakeMessages().Count(Function(m) m.Contains(": 1523")))
         ' Another report opens, and the company closes.
         p.InDialog(Of frmTrialBalance)(Sub(f) f.Close())
         p.Run(Sub()
