@@ -9,6 +9,7 @@ Imports System.Threading
 ''' Message boxes are closed and kept in <see cref="Messages"/> so a test fails instead of waiting for a click.
 ''' </summary>
 Public Class Program
+    Implements IDisposable
 
     Public Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
     Public Shared ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "wa1-tests-" & Guid.NewGuid().ToString("N"))
@@ -288,6 +289,17 @@ Public Class Program
             End Using
         End Using
     End Function
+
+    ''' <summary>Ends the ZalreMex that the program started (a child of this test host), by its id, if a test left it running.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each entry In Directory.GetDirectories("/proc")
+            Try
+                If File.ReadAllText(Path.Combine(entry, "stat")).Split(")"c).Last().Split(" "c)(2) = CStr(Process.GetCurrentProcess().Id) AndAlso
+                    File.ReadAllText(Path.Combine(entry, "cmdline")).Contains("ZalreMex.exe") Then Process.GetProcessById(CInt(Path.GetFileName(entry))).Kill()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
 End Class
 
 <CollectionDefinition("Program")>
