@@ -931,6 +931,7 @@ Partial Public Class AppDataHelper
                 Return 6
             Case "poso"
                 frmPurchaseSaleOrder.edit_poso_number = description
+                frmPurchaseSaleOrder.orderTypePurchase = CStr(vchValue("SELECT v_type FROM " & PO_SO_VOUCHERS_TABLE & " WHERE v_id = @v_id;", "@v_id", description)) = _purchase_order
                 Return 7
         End Select
         Return 0

@@ -153,13 +153,15 @@ Partial Public Class frmNewMainMenu
     Private Sub createTransaction_Click(sender As Object, e As EventArgs) Handles ContraToolStripMenuItem.Click, toolbarCreateContra.Click, JournalToolStripMenuItem.Click, toolbarCreateJournal.Click,
             PaymentToolStripMenuItem.Click, toolbarCreatePaymentToSupplier.Click, ReceiptToolStripMenuItem1.Click, toolbarCreateReceiptFromCustomer.Click, PurchaseReturnToolStripMenuItem.Click, toolbarCreatePR.Click,
             SalesReturnToolStripMenuItem.Click, toolbarCreateSR.Click, PurchaseOrderToolStripMenuItem.Click, toolbarCreatePurchaseOrder.Click, SalesOrderToolStripMenuItem.Click, toolbarCreateEstimate.Click,
-            ManufacturingJournalToolStripMenuItem.Click, toolbarCreateMfgJournal.Click
+            ManufacturingJournalToolStripMenuItem.Click, toolbarCreateMfgJournal.Click, DeliveryChallanQuickMenu.Click
         refreshToolbarOf(sender)
         If fname = "" OrElse Not LicenseVerified Then Exit Sub
         If sender Is PaymentToolStripMenuItem OrElse sender Is toolbarCreatePaymentToSupplier Then
             frmTransactionTypeMenu.createPaymentToSupplier(sender, e)
         ElseIf sender Is ReceiptToolStripMenuItem1 OrElse sender Is toolbarCreateReceiptFromCustomer Then
             frmTransactionTypeMenu.createReceiptFromCustomer(sender, e)
+        ElseIf sender Is DeliveryChallanQuickMenu Then
+            frmTransactionTypeMenu.recordDeliveryChallan(sender, e)
         ElseIf sender Is ManufacturingJournalToolStripMenuItem OrElse sender Is toolbarCreateMfgJournal Then
             callCreateManufacturingJournal()
         ElseIf sender Is PurchaseOrderToolStripMenuItem OrElse sender Is toolbarCreatePurchaseOrder OrElse sender Is SalesOrderToolStripMenuItem OrElse sender Is toolbarCreateEstimate Then

@@ -464,7 +464,7 @@ Partial Class frmNewMainMenu
         '
         'QuickMenuToolStripMenuItem1
         '
-        Me.QuickMenuToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewsToolStripMenuItem, Me.RecordExpenseQuickMenu, Me.RecordIncomeQuickMenu, Me.ContraToolStripMenuItem, Me.PaymentToolStripMenuItem, Me.ReceiptToolStripMenuItem1, Me.JournalToolStripMenuItem, Me.RecordsGoodsInvoiceToolStripMenuItemQuickMenu, Me.RecordsGoodsPurchasedQuickMenu, Me.PurchaseOrderToolStripMenuItem, Me.SalesOrderToolStripMenuItem, Me.ManufacturingJournalToolStripMenuItem, Me.SalesReturnToolStripMenuItem, Me.PurchaseReturnToolStripMenuItem, Me.ToolStripMenuItem12, Me.ViewAllTransactionsQuickMenu, Me.ViewInventoryItemsToolStripMenuItem, Me.ViewAllAccountsToolStripMenuItem, Me.ToolStripMenuItem13, Me.ManageCategorySubcategoryToolStripMenuItem, Me.ImportRefreshToolStripMenuItem, Me.PeriodToolStripMenuItem, Me.ItemStockLevelEnquiryToolStripMenuItem})
+        Me.QuickMenuToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewsToolStripMenuItem, Me.RecordExpenseQuickMenu, Me.RecordIncomeQuickMenu, Me.ContraToolStripMenuItem, Me.PaymentToolStripMenuItem, Me.ReceiptToolStripMenuItem1, Me.JournalToolStripMenuItem, Me.RecordsGoodsInvoiceToolStripMenuItemQuickMenu, Me.DeliveryChallanQuickMenu, Me.RecordsGoodsPurchasedQuickMenu, Me.PurchaseOrderToolStripMenuItem, Me.SalesOrderToolStripMenuItem, Me.ManufacturingJournalToolStripMenuItem, Me.SalesReturnToolStripMenuItem, Me.PurchaseReturnToolStripMenuItem, Me.ToolStripMenuItem12, Me.ViewAllTransactionsQuickMenu, Me.ViewInventoryItemsToolStripMenuItem, Me.ViewAllAccountsToolStripMenuItem, Me.ToolStripMenuItem13, Me.ManageCategorySubcategoryToolStripMenuItem, Me.ImportRefreshToolStripMenuItem, Me.PeriodToolStripMenuItem, Me.ItemStockLevelEnquiryToolStripMenuItem})
         Me.QuickMenuToolStripMenuItem1.Name = "QuickMenuToolStripMenuItem1"
         resources.ApplyResources(Me.QuickMenuToolStripMenuItem1, "QuickMenuToolStripMenuItem1")
         '
@@ -568,6 +568,11 @@ Partial Class frmNewMainMenu
         '
         Me.RecordsGoodsInvoiceToolStripMenuItemQuickMenu.Name = "RecordsGoodsInvoiceToolStripMenuItemQuickMenu"
         resources.ApplyResources(Me.RecordsGoodsInvoiceToolStripMenuItemQuickMenu, "RecordsGoodsInvoiceToolStripMenuItemQuickMenu")
+        '
+        'DeliveryChallanQuickMenu
+        '
+        Me.DeliveryChallanQuickMenu.Name = "DeliveryChallanQuickMenu"
+        resources.ApplyResources(Me.DeliveryChallanQuickMenu, "DeliveryChallanQuickMenu")
         '
         'RecordsGoodsPurchasedQuickMenu
         '

@@ -22,6 +22,7 @@ Partial Class frmNewMainMenu
     Friend WithEvents RecordIncomeQuickMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RecordsGoodsPurchasedQuickMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RecordsGoodsInvoiceToolStripMenuItemQuickMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeliveryChallanQuickMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ViewAllTransactionsQuickMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ViewInventoryItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -347,6 +347,7 @@ Partial Class frmNewMainMenu
         Me.ReceiptToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.JournalToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RecordsGoodsInvoiceToolStripMenuItemQuickMenu = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DeliveryChallanQuickMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.RecordsGoodsPurchasedQuickMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.PurchaseOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SalesOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()

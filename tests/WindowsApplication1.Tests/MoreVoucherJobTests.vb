@@ -155,7 +155,7 @@ Public Class MoreVoucherJobTests
         p.NewCompany("Challan Co")
         vouchers.itemAndTax()
         newItem("Pen Refill")
-        Dim challan = vouchers.enter(Sub(m) m.DeliveryChallanToolStripMenuItem.PerformClick(), "Customer A", "Sales", Nothing,
+        Dim challan = vouchers.enter(Sub(m) Program.Forms.frmNewMainMenu.DeliveryChallanQuickMenu.PerformClick(), "Customer A", "Sales", Nothing,
                                      Sub(f)
                                          f.optCommonDiscount.Checked = True
                                          For Each item In {"Pen", "Pen Refill"}
