@@ -121,7 +121,7 @@ Module AppAPIs
         End Property
         Public ReadOnly Property BKWeb_URL As String
             Get
-                Return "https://syncapi.vendor.example/v1/"
+                Return If(System.Configuration.ConfigurationManager.AppSettings("BKWeb_URL"), "https://syncapi.vendor.example/v1/")
             End Get
         End Property
         Public ReadOnly Property BKAPI_DEVICEADD_URL_SUFFIX As String

@@ -24,8 +24,7 @@ Module AppUserPermissions
 
     ''' <summary>
     ''' The user fields are set in setPermissions, and isAdmin short-circuits every check.
-    ''' setPermissions never changes isAdmin2, so for non-admins the isAdmin2 screens depend on
-    ''' whatever else sets it.
+    ''' isAdmin2 is set where a company opens: True on the company's admin device.
     ''' </summary>
     Public currentUserRemarks As String
     Public currentUserName As String

@@ -196,6 +196,13 @@ Partial Public Class frmCreateCompany
             Dim fname As String = IO.Path.Combine(FileIO.SpecialDirectories.Desktop, txtCompanyName.Text + ".db_BookKeeper_Backup")
 
             If frmNewMainMenu.alterCompany = False Then
+                Dim u_current_time_stamp As Long = New AppAPIs.UnixTimeStamp().convertDateTimeToUnixTimestamp(Now)
+                Dim com_key_fr_bkweb As String = ""
+                ' The key is login email, company name and Unix timestamp in seconds, joined
+                ' by "_". Special characters are then replaced with "_", so the same name
+                ' created at another second gets a different key.
+                com_key_fr_bkweb = My.MySettings.Default.loginEmail + "_" + txtCompanyName.Text + "_" & u_current_time_stamp
+                com_key_fr_bkweb = replaceAllSpecialCharacters(com_key_fr_bkweb, "_")
                 If isBKWebModuleEnabled = True AndAlso chkCreateCompanyOnWeb.Checked = True Then
                     ' The subscription email is registered only while the field is editable. A
                     ' failed registration ends the save.
@@ -214,19 +221,15 @@ Partial Public Class frmCreateCompany
                         End If
                     End If
 
-                    Dim u_current_time_stamp As Long = New AppAPIs.UnixTimeStamp().convertDateTimeToUnixTimestamp(Now)
-                    Dim com_key_fr_bkweb As String = ""
-                    ' The key is login email, company name and Unix timestamp in seconds, joined
-                    ' by "_". Special characters are then replaced with "_", so the same name
-                    ' created at another second gets a different key.
-                    com_key_fr_bkweb = My.MySettings.Default.loginEmail + "_" + txtCompanyName.Text + "_" & u_current_time_stamp
-                    com_key_fr_bkweb = replaceAllSpecialCharacters(com_key_fr_bkweb, "_")
                     companyKeyForBKWeb = com_key_fr_bkweb
 
                     fname = IO.Path.Combine(FileIO.SpecialDirectories.Desktop, getUniqueDBName(txtCompanyName.Text.Trim) + ".bk")
                     isBKWebModeEnabled = True
 
                 Else
+                    ' A company kept on this PC registers, lists and numbers its single invoice
+                    ' series with its key.
+                    My.MySettings.Default.SingleSeries_Company_Key = com_key_fr_bkweb
                     isBKWebModeEnabled = False
                 End If
 

@@ -175,6 +175,9 @@ Partial Public Class frmNewMainMenu
         Else
             AppUserPermissions.setPermissions("admin", "admin", "")
         End If
+        ' The devices screen and the admin-device paths are for the company's admin device only.
+        If deviceId = "" Then deviceId = New AppAPIs.API_CONSTANTS().DEVICE_IMEI
+        AppUserPermissions.isAdmin2 = AppDevices.isThisDeviceAdmin(deviceId)
 
         My.Settings.LastOpenedCompany = fname
         My.Settings.Save()
@@ -443,7 +446,11 @@ Partial Public Class frmNewMainMenu
         ' The sync options screen chooses Dropbox or web sync; the screen of the chosen way opens next.
         frmSyncOptions.ShowDialog(Me)
         If My.Settings.syncMethod = 0 Then
-            frmAutoSync.ShowDialog(Me)
+            ' Enable or Disable Sync hands over the company's new copy, which the program goes on with.
+            If frmAutoSync.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                closeCompany(True, False)
+                processOpenCompany(autoSyncFormReplacedFile, False)
+            End If
         Else
             frmSyncCompanyQRCode.ShowDialog(Me)
         End If

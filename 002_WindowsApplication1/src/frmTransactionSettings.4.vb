@@ -34,14 +34,15 @@ Partial Public Class frmTransactionSettings
 
     ''' <summary>
     ''' Sends one voucher type's series (prefix and last number) to the web company, so every
-    ''' device continues from it.
+    ''' device continues from it. A company kept on this PC registers its sales series under its
+    ''' single-series key.
     ''' </summary>
     Private Sub btnSaveSeries_Click(sender As Object, e As EventArgs) Handles btnSaveContra.Click, btnSaveDeliveryChallan.Click, btnSaveEstimate.Click, btnSaveJournal.Click,
             btnSaveManufacturingJournal.Click, btnSavePayment.Click, btnSavePurchase.Click, btnSavePurchaseOrder.Click, btnSavePurchaseReturn.Click, btnSaveReceipt.Click,
             btnSaveSaleReturn.Click, btnSaveSales.Click, btnSaveStockAdjustment.Click, btnSaveStockJournal.Click
         Dim series As KeyValuePair(Of String, Control()) = voucherSeriesFields().First(Function(kv) kv.Value(3) Is sender)
         Me.Cursor = Cursors.WaitCursor
-        If registerCompanyForSingleSeries(series.Value(1).Text, companyKeyForBKWeb, series.Value(0).Text, series.Key) Then
+        If registerCompanyForSingleSeries(series.Value(1).Text, If(isBKWebModeEnabled, companyKeyForBKWeb, My.Settings.SingleSeries_Company_Key), series.Value(0).Text, If(isBKWebModeEnabled, series.Key, "")) Then
             If currentValueForSingleSeriesHashMap IsNot Nothing Then currentValueForSingleSeriesHashMap(series.Key) = New structVoucherSeries(series.Value(0).Text, series.Value(1).Text)
             MsgBox(convertToSecondryLanguage("1020"), MsgBoxStyle.Information, _msgBoxOperationSuccess)
         Else

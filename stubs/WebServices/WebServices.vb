@@ -49,6 +49,12 @@ Module WebServices
                 reply(context, 200, masterSync(path, req.QueryString))
             ElseIf path.Contains("/invoices/") Then
                 reply(context, 200, invoice(path))
+            ElseIf path.EndsWith("/voucherserieslist") Then
+                ' The company's series, the last registered of each voucher type (registerserial's is the sales series).
+                Dim key As New Specialized.NameValueCollection From {{"company_key", req.QueryString("company_key")}}
+                Dim series = find(path.Replace("/voucherserieslist", "/registerserial"), key).Concat(find(path.Replace("/voucherserieslist", "/registerserialnew"), key)).
+                    Select(Function(r) New JObject From {{"v_type", If(r.Value(Of String)("v_type"), "Sales")}, {"invoiceSr", r("series")}, {"invoiceSrNo", r("col_sr_no")}})
+                reply(context, 200, New JObject From {{"error", False}, {"data", New JArray(series.GroupBy(Function(r) r.Value(Of String)("v_type")).Select(Function(g) g.Last()))}})
             Else
                 reply(context, 200, New JObject From {{"error", False}, {"data", New JArray(find(path, req.QueryString))}})
             End If

@@ -113,6 +113,24 @@ Public Class AdminJobTests
     End Sub
 
     <Fact>
+    Public Sub AdminDevicesUserIconOpensTheDevicesScreen()
+        ' A new company with a password makes this device its admin device.
+        p.NewCompany("Devices Co", Sub(f)
+                                       f.chkEnableCompanyPassword.Checked = True
+                                       f.txtNewPassword.Text = "boss1" : f.txtRepeatPassword.Text = "boss1"
+                                   End Sub)
+        Dim listed = 0
+        p.InDialog(Of frmDevicesDetail)(Sub(f)
+                                            listed = f.dgDevices.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                                            f.Close()
+                                        End Sub)
+        p.Run(Sub() main().imgUserLoggedIn.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Assert.Equal(1, listed)
+    End Sub
+
+    <Fact>
     Public Sub InvoiceTemplateSettingsAreSavedAndReloaded()
         p.NewCompany("Template Co")
         Dim footer = "Goods once sold are not taken back"

@@ -27,4 +27,38 @@ Public Class SettingJobTests
         ' Back as they were (the POS option turns on others too), for the vouchers of the other tests.
         putBack()
     End Sub
+
+    <Fact>
+    Public Sub SingleSeriesOfALocalCompanyIsKeptListedAndNumbersTheNextInvoice()
+        StandIn.Start()
+        p.NewCompany("Series Co")
+        Dim putBack = Program.KeptSettings()
+        Dim listed As String = Nothing
+        Try
+            p.InDialog(Of frmTransactionSettings)(Sub(f)
+                                                      f.chkEnableSingleSeriesInvoicing.Checked = True
+                                                      f.TabControl1.SelectedTab = f.tabPageVoucherSeries
+                                                      f.txtSalesPrefix.Text = "INV-" : f.txtSalesNumber.Text = "100"
+                                                      f.btnSaveSales.PerformClick()
+                                                      f.cmdSaveCreateVoucher.PerformClick()
+                                                  End Sub)
+            p.Run(Sub() Program.Forms.frmNewMainMenu.TransactionsSettingsToolStripMenuItem.PerformClick())
+            p.WaitForDialogs()
+            p.NoFailures()
+            Assert.True(Program.Settings.Enable_SingleSeries_For_Invoicing)
+            ' Opened again, the screen lists the series registered.
+            p.InDialog(Of frmTransactionSettings)(Sub(f)
+                                                      f.TabControl1.SelectedTab = f.tabPageVoucherSeries
+                                                      listed = f.txtSalesPrefix.Text & f.txtSalesNumber.Text
+                                                      f.cmdCancel.PerformClick()
+                                                  End Sub)
+            p.Run(Sub() Program.Forms.frmNewMainMenu.TransactionsSettingsToolStripMenuItem.PerformClick())
+            p.WaitForDialogs()
+            Assert.Equal("INV-100", listed)
+            Dim sale = New VoucherJobTests(p).enter(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Customer A", "Sales", "500")
+            Assert.Equal("INV-101", Program.Query("SELECT vch_no FROM vouchers WHERE v_id = @p0", sale("v_id")))
+        Finally
+            putBack()
+        End Try
+    End Sub
 End Class

@@ -65,6 +65,37 @@ Public Class SyncJobTests
         Assert.Equal({key, "Ravi Traders", "Sales", "1500"}, {voucher("company_key").ToString(), voucher("debit").ToString(), voucher("credit").ToString(), voucher("amount").ToString()})
     End Sub
 
+    <Fact>
+    Public Sub EnableSyncGoesOnWithTheSyncedCopy()
+        p.NewCompany("Synced Co")
+        ' Dropbox tells where its folder is in info.json; here the folder is a plain local folder.
+        Dim dropbox = Path.Combine(Program.Home, "Dropbox")
+        Directory.CreateDirectory(Path.Combine(dropbox, "Apps", "Book Keeper App"))
+        Dim info = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Dropbox", "info.json")
+        Directory.CreateDirectory(Path.GetDirectoryName(info))
+        IO.File.WriteAllText(info, "{""personal"":{""path"":""" & dropbox & """}}")
+        Dim copy = Path.Combine(dropbox, "Apps", "Book Keeper App", Path.GetFileNameWithoutExtension(frmNewMainMenu.fname) & ".db")
+        Dim putBack = Program.KeptSettings()
+        p.InDialog(Of frmSyncOptions)(Sub(f)
+                                          f.optDropboxSync.Checked = True
+                                          f.cmdSaveCreateVoucher.PerformClick()
+                                      End Sub)
+        p.InDialog(Of frmAutoSync)(Sub(f)
+                                       f.cmdEnableSync.Visible = True ' as on Windows, whose folder check reads "\" separators
+                                       f.cmdEnableSync.PerformClick()
+                                   End Sub)
+        Try
+            p.Run(Sub() Program.Forms.frmNewMainMenu.SyncAcrossDevicesToolStripMenuItem.PerformClick())
+            p.WaitForDialogs()
+        Finally
+            IO.File.Delete(info) ' Dropbox is not there for the other tests.
+            putBack()
+        End Try
+        p.NoFailures()
+        Assert.Equal(copy, frmNewMainMenu.fname.Replace("\", "/"))
+        Assert.Equal("Synced Co", Program.Query("SELECT c_name FROM company"))
+    End Sub
+
     ''' <summary>Closes the company (Company > Close) and stops ZalreMex with the program's own call.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         p.CloseCompany()
