@@ -115,10 +115,10 @@ Public Class AdminJobTests
     <Fact>
     Public Sub AdminDevicesUserIconOpensTheDevicesScreen()
         ' A new company with a password makes this device its admin device.
-        p.NewCompany("Devices Co", Sub(f)
-                                       f.chkEnableCompanyPassword.Checked = True
-                                       f.txtNewPassword.Text = "boss1" : f.txtRepeatPassword.Text = "boss1"
-                                   End Sub)
+        p.NewCompany("Admin Device Co", Sub(f)
+                                            f.chkEnableCompanyPassword.Checked = True
+                                            f.txtNewPassword.Text = "boss1" : f.txtRepeatPassword.Text = "boss1"
+                                        End Sub)
         Dim listed = 0
         p.InDialog(Of frmDevicesDetail)(Sub(f)
                                             listed = f.dgDevices.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
