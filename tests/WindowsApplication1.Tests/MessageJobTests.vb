@@ -68,16 +68,7 @@ Public Class MessageJobTests
                                             f.cmdSaveAccount.PerformClick()
                                         End Sub)
         p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateCustomerToolStripMenuItem.PerformClick())
-        p.InDialog(Of frmCreateVoucher)(Sub(f)
-                                            f.cmbSearchByDebit1.Text = "Ravi Stores"
-                                            f.cmbSearchToCredit1.Text = "Sales"
-                                            f.txtAmount.Text = "2500"
-                                            f.cmdSaveCreateVoucher.PerformClick()
-                                        End Sub)
-        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick())
-        p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
-        p.WaitForDialogs()
-        Dim vId = CStr(Program.Query("SELECT MAX(v_id) FROM vouchers WHERE v_type = 'Sales'"))
+        Dim vId = CStr(New VoucherJobTests(p).enter(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Ravi Stores", "Sales", "2500")("v_id"))
         Dim onSale = Sub(user As Action(Of frmDGAllAccountsNew))
                          p.InDialog(Of frmDGAllAccountsNew)(Sub(f)
                                                                 f.dgTransactions.CurrentCell = f.dgTransactions.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(5).Value) = vId).Cells(0)

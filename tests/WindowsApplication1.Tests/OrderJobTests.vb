@@ -7,12 +7,8 @@ Public Class OrderJobTests
         p = program
     End Sub
 
-    <Fact>
-    Public Sub PurchaseOrderMadeAndConvertedToPurchase()
-        p.NewCompany("Orders Co")
-        Dim main = Function() Program.Forms.frmNewMainMenu
-        Dim vouchers As New VoucherJobTests(p)
-        vouchers.itemAndTax()
+    ''' <summary>A purchase order of a Pen for Supplier A, made from the main menu's Purchase Order.</summary>
+    Private Sub orderPen()
         p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
                                                 f.cmbSearchByDebit1.Text = "Supplier A"
                                                 f.cmbInventoryItem1.Text = "Pen"
@@ -20,8 +16,17 @@ Public Class OrderJobTests
                                                 f.txtNarration.Text = "restock"
                                                 f.cmdSaveCreateVoucher.PerformClick()
                                             End Sub)
-        p.Run(Sub() main().PurchaseOrderToolStripMenuItem.PerformClick())
+        p.Run(Sub() Program.Forms.frmNewMainMenu.PurchaseOrderToolStripMenuItem.PerformClick())
         p.WaitForDialogs()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderMadeAndConvertedToPurchase()
+        p.NewCompany("Orders Co")
+        Dim main = Function() Program.Forms.frmNewMainMenu
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
+        orderPen()
         p.NoFailures()
         Dim order = Program.Table("SELECT v_id, aname, amount, v_type, narration FROM po_so_vouchers").Rows.Cast(Of DataRow).Single()
         Assert.Equal({"Supplier A", "60", "PO", "restock"}, {order("aname"), CStr(CDbl(order("amount"))), order("v_type"), order("narration")})
@@ -53,14 +58,7 @@ Public Class OrderJobTests
         Dim main = Function() Program.Forms.frmNewMainMenu
         Dim vouchers As New VoucherJobTests(p)
         vouchers.itemAndTax()
-        p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
-                                                f.cmbSearchByDebit1.Text = "Supplier A"
-                                                f.cmbInventoryItem1.Text = "Pen"
-                                                Program.Press(f.cmbInventoryItem1, Keys.Enter)
-                                                f.txtNarration.Text = "restock"
-                                                f.cmdSaveCreateVoucher.PerformClick()
-                                            End Sub)
-        p.Run(Sub() main().PurchaseOrderToolStripMenuItem.PerformClick())
+        orderPen()
         Dim shown As String() = Nothing
         p.InDialog(Of frmPurchaseSaleOrder)(Sub(f)
                                                 shown = {f.cmbSearchByDebit1.Text, f.txtNarration.Text, CStr(f.DataGridView1.Rows.Count)}
