@@ -57,11 +57,7 @@ Public Class MessageJobTests
     <Fact>
     Public Sub EInvoiceOfASaleIsStoredOnTheVoucherOnceEInvoicingIsOn()
         StandIn.Start()
-        p.NewCompany("EInvoice Co", Sub(f)
-                                        f.cmbCountryList.Text = "India"
-                                        f.chkEnableGSTIndia.Checked = True
-                                        f.txtRegnNumber.Text = "27AAPFU0939F1ZV"
-                                    End Sub)
+        p.NewCompany("EInvoice Co", Program.GSTIndia)
         p.InDialog(Of frmCreateAccount)(Sub(f)
                                             f.txtAccountName.Text = "Ravi Stores"
                                             f.txtTaxRegn.Text = "29AABCR1234F1Z5"

@@ -110,11 +110,7 @@ Public Class MoreReportJobTests
 
     <Fact>
     Public Sub TaxRegisterCountsATaxGroupUnderItsAccounts()
-        p.NewCompany("Tax Group Co", Sub(f)
-                                         f.cmbCountryList.Text = "India"
-                                         f.chkEnableGSTIndia.Checked = True
-                                         f.txtRegnNumber.Text = "27AAPFU0939F1ZV"
-                                     End Sub)
+        p.NewCompany("Tax Group Co", Program.GSTIndia)
         Dim vouchers As New VoucherJobTests(p)
         vouchers.itemAndTax()
         ' One Pen at 100 with GST@18%, the group of CGST@9% and SGST@9%.

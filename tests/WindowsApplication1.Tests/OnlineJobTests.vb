@@ -59,11 +59,7 @@ Public Class OnlineJobTests
 
     <Fact>
     Public Sub EWayBillAndWhatsAppReminderFromASalesInvoiceInTheTransactionsList()
-        p.NewCompany("Dispatch Co", Sub(f)
-                                        f.cmbCountryList.Text = "India"
-                                        f.chkEnableGSTIndia.Checked = True
-                                        f.txtRegnNumber.Text = "27AAPFU0939F1ZV"
-                                    End Sub)
+        p.NewCompany("Dispatch Co", Program.GSTIndia)
         p.InDialog(Of frmCreateAccount)(Sub(f)
                                             f.txtAccountName.Text = "Ravi Stores"
                                             f.txtPhone.Text = "5550111"

@@ -223,6 +223,13 @@ Public Class Program
         Return TakeMessages()
     End Function
 
+    ''' <summary>The company screen filled for GST in India, under GSTIN 27AAPFU0939F1ZV.</summary>
+    Public Shared ReadOnly GSTIndia As Action(Of frmCreateCompany) = Sub(f)
+                                                                         f.cmbCountryList.Text = "India"
+                                                                         f.chkEnableGSTIndia.Checked = True
+                                                                         f.txtRegnNumber.Text = "27AAPFU0939F1ZV"
+                                                                     End Sub
+
     ''' <summary>A click on a link label, as the user gives it.</summary>
     Public Shared Sub Click(link As LinkLabel)
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
