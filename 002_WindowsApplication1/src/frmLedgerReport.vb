@@ -119,9 +119,10 @@ Public Class frmLedgerReport
         cmbAccountName.Text = accName
         openReportForm(Me, calToDate, calFromDate)
         generateReport()
+        Dim pdfName As String = Me.Text & " - " & accName & ".pdf"
         Dim rep As New AppReports
-        rep.convertToPDF(reportUrl(webLedgerReport).AbsolutePath, Me.Text & " - " & accName & ".pdf")
-        Return IO.Path.Combine(myDocumentBKPath, Me.Text & " - " & accName & ".pdf")
+        rep.convertToPDF(reportUrl(webLedgerReport).AbsolutePath, pdfName)
+        Return IO.Path.Combine(myDocumentBKPath, pdfName)
     End Function
 
     Private Sub cmdSendEmail_Click(sender As Object, e As EventArgs) Handles cmdSendEmail.Click

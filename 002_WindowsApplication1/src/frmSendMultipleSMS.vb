@@ -113,6 +113,11 @@ Public Class frmSendMultipleSMS
     '06/05/2016. SMS sending will be done by backgroundWorker (frmNewMainMenu.sendSMSThread), instead of individually here
     Private Sub cmdSend_Click(sender As System.Object, e As System.EventArgs) Handles cmdSend.Click
         Me.Cursor = Cursors.WaitCursor
+        lblFailedCount.Text = 0
+        lblSendCount.Text = 0
+        ' Starts at the row count and drops by one in updateStatus for each row handled.
+        lblProcesssiongCount.Text = dgContactDetails.Rows.Count
+        txtLog.Text = ""
 
         If isSendViaSMS = True Then
 
@@ -120,11 +125,6 @@ Public Class frmSendMultipleSMS
             ProgressBar1.Maximum = 1000
             ProgressBar1.Minimum = 0
             ProgressBar1.Value = 0
-            lblFailedCount.Text = 0
-            lblSendCount.Text = 0
-            ' Starts at the row count and drops by one in updateStatus for each row handled.
-            lblProcesssiongCount.Text = dgContactDetails.Rows.Count
-            txtLog.Text = ""
             lblStatus.Visible = True
 
             For clientCount = 0 To dgContactDetails.Rows.Count - 1
@@ -134,13 +134,7 @@ Public Class frmSendMultipleSMS
                     If Not IsNothing(dgContactDetails.Rows(clientCount).Cells("contactNumber")) Then
 
                         If dgContactDetails.Rows(clientCount).Cells("contactNumber").Value <> "" Then
-                            Dim messageTemplateX As String = IIf(rdoSendOutstandingMessage.Checked = True, defaultMessageTemplate, customMessageTemplate)
-
-                            ' Replace is case-sensitive, and each call also scans text inserted by
-                            ' the calls before it, so the order of these three lines matters.
-                            messageTemplateX = messageTemplateX.Replace("%%amount%%", dgContactDetails.Rows(clientCount).Cells("amountString").Value)
-                            messageTemplateX = messageTemplateX.Replace("%%name%%", dgContactDetails.Rows(clientCount).Cells("displayName").Value)
-                            messageTemplateX = messageTemplateX.Replace("%%company%%", compName)
+                            Dim messageTemplateX As String = fillTemplate(IIf(rdoSendOutstandingMessage.Checked = True, defaultMessageTemplate, customMessageTemplate), dgContactDetails.Rows(clientCount))
 
                             Dim successX As Boolean = False
                             ' Any exception here leaves successX False, so the row is counted as
@@ -174,18 +168,13 @@ Public Class frmSendMultipleSMS
             lblStatus.Visible = False
 
         Else
-            lblFailedCount.Text = 0
-            lblSendCount.Text = 0
-            lblProcesssiongCount.Text = dgContactDetails.Rows.Count
-            txtLog.Text = ""
             For clientCount = 0 To dgContactDetails.Rows.Count - 1
                 Dim row As DataGridViewRow = dgContactDetails.Rows(clientCount)
-                Dim fill = Function(template As String) template.Replace("%%amount%%", row.Cells("amountString").Value).Replace("%%name%%", row.Cells("displayName").Value).Replace("%%company%%", compName)
                 Dim successX As Boolean = False
                 Try
                     If row.Cells("email").Value <> "" Then
-                        sendEmail(row.Cells("email").Value, compEmail, fill(IIf(rdoSendOutstandingMessage.Checked, defaultSubjectTemplate, customSubjectTemplate)),
-                                  fill(IIf(rdoSendOutstandingMessage.Checked, defaultMessageTemplate, customMessageTemplate)), row.Cells("emailAttachement").Value)
+                        sendEmail(row.Cells("email").Value, compEmail, fillTemplate(IIf(rdoSendOutstandingMessage.Checked, defaultSubjectTemplate, customSubjectTemplate), row),
+                                  fillTemplate(IIf(rdoSendOutstandingMessage.Checked, defaultMessageTemplate, customMessageTemplate), row), row.Cells("emailAttachement").Value)
                         successX = True
                     End If
                 Catch ex As Exception
@@ -198,6 +187,17 @@ Public Class frmSendMultipleSMS
 
         Me.Cursor = Cursors.Default
     End Sub
+
+    ''' <summary>
+    ''' The template with the row's amount and name and the company's name in place of their tokens.
+    ''' </summary>
+    Private Function fillTemplate(template As String, row As DataGridViewRow) As String
+        ' Replace is case-sensitive, and each call also scans text inserted by
+        ' the calls before it, so the order of these three lines matters.
+        template = template.Replace("%%amount%%", row.Cells("amountString").Value)
+        template = template.Replace("%%name%%", row.Cells("displayName").Value)
+        Return template.Replace("%%company%%", compName)
+    End Function
 
     'this accepts the name of the CLIENT/SUPPLIER/CUSTOMER that was sent an SMS/Email, it's current row in the grid, 
     'message (whether SMS or email) and success (whether successful or not). The last buauty is if the report is just for the grid alone and not 
