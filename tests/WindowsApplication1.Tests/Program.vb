@@ -75,6 +75,10 @@ Public Class Program
                            Dim count = dialogs.Count
                            dialogs.Clear()
                            answers.Clear()
+                           ' The windows just closed are freed now, while the program's thread waits: libgdiplus can
+                           ' crash when the finalizer frees a font while that thread draws.
+                           GC.Collect()
+                           GC.WaitForPendingFinalizers()
                            Return count
                        End Function)
         Assert.Equal(0, left)
