@@ -94,7 +94,6 @@ Partial Class frmMessageEmailSettings
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmMessageEmailSettings"
-        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Settings"
         CType(Me.dgSettings, System.ComponentModel.ISupportInitialize).EndInit()

@@ -55,6 +55,24 @@ Public Class MessageJobTests
         Assert.Equal("Hi Ravi Stores, this is Message Co. Outstanding amount is 250.00", sms.Value(Of String)("text"))
     End Sub
     <Fact>
+    Public Sub SettingsWindowLeavesNoWindowBehindOnSaveAndCancel()
+        p.NewCompany("Settings Co")
+        Dim closed As New List(Of Form)
+        p.InDialog(Of frmMessageEmailSettings)(Sub(f)
+                                                   closed.Add(f)
+                                                   f.cmdSave.PerformClick()
+                                               End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.ConfigureToolStripMenuItem.PerformClick())
+        p.InDialog(Of frmMessageEmailSettings)(Sub(f)
+                                                   closed.Add(f)
+                                                   f.cmdCancel.PerformClick()
+                                               End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.EmailSettingsToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        ' Closed, each keeps no window: one made anew while the form loads would stay on screen, answering nothing.
+        Assert.Equal({False, False}, p.Run(Function() closed.Select(Function(f) f.IsHandleCreated).ToArray()))
+    End Sub
+    <Fact>
     Public Sub EInvoiceOfASaleIsStoredOnTheVoucherOnceEInvoicingIsOn()
         StandIn.Start()
         p.NewCompany("EInvoice Co", Program.GSTIndia)
