@@ -294,6 +294,7 @@ Partial Class frmCreateEmployee
         DataGridViewCellStyle3.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Black
         Me.dgEmployee.RowsDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgEmployee.RowTemplate.Height = 26
         Me.dgEmployee.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgEmployee.StandardTab = True
         '
