@@ -1,3 +1,5 @@
+Imports System.Drawing
+
 ''' <summary>Payroll from the Tools menu: an employee with a salary structure, then their salary credited.</summary>
 <Collection("Program")>
 Public Class PayrollJobTests
@@ -48,4 +50,49 @@ Public Class PayrollJobTests
                           End Function))
         Assert.Equal(20000.0, CDbl(Program.Query("SELECT amount FROM salaryTransaction WHERE s_v_id = @p0 AND salaryHead = 'Basic Salary'", voucher("v_id"))))
     End Sub
+
+    <Fact>
+    Public Sub EmployeeListShowsEachAndOpensThePickedOne()
+        p.NewCompany("Staff Co")
+        Dim seen As New List(Of String)
+        p.InDialog(Of frmCreateEmployee)(Sub(f)
+                                             For Each emp In {"E1 Asha Rao", "E2 Ravi Menon"}
+                                                 f.ToolStripButton3.PerformClick() ' New
+                                                 f.txtEmpCode.Text = emp.Substring(0, 2)
+                                                 f.txtEmpName.Text = emp.Substring(3)
+                                                 f.cmbCountry.Text = "India"
+                                                 f.txtPhoneNumber.Text = "5550122"
+                                                 f.cmdSave.PerformClick()
+                                             Next
+                                             ' What the list shows on screen: each row's code and name, drawn in their cells.
+                                             f.dgEmployee.Refresh()
+                                             For Each row As DataGridViewRow In f.dgEmployee.Rows
+                                                 For Each column In {"empCode", "empName"}
+                                                     Dim cell = f.dgEmployee.GetCellDisplayRectangle(f.dgEmployee.Columns(column).Index, row.Index, False)
+                                                     seen.Add(CStr(row.Cells(column).Value) & If(drawn(f.dgEmployee, cell), "", " (blank)"))
+                                                 Next
+                                             Next
+                                             ' Picking the second: a click on its row, then Edit in the menu that opens.
+                                             f.dgEmployee.CurrentCell = f.dgEmployee.Rows(1).Cells("empCode")
+                                             f.empToolStripMenuEdit.PerformClick()
+                                             seen.Add(f.txtEmpCode.Text & " " & f.txtEmpName.Text)
+                                             f.quitToolbarButton.PerformClick() ' back to the list
+                                             f.quitToolbarButton.PerformClick()
+                                         End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.PayrollToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        Assert.Equal({"E1", "Asha Rao", "E2", "Ravi Menon", "E2 Ravi Menon"}, seen)
+    End Sub
+
+    ''' <summary>Whether the screen shows something drawn inside that part of the control: more than one colour within its border.</summary>
+    Private Shared Function drawn(c As Control, part As Rectangle) As Boolean
+        part.Inflate(-3, -3)
+        If part.Width < 1 OrElse part.Height < 1 Then Return False
+        Using shot As New Bitmap(part.Width, part.Height)
+            Using g = Graphics.FromImage(shot)
+                g.CopyFromScreen(c.PointToScreen(part.Location), Point.Empty, part.Size)
+            End Using
+            Return Enumerable.Range(0, part.Width * part.Height).Select(Function(i) shot.GetPixel(i Mod part.Width, i \ part.Width)).Distinct().Count() > 1
+        End Using
+    End Function
 End Class
