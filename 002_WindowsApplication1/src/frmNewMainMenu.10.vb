@@ -195,6 +195,8 @@ Partial Public Class frmNewMainMenu
         BookKeeperWebToolStripMenuItem.Visible = isBKWebModeEnabled
         toolStripBookKeeperWebFetch.Visible = isBKWebModeEnabled
         toolbarRefreshCompanyNew.Visible = True
+        imgUserLoggedIn.Visible = True
+        imgUserLoggedIn.Text = AppUserPermissions.currentUserName
         split3.Visible = True
         syncTimer.Enabled = True
         bkOpenedDate = Now

@@ -119,6 +119,14 @@ Public Class AdminJobTests
                                             f.chkEnableCompanyPassword.Checked = True
                                             f.txtNewPassword.Text = "boss1" : f.txtRepeatPassword.Text = "boss1"
                                         End Sub)
+        ' Closed and opened again (logging in), the icon names the user and opens the devices screen.
+        p.CloseCompany()
+        p.InDialog(Of frmCompanyLogin)(Sub(f)
+                                           f.txtPassword.Text = "boss1" : f.cmdLogin.PerformClick()
+                                       End Sub)
+        p.Run(Sub() main().OpenLastCompanyToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        Assert.Equal({"admin", "True"}, p.Run(Function() {main().imgUserLoggedIn.Text, CStr(main().imgUserLoggedIn.Available)}))
         Dim listed = 0
         p.InDialog(Of frmDevicesDetail)(Sub(f)
                                             listed = f.dgDevices.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
