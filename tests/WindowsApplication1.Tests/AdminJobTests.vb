@@ -1,4 +1,3 @@
-Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.Reflection
 

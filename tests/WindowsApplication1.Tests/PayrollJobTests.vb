@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ''' <summary>Payroll from the Tools menu: an employee with a salary structure, then their salary credited.</summary>
 <Collection("Program")>
 Public Class PayrollJobTests
