@@ -641,6 +641,7 @@ Public Class frmBarcodeGenerator
         ' print() must come first so the preview starts from sticker 1 on page 1.
         Call print()
         prnPreview.Document = prndoc
+        prnPreview.InvalidatePreview()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -648,6 +649,8 @@ Public Class frmBarcodeGenerator
         Me.Cursor = Cursors.WaitCursor
         ' Resets the counters a preview may have consumed, so the printout starts from sticker 1.
         Call print()
+        ' A drawn preview leaves its own controller on the document; the printout goes to the printer.
+        prndoc.PrintController = New StandardPrintController()
         prndoc.Print()
         Me.Cursor = Cursors.Default
     End Sub
@@ -833,6 +836,7 @@ Public Class frmBarcodeGenerator
             End If
             Call print()
             prnPreview.Document = prndoc
+            prnPreview.InvalidatePreview()
             Me.Cursor = Cursors.Default
         End If
     End Sub

@@ -66,7 +66,7 @@ Public Class PrintJobTests
         vouchers.itemAndTax()
         ' Tools > Item Barcode Printing: two labels of the pen, with a barcode the program makes for it.
         Dim page As Bitmap = Nothing
-        Dim fits As Boolean, captions As String() = Nothing
+        Dim fits As Boolean, captions As String() = Nothing, toPreview As Boolean? = Nothing, redrawn As Integer
         p.InDialog(Of frmBarcodeGenerator)(Sub(f)
                                                fits = f.MenuStrip1.Top = 0 AndAlso f.SplitContainer1.Top >= f.ToolStrip1.Bottom AndAlso f.SplitContainer1.Bottom <= f.ClientSize.Height
                                                captions = {f.Label1.Text, f.Label2.Text, f.Label3.Text, f.Label4.Text, f.Label6.Text, f.Label8.Text}
@@ -76,6 +76,20 @@ Public Class PrintJobTests
                                                f.SaveToolStripButton.PerformClick()
                                                f.PrintPreviewToolStripMenuItem.PerformClick() ' lays the labels out from the first
                                                page = printedPage(f.prndoc, 600, 1900, 600)
+                                               ' Bar Print once the preview is drawn: the job goes to the printer (stopped at its start,
+                                               ' as there is none), not into the preview; Apply Changes then draws the preview anew.
+                                               Dim drawPreview = Sub() f.prnPreview.DrawToBitmap(New Bitmap(f.prnPreview.Width, f.prnPreview.Height), f.prnPreview.ClientRectangle)
+                                               drawPreview()
+                                               Dim atStart As PrintEventHandler = Sub(s, e)
+                                                                                      toPreview = f.prndoc.PrintController.IsPreview
+                                                                                      e.Cancel = True
+                                                                                  End Sub
+                                               AddHandler f.prndoc.BeginPrint, atStart
+                                               f.toolBarPrint.PerformClick()
+                                               RemoveHandler f.prndoc.BeginPrint, atStart
+                                               AddHandler f.prndoc.BeginPrint, Sub() redrawn += 1
+                                               f.cmdApplyChanges.PerformClick()
+                                               drawPreview()
                                                f.CloseToolStripMenuItem.PerformClick()
                                            End Sub)
         p.Answer("Yes") ' to give the checked items barcodes
@@ -87,6 +101,8 @@ Public Class PrintJobTests
         Assert.DoesNotContain("", captions)
         Dim barcode = CStr(Program.Query("SELECT barcode FROM item_measure WHERE item = 'Pen'"))
         Assert.NotEmpty(barcode)
+        Assert.Equal(False, toPreview)
+        Assert.NotEqual(0, redrawn)
         ' Each of the first two label places on the sheet holds a Code 128 of that barcode.
         Dim reader As New BarcodeReader With {.Options = New Common.DecodingOptions With {.PossibleFormats = {BarcodeFormat.CODE_128}, .TryHarder = True}}
         For Each label In {New Rectangle(0, 0, 950, 600), New Rectangle(950, 0, 950, 600)}
