@@ -78,7 +78,11 @@ Public Class PrintJobTests
                                                page = printedPage(f.prndoc, 600, 1900, 600)
                                                ' Bar Print once the preview is drawn: the job goes to the printer (stopped at its start,
                                                ' as there is none), not into the preview; Apply Changes then draws the preview anew.
-                                               Dim drawPreview = Sub() f.prnPreview.DrawToBitmap(New Bitmap(f.prnPreview.Width, f.prnPreview.Height), f.prnPreview.ClientRectangle)
+                                               Dim drawPreview = Sub()
+                                                                     Using shot As New Bitmap(f.prnPreview.Width, f.prnPreview.Height)
+                                                                         f.prnPreview.DrawToBitmap(shot, f.prnPreview.ClientRectangle)
+                                                                     End Using
+                                                                 End Sub
                                                drawPreview()
                                                Dim atStart As PrintEventHandler = Sub(s, e)
                                                                                       toPreview = f.prndoc.PrintController.IsPreview
