@@ -460,6 +460,7 @@ Partial Module AppExportImport
             ' Each parameter name must match its placeholder in audit_sql. uid is the only field
             ' read with 1 as the second argument; every other field is read with 0.
             With comm
+                .CommandText = audit_sql
                 .Parameters.AddWithValue("@uid", GlobalDefines.extractJsonValueWithDefault(result("uid"), 1, False))
                 .Parameters.AddWithValue("@v_id", GlobalDefines.extractJsonValueWithDefault(result("v_id"), 0, False))
                 .Parameters.AddWithValue("@vch_no", GlobalDefines.extractJsonValueWithDefault(result("vch_no"), 0, False))
