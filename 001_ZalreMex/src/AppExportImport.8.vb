@@ -145,10 +145,11 @@ Partial Module AppExportImport
             If secondColumnNameToCheckForDelete <> "" Then
                 secondSqlStrPart = " AND " & secondColumnNameToCheckForDelete & " IN ("
             End If
+            Dim pairSqlStrPart As String = " AND (0"
             With cmd
                 ' One counter numbers both parameter lists, so @dataToDelete2 and
                 ' @secondDataToDelete2 come from the same JSON object. With two objects and a
-                ' second column, the text becomes "DELETE FROM t WHERE c IN (@dataToDelete1,
+                ' second column, the text starts "DELETE FROM t WHERE c IN (@dataToDelete1,
                 ' @dataToDelete2) AND c2 IN (@secondDataToDelete1, @secondDataToDelete2)".
                 Dim i As Integer = 0
                 For Each rowResult As JObject In arrResult
@@ -172,14 +173,14 @@ Partial Module AppExportImport
                             secondSqlStrPart &= ", @secondDataToDelete" & i
                         End If
                         .Parameters.AddWithValue("@secondDataToDelete" & i, extractJsonValueWithDefault(rowResult(secondColumnNameToCheckForDelete), 0, False))
+                        pairSqlStrPart &= " OR (" & columnNameToCheckForDelete & " = @dataToDelete" & i & " AND " & secondColumnNameToCheckForDelete & " = @secondDataToDelete" & i & ")"
                     End If
                 Next
                 ' This closes the first list before the second condition is added. The two IN
-                ' lists are tested separately, so a row matches when its first value is in the
-                ' first list and its second value is in the second list, even if the two come from
-                ' different objects.
+                ' lists are followed by a pair condition, so a row matches only when its first and
+                ' second values come from the same object.
                 If secondSqlStrPart <> "" Then
-                    sqlStr &= ")" & secondSqlStrPart
+                    sqlStr &= ")" & secondSqlStrPart & ")" & pairSqlStrPart
 
                 End If
                 .CommandText = sqlStr & ")"
