@@ -38,7 +38,7 @@ Partial Module AppExportImport
             For Each oneUOM As JObject In arrResult
                 Try
                     Dim isSimpleUnit As Integer = 0
-                    If IsNothing(oneUOM("isSimpleUnit").ToString()) = True Then
+                    If IsNothing(oneUOM("isSimpleUnit")) = True Then
                     Else
                         Integer.TryParse(oneUOM("isSimpleUnit").ToString, isSimpleUnit)
                     End If
