@@ -276,6 +276,16 @@ Public Class AppServerAPIs
             objHttpReq.ProtocolVersion = HttpVersion.Version10
             objHttpReq.KeepAlive = False
 
+            ' Each value in headers is read late-bound through header_key and header_value, so
+            ' every entry must expose both members. The hashtable key itself is ignored.
+            If headers IsNot Nothing Then
+                Dim enumerator As IDictionaryEnumerator = headers.GetEnumerator()
+                While enumerator.MoveNext()
+                    Dim head As DictionaryEntry = enumerator.Current
+                    objHttpReq.Headers.Add(head.Value.header_key, head.Value.header_value)
+                End While
+            End If
+
             ' Form encoding is used only when the content type matches this exact text and a
             ' hashtable is given; otherwise body is used. Keys and values are joined as
             ' "k1=v1&k2=v2" with no URL escaping, so callers must pass them already encoded.
@@ -293,19 +303,10 @@ Public Class AppServerAPIs
                     requestStream.Write(byteArray, 0, byteArray.Length)
                 End Using
             ElseIf body <> "" Then
-                Dim objStreamWriter = New StreamWriter(objHttpReq.GetRequestStream())
-                objStreamWriter.Write(body)
-                objStreamWriter.Flush()
-            End If
-
-            ' Each value in headers is read late-bound through header_key and header_value, so
-            ' every entry must expose both members. The hashtable key itself is ignored.
-            If headers IsNot Nothing Then
-                Dim enumerator As IDictionaryEnumerator = headers.GetEnumerator()
-                While enumerator.MoveNext()
-                    Dim head As DictionaryEntry = enumerator.Current
-                    objHttpReq.Headers.Add(head.Value.header_key, head.Value.header_value)
-                End While
+                Using objStreamWriter As New StreamWriter(objHttpReq.GetRequestStream())
+                    objStreamWriter.Write(body)
+                    objStreamWriter.Flush()
+                End Using
             End If
 
             ' GetResponse throws for 4xx and 5xx replies. An error status therefore never reaches
