@@ -46,6 +46,11 @@ Module AppAPIs
             If isacceptheader_required Then request.Accept = "application/json"
             request.ProtocolVersion = HttpVersion.Version10
             request.KeepAlive = False
+            If headers IsNot Nothing Then
+                For Each header As DictionaryEntry In headers
+                    request.Headers.Add(header.Value.header_key, header.Value.header_value)
+                Next
+            End If
             If ContentType = "application/x-www-form-urlencoded" AndAlso Not IsNothing(bodyDataHashMap) Then
                 postData = ""
                 For Each key In bodyDataHashMap.Keys
@@ -60,11 +65,7 @@ Module AppAPIs
                 Dim writer As New StreamWriter(request.GetRequestStream())
                 writer.Write(body)
                 writer.Flush()
-            End If
-            If headers IsNot Nothing Then
-                For Each header As DictionaryEntry In headers
-                    request.Headers.Add(header.Value.header_key, header.Value.header_value)
-                Next
+                writer.Close()
             End If
             Using response As HttpWebResponse = request.GetResponse()
                 Using reader As New StreamReader(response.GetResponseStream())
@@ -640,7 +641,7 @@ Module AppAPIs
                     If CStr(userJsonResponse.Property("os_type").Value) = CStr(WindowsDeviceType) Then
                         latest_version = userJsonResponse.Property("latest_version").Value.ToString
 
-                        If String.Compare(latest_version, currentVersion) > 0 Then
+                        If compareVersions(latest_version, currentVersion) > 0 Then
                             Dim whats_new = userJsonResponse.Property("whats_new").Value.ToString
                             Dim agree As DialogResult
                             If whats_new.ToLower.Contains("auto update") Then
@@ -658,7 +659,7 @@ Module AppAPIs
                                                    & String.Format(convertToSecondryLanguage("1410"), currentVersion) & vbCrLf _
                                                    & String.Format(convertToSecondryLanguage("1411"), latest_version) & vbCrLf & vbCrLf _
                                                    & String.Format(convertToSecondryLanguage("1412"), vbCrLf & whats_new.Replace("<br>", vbCrLf)) & vbCrLf & vbCrLf _
-                                                   & convertToSecondryLanguage("1412") & " ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, convertToSecondryLanguage("1414"))
+                                                   & convertToSecondryLanguage("1416") & " ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, convertToSecondryLanguage("1414"))
                                 End If
                                 If agree = DialogResult.Yes Then
                                     Dim appREpObj = New AppReports()
@@ -678,6 +679,22 @@ Module AppAPIs
             Finally
             End Try
         End Sub
+        Private Function compareVersions(a As String, b As String) As Integer
+            Dim pa As String() = a.Split("."c)
+            Dim pb As String() = b.Split("."c)
+            For i As Integer = 0 To Math.Max(pa.Length, pb.Length) - 1
+                Dim sa As String = If(i < pa.Length, pa(i), "0")
+                Dim sb As String = If(i < pb.Length, pb(i), "0")
+                Dim na As Long = 0
+                Dim nb As Long = 0
+                If Long.TryParse(sa, na) AndAlso Long.TryParse(sb, nb) Then
+                    If na <> nb Then Return na.CompareTo(nb)
+                ElseIf sa <> sb Then
+                    Return String.Compare(sa, sb)
+                End If
+            Next
+            Return 0
+        End Function
         Private Function GetLastFunction(deep As Integer) As Reflection.MethodInfo
             Dim trace As New StackTrace()
             Dim frame As StackFrame = trace.GetFrame(deep)
@@ -1091,6 +1108,8 @@ Module AppAPIs
                 retHeader.statusCode = response.StatusCode
                 retHeader.responseString = strResponseText.ReadToEnd()
                 retHeader.statusDescription = response.StatusDescription
+                strResponseText.Close()
+                response.Close()
             Catch exweb As WebException
                 Dim lf As New LogFile
                 lf.writeExceptionToLogFile(exweb)
@@ -1102,6 +1121,12 @@ Module AppAPIs
                     Return retHeader
                 End If
                 Dim httpResponse As HttpWebResponse = exweb.Response
+                If httpResponse Is Nothing Then
+                    retHeader.statusCode = 420
+                    retHeader.responseString = "Exception Caught"
+                    retHeader.statusDescription = "Method Failure"
+                    Return retHeader
+                End If
                 Dim rStream As Stream
                 Dim rStreamReader As System.IO.StreamReader
 
@@ -1176,11 +1201,19 @@ Module AppAPIs
                 retHeader.statusCode = response.StatusCode
                 retHeader.responseString = strResponseText.ReadToEnd()
                 retHeader.statusDescription = response.StatusDescription
+                strResponseText.Close()
+                response.Close()
             Catch exweb As WebException
                 Dim lf As New LogFile
                 lf.writeExceptionToLogFile(exweb)
                 lf = Nothing
                 Dim httpResponse As HttpWebResponse = exweb.Response
+                If httpResponse Is Nothing Then
+                    retHeader.statusCode = 420
+                    retHeader.responseString = "Exception Caught"
+                    retHeader.statusDescription = "Method Failure"
+                    Return retHeader
+                End If
                 Dim rStream As Stream
                 Dim rStreamReader As System.IO.StreamReader
 
