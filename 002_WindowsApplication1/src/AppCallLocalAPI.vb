@@ -20,13 +20,14 @@ Public Class AppCallLocalAPI
             ' apiName is appended as is, so it must begin with a slash, e.g. "/Status/".
             request = WebRequest.Create(urlForLocalAppServer & apiName)
 
-            Dim response As WebResponse = request.GetResponse()
-            callGETAPIFromLocalServr = CType(response, HttpWebResponse).StatusCode
+            Using response As WebResponse = request.GetResponse()
+                callGETAPIFromLocalServr = CType(response, HttpWebResponse).StatusCode
 
-            Dim dataStream As Stream = response.GetResponseStream()
-            Dim reader As New StreamReader(dataStream)
-            rseponse = reader.ReadToEnd()
-            response.Close()
+                Dim dataStream As Stream = response.GetResponseStream()
+                Using reader As New StreamReader(dataStream)
+                    rseponse = reader.ReadToEnd()
+                End Using
+            End Using
 
         Catch ex As Exception
             callGETAPIFromLocalServr = -1 ' -1 reperesents server is not online
@@ -83,16 +84,17 @@ Public Class AppCallLocalAPI
         ' Errors while connecting or writing the body above are not caught here and reach the
         ' caller; only failures from here on are logged.
         Try
-            Dim reponse As WebResponse = request.GetResponse()
-            ' A success status other than 200 returns False with an empty response.
-            If (CType(reponse, HttpWebResponse).StatusCode = HttpStatusCode.OK) Then ' we should compare the status code for all local server APIs.
-                ' If all local server APIs compare the OK status then we can put there in calling of this function 
-                Dim dataStreamResponse As Stream = reponse.GetResponseStream()
-                Dim reader As New StreamReader(dataStreamResponse)
-                result = reader.ReadToEnd()
-                callLocalAPI = True
-            End If
-            reponse.Close()
+            Using reponse As WebResponse = request.GetResponse()
+                ' A success status other than 200 returns False with an empty response.
+                If (CType(reponse, HttpWebResponse).StatusCode = HttpStatusCode.OK) Then ' we should compare the status code for all local server APIs.
+                    ' If all local server APIs compare the OK status then we can put there in calling of this function 
+                    Dim dataStreamResponse As Stream = reponse.GetResponseStream()
+                    Using reader As New StreamReader(dataStreamResponse)
+                        result = reader.ReadToEnd()
+                    End Using
+                    callLocalAPI = True
+                End If
+            End Using
         Catch exp As Exception
             Dim WriteLogFile As New LogFile
             WriteLogFile.writeExceptionToLogFile(exp, convertToSecondryLanguage("1143") + vbCrLf + exp.Message + vbCrLf + convertToSecondryLanguage("1144") + vbCrLf + vbCrLf + "ERRCODE: " + getErrorCode("1143", 1075), "Operation Failed")
@@ -219,7 +221,14 @@ Public Class AppCallLocalAPI
             status = startLocalServer()
         End If
         If status = 200 Then
-            If callLocalAPI("API/ResetPassword/", hMap, apiResponse) = True Then
+            Dim apiCalled As Boolean = False
+            Try
+                apiCalled = callLocalAPI("API/ResetPassword/", hMap, apiResponse)
+            Catch ex As Exception
+                Dim lg As LogFile = New LogFile
+                lg.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+            End Try
+            If apiCalled = True Then
                 If (apiResponse <> "") Then
                     Dim json As Newtonsoft.Json.Linq.JObject = readJsonFromServer(apiResponse)
                     ' The reply is expected to carry "error" and "data". "error" is compared as
