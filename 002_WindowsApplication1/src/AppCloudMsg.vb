@@ -36,13 +36,14 @@ Public Class AppCloudMsg
             Return False
         End Try
 
+        Dim fs As FileStream = Nothing
         Try
             ' An existing file at savePath is replaced.
             If FileIO.FileSystem.FileExists(savePath) Then
                 FileIO.FileSystem.DeleteFile(savePath)
             End If
             Dim totalBytesToCopy As Long = response.ContentLength
-            Dim fs As New FileStream(savePath, FileMode.Create)
+            fs = New FileStream(savePath, FileMode.Create)
             Do
                 Application.DoEvents()
                 Dim buffer As Byte() = New Byte(4095) {}
@@ -59,6 +60,13 @@ Public Class AppCloudMsg
             fs.Close()
             Return True
         Catch
+            response.Close()
+            If fs IsNot Nothing Then
+                Try
+                    fs.Close()
+                Catch
+                End Try
+            End If
             Return False
         End Try
     End Function
