@@ -173,7 +173,15 @@ Module AppDevices
                                     Next
                                     If ArrDeviceNames.Count > 0 Then
                                         ArrDeviceNames.Sort()
-                                        existingDeviceName = ArrDeviceNames(ArrDeviceNames.Count - 1)
+                                        Dim maxDeviceNumber As Integer = -1
+                                        For Each itemDeviceName As String In ArrDeviceNames
+                                            Dim itemNumber As Integer = 0
+                                            Int32.TryParse(Mid(itemDeviceName, 3), itemNumber)
+                                            If itemNumber > maxDeviceNumber Then
+                                                maxDeviceNumber = itemNumber
+                                                existingDeviceName = itemDeviceName
+                                            End If
+                                        Next
                                         Dim i As Integer = 0
                                         ' Mid from position 3 drops the "PC" prefix, so "PC7"
                                         ' gives 7. A suffix that is not a number leaves i at 0.
@@ -192,6 +200,7 @@ Module AppDevices
                                             i = i + 1
                                             existingDeviceName = "PC" & i
                                         Loop While arrUName.Contains(existingDeviceName)
+                                        retUName = existingDeviceName
 
                                         Dim idWriteText As String = AppExportImport.insertDevice(deviceId, existingDeviceName, 0, deviceName)
                                         ' Writing the file makes a later call for this device take
