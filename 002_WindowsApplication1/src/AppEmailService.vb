@@ -59,7 +59,7 @@ Public Class AppEmailService
             Else
                 ' Checks run in order and the first failure shows its message and stops the send.
                 ' An empty cc or bcc is allowed.
-                If isValidEmailId(_companyEmail) = False Then
+                If _companyEmail IsNot Nothing AndAlso isValidEmailId(_companyEmail) = False Then
                     MsgBox(convertToSecondryLanguage("1483") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1483", AppEmailService_FormCode), Microsoft.VisualBasic.MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, _msgBoxOperationFailed)
                 ElseIf isValidEmailId(_to) = False Then
                     MsgBox(convertToSecondryLanguage("1484") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1484", AppEmailService_FormCode), Microsoft.VisualBasic.MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, _msgBoxOperationFailed)
