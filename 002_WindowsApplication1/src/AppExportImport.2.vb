@@ -52,10 +52,9 @@ Partial Module AppExportImport
         Try
             db.openDatabase()
             Using tnx As SQLiteTransaction = db.con.BeginTransaction
-                ' Every imported tax row is saved with the fixed values "yes" and "sale", whatever
-                ' tax_category the record carries. The category only picks the account branch
-                ' below.
-                status = db.insertIntoTaxTable(result("scheme_name"), "yes", "sale", result("percentage"), "")
+                ' Every imported tax row is saved with the input_credit and tax_category the
+                ' record carries. The category also picks the account branch below.
+                status = db.insertIntoTaxTable(result("scheme_name"), result("input_credit"), result("tax_category"), result("percentage"), "")
                 Dim openingBalance As Decimal = 0
                 ' A missing or non-numeric op_bal leaves openingBalance at 0 instead of failing
                 ' the import.
@@ -422,6 +421,7 @@ Partial Module AppExportImport
                     pohash.Add("desc", sqlreader("desc"))
                     arr.Add(pohash)
                 End While
+                sqlreader.Close()
                 hshtable.Add("items", arr)
 
                 arr = New ArrayList
@@ -435,10 +435,12 @@ Partial Module AppExportImport
                     pohash1.Add("amount", sqlreader("amount"))
                     arr.Add(pohash1)
                 End While
+                sqlreader.Close()
                 hshtable.Add("tax", arr)
                 hshtable.Add("device_id", deviceId)
                 hshtable.Add("user_id", AppUserPermissions.currentUserName)
             End If
+            reader.Close()
             ' This is set even when no row was found, giving an empty table. It is not set if an
             ' exception is thrown.
             posoVoucherHashTable = hshtable
