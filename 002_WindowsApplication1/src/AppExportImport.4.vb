@@ -30,7 +30,7 @@ Partial Module AppExportImport
                 If GlobalDefines.isBKWebModeEnabled AndAlso GlobalDefines.companyKeyForBKWeb <> "" Then
                     Dim v_uid As String = ""
                     voucher_ht.Add("company_key", GlobalDefines.companyKeyForBKWeb)
-                    If v_uid = "" Then
+                    If v_uid <> "" Then
                         ' Do nothing
                     ElseIf Not IsNothing(dr_v("unique_server_id")) AndAlso dr_v("unique_server_id").ToString() <> "" Then
                         v_uid = dr_v("unique_server_id").ToString()
