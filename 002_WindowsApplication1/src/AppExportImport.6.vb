@@ -15,11 +15,12 @@ Partial Module AppExportImport
         Dim dataHelper As AppDataHelper = New AppDataHelper
         Dim success As Boolean = False
 
-        ' This is read before the Try so that the duplicate message and the Catch summary can name
-        ' the voucher.
-        Dim resultVchNo = result.Item("vch_no").ToString()
+        ' This is declared before the Try so that the duplicate message and the Catch summary can
+        ' name the voucher.
+        Dim resultVchNo As String = ""
         Try
             dataHelper.openDatabase("")
+            resultVchNo = result.Item("vch_no").ToString()
 
             Dim item_mode As Integer = 0
             ' item_mode decides the column set for sales, purchases and service_sales rows. With
