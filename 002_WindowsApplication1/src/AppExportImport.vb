@@ -428,6 +428,9 @@ Partial Module AppExportImport
             Dim objLogFile As New LogFile
             objLogFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1143", AppExportImport_FormCode), "Operation Failed")
         Finally
+            If reader IsNot Nothing Then
+                reader.Close()
+            End If
             If newDBObject = False Then
                 db.closeDatabase()
             End If
