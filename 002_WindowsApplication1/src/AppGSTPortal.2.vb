@@ -272,7 +272,7 @@ or (
                             If zeroRated.Contains(vchId) Then
                                 Dim vchDetails As AppGSTPortal.StructITC = zeroRated(vchId)
                                 zeroRated(vchId) = vchDetails
-                            Else
+                            ElseIf nature_of_transaction = 9 OrElse nature_of_transaction = 7 Then
                                 Dim vchDetails As New AppGSTPortal.StructITC
                                 vchDetails.vchNo = vchNo
                                 vchDetails.vchDate = VchDate
@@ -399,7 +399,7 @@ or (
                     ctin_html += "<th>CENTRAL TAX"
                     ctin_html += "<th>STATE/UT TAX"
                     ctin_html += "<th>CESS TAX"
-                    importGoods_html += "</tr>"
+                    ctin_html += "</tr>"
 
                     Dim ctinSum_taxableValue As Decimal = 0
                     Dim ctinSum_IGST As Decimal = 0
@@ -699,6 +699,7 @@ or (
                                 rcmInward(vchId) = vchDetails2
                             End If
                         End While
+                    End While
                         reportHtml += "<tr>"
                         reportHtml += "<td><a href =#ItcReverceCharge>(d) Inward supplies (liable to reverse charge)</a>"
                         reportHtml += "<td align=right>" & Format(soi_itc_value, GlobalDefines.decimalFormat)
@@ -818,6 +819,7 @@ or (
                         Dim itc_import_igst As Decimal = 0
 
                         While sqlReader.Read
+                            Dim vchId As Integer = sqlReader("v_id")
                             Dim vchType As String = sqlReader("v_type")
                             Dim vchAcc As String = ""
                             Dim VchType_account As String = ""
@@ -1020,6 +1022,7 @@ or (
                         sqlReader = Nothing
 
                         While sqlReader.Read
+                            Dim vchId As Integer = sqlReader("v_id")
                             Dim vchType As String = sqlReader("v_type")
                             Dim vchAcc As String = ""
                             Dim VchType_account As String = ""
@@ -1330,7 +1333,7 @@ or (
                         sqlReader = Nothing
 
                         While sqlReader.Read
-                            vchId = sqlReader("v_id")
+                            Dim vchId As Integer = sqlReader("v_id")
                             Dim vchAcc As String = sqlReader("credit").ToString
                             Dim VchType_account As String = sqlReader("debit").ToString
 
@@ -1341,7 +1344,7 @@ or (
                             ' A missing or unreadable invoice_amount counts as 0.
                             Decimal.TryParse((sqlReader("invoice_amount")), vchAmt)
 
-                            voucherGstIndiaType = 0
+                            Dim voucherGstIndiaType As Integer = 0
                             Integer.TryParse((sqlReader("gstIndiaInvoice_type")), voucherGstIndiaType)
                             Dim isRcmUnregister As Boolean = False
 
@@ -1396,7 +1399,7 @@ or (
                             ElseIf natureOfTransaction = 4 Then
                                 ' Natures 4 and 1 fill the same two tables by invoice type: type 0
                                 ' into nongstInterState and type 1 into nongstIntraState.
-                                Dim vchAmount As Decimal = 0
+                                Dim vchAmount As Decimal = vchAmt
                                 If voucherGstIndiaType = 0 Then
                                     itc_intraState_taxable += vchAmount
                                     If nongstInterState.Contains(vchId) Then
@@ -1439,7 +1442,7 @@ or (
                                     End If
                                 End If
                             ElseIf natureOfTransaction = 1 Then
-                                Dim vchAmount As Decimal = 0
+                                Dim vchAmount As Decimal = vchAmt
                                 If voucherGstIndiaType = 0 Then
                                     itc_intraState_taxable += vchAmount
                                     If nongstInterState.Contains(vchId) Then
@@ -1600,7 +1603,6 @@ or (
                                 End If
                             End If
                         End While
-                    End While
                 Else
                     If abatementList = "" Then
                         ' Trim drops the space that can follow a comma, so Substring starts right
