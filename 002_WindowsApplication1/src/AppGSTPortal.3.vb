@@ -285,17 +285,17 @@ Partial Public Class AppGSTPortal
                 ' inter-registered, intra-registered, inter-unregistered, intra-unregistered,
                 ' which differs from the order of the detail tables below.
                 iii += "<tr><td>Inter-State supplies to registered persons" &
-                    "<td align=right><a href='#inter_registered_nil_html'>" & Format(nr_inter_reg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
-                    "<td align=right><a href='#inter_registered_exempt_html'>" & Format(ex_inter_reg_total_value, GlobalDefines.decimalFormat) & "</a>"
+                    "<td align=right><a href='#inter_registered_nil_HTML'>" & Format(nr_inter_reg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
+                    "<td align=right><a href='#inter_registered_exempt_HTML'>" & Format(ex_inter_reg_total_value, GlobalDefines.decimalFormat) & "</a>"
                 iii += "<tr><td>Intra-State supplies to registered persons" &
-                    "<td align=right><a href='#intra_registered_nil_html'>" & Format(nr_intra_reg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
-                    "<td align=right><a href='#intra_registered_exempt_html'>" & Format(ex_intra_reg_total_value, GlobalDefines.decimalFormat) & "</a>"
+                    "<td align=right><a href='#intra_registered_nil_HTML'>" & Format(nr_intra_reg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
+                    "<td align=right><a href='#intra_registered_exempt_HTML'>" & Format(ex_intra_reg_total_value, GlobalDefines.decimalFormat) & "</a>"
                 iii += "<tr><td>Inter-State supplies to unregistered persons" &
-                    "<td align=right><a href='#inter_unregistered_nil_html'>" & Format(nr_inter_Unreg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
-                    "<td align=right><a href='#inter_unregistered_exempt_html'>" & Format(ex_inter_unreg_total_value, GlobalDefines.decimalFormat) & "</a>"
+                    "<td align=right><a href='#inter_unregistered_nil_HTML'>" & Format(nr_inter_Unreg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
+                    "<td align=right><a href='#inter_unregistered_exempt_HTML'>" & Format(ex_inter_unreg_total_value, GlobalDefines.decimalFormat) & "</a>"
                 iii += "<tr><td>Intra-State supplies to unregistered persons" &
-                    "<td align=right><a href='#intra_unregistered_nil_html'>" & Format(nr_intra_unreg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
-                    "<td align=right><a href='#intra_unregistered_exempt_html'>" & Format(ex_intra_unreg_total_value, GlobalDefines.decimalFormat) & "</a>"
+                    "<td align=right><a href='#intra_unregistered_nil_HTML'>" & Format(nr_intra_unreg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
+                    "<td align=right><a href='#intra_unregistered_exempt_HTML'>" & Format(ex_intra_unreg_total_value, GlobalDefines.decimalFormat) & "</a>"
 
                 ' Each detail table is closed before being appended, so every fragment is complete
                 ' when it joins the output.
@@ -311,6 +311,10 @@ Partial Public Class AppGSTPortal
                 ex_inter_unreg += "</table><br><br>"
                 ex_intra_unreg += "</table><br><br>"
 
+                ' Closes the summary table opened at the start, before the detail tables are
+                ' appended.
+                iii += "</table><br><br>"
+
                 ' Nil-rated tables come first, then exempt, each in the order inter-registered,
                 ' intra-registered, inter-unregistered, intra-unregistered.
                 iii += nr_inter_reg
@@ -321,10 +325,6 @@ Partial Public Class AppGSTPortal
                 iii += ex_intra_reg
                 iii += ex_inter_unreg
                 iii += ex_intra_unreg
-
-                ' Closes the summary table opened at the start, after the detail tables have been
-                ' appended.
-                iii += "</table><br><br>"
             Else
                 ' Returns the marker when the state name followed by the state code equals br.
                 ' Otherwise execution falls through and returns only the summary header.
