@@ -1008,12 +1008,14 @@ Partial Public Class AppGSTPortal
 
                 ' Each section string opens a table without closing it, and the closing tag is
                 ' added as it is appended. The order is summary, B2B, reverse charge, registered
-                ' notes, then unregistered notes.
+                ' notes, unregistered notes, unregistered supplies, then composition/exempt supplies.
                 masterHTML += gstr4DetailTable & "</table><br><br>"
                 masterHTML += registered_supplier_Output & "</table><br><br>"
                 masterHTML += b2b2Ur & "</table><br><br>"
                 masterHTML += b2bHTML & "</table><br><br>"
                 masterHTML += docHTML & "</table><br><br>"
+                masterHTML += b2bur2CUT & "</table><br><br>"
+                masterHTML += b2bur & "</table><br><br>"
 
                 Dim gstr1HsnRdr As SQLiteDataReader = Nothing
                 Dim gstr1HsnSql As String = "SELECT item FROM item_measure WHERE scheme_name IS NOT NULL AND scheme_name != '' AND scheme_name NOT LIKE '%GST@0%';"
