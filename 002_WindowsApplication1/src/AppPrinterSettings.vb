@@ -21,15 +21,15 @@ Module AppPrinterSettings
                     'Set both Header and Footer for string modification
                     regkey.SetValue(strWhatFooterShouldBe, "")
                     regkey.SetValue(strWhatHeaderShouldBe, "")
-                End If
-                'close registry key entry (very important)
-                regkey.Close()
+                    'close registry key entry (very important)
+                    regkey.Close()
 
-                'save to avoid repetation
-                My.MySettings.Default.PrinterSettings_HeaderFooterBlank = False
-                ' The flag is cleared only after the values are written. If anything throws first,
-                ' the error is swallowed and the next call tries again.
-                My.MySettings.Default.Save()
+                    'save to avoid repetation
+                    My.MySettings.Default.PrinterSettings_HeaderFooterBlank = False
+                    ' The flag is cleared only after the values are written. If anything throws first,
+                    ' the error is swallowed and the next call tries again.
+                    My.MySettings.Default.Save()
+                End If
             End If
         Catch ex As Exception
 
