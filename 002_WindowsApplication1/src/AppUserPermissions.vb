@@ -136,6 +136,7 @@ Module AppUserPermissions
 
             ' Anything not granted below stays refused.
             Dim allow As Boolean = False
+            If voucherSubType = "" Then voucherSubType = "0"
 
             ' Keys are either fixed action names or form .Name values. A new form needs its own
             ' case here, or Case Else refuses it.
