@@ -1376,7 +1376,7 @@ Module AppCountryDetails
             newCountryRow.financialYear = ""
             newCountryRow.taxAcc1 = ""
             newCountryRow.taxAcc2 = ""
-            newCountryRow.dateFormat = "dd.mm.yyyy"
+            newCountryRow.dateFormat = "dd.MM.yyyy"
             countryHashMap.Add(newCountryRow.countryName, newCountryRow)
             arrCountryList.Add(newCountryRow.countryName)
 
@@ -1449,7 +1449,7 @@ Module AppCountryDetails
             newCountryRow.financialYear = ""
             newCountryRow.taxAcc1 = ""
             newCountryRow.taxAcc2 = ""
-            newCountryRow.dateFormat = "dd-mm-yyyy"
+            newCountryRow.dateFormat = "dd-MM-yyyy"
             countryHashMap.Add(newCountryRow.countryName, newCountryRow)
             arrCountryList.Add(newCountryRow.countryName)
 
@@ -1475,7 +1475,7 @@ Module AppCountryDetails
             newCountryRow.financialYear = "1"
             newCountryRow.taxAcc1 = "VAT@18%"
             newCountryRow.taxAcc2 = ""
-            newCountryRow.dateFormat = "dd.mm.yyyy"
+            newCountryRow.dateFormat = "dd.MM.yyyy"
             countryHashMap.Add(newCountryRow.countryName, newCountryRow)
             arrCountryList.Add(newCountryRow.countryName)
 
@@ -1603,7 +1603,7 @@ Module AppCountryDetails
             arrCountryList.Add(newCountryRow.countryName)
 
             newCountryRow.countryName = "South Korea"
-            newCountryRow.currencySymbol = "KPW"
+            newCountryRow.currencySymbol = "KRW"
             newCountryRow.currencyCode = "KRW"
             newCountryRow.subUnit = "Jeon"
             newCountryRow.decimalPlace = "2"
@@ -2226,7 +2226,7 @@ Module AppCountryDetails
             newCountryRow.financialYear = ""
             newCountryRow.taxAcc1 = ""
             newCountryRow.taxAcc2 = ""
-            newCountryRow.dateFormat = "dd.mm.yyyy"
+            newCountryRow.dateFormat = "dd.MM.yyyy"
             countryHashMap.Add(newCountryRow.countryName, newCountryRow)
             arrCountryList.Add(newCountryRow.countryName)
 
@@ -2831,7 +2831,7 @@ Module AppCountryDetails
             newCountryRow.taxAcc1 = "VAT@15%"
             ' Two taxes with the 0% entry second.
             newCountryRow.taxAcc2 = "VAT@0%"
-            newCountryRow.dateFormat = "d-m-yyyy"
+            newCountryRow.dateFormat = "d-M-yyyy"
             countryHashMap.Add(newCountryRow.countryName, newCountryRow)
             arrCountryList.Add(newCountryRow.countryName)
 
