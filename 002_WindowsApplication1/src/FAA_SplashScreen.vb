@@ -53,7 +53,7 @@ Public NotInheritable Class FAA_SplashScreen
             ' A width below 1024 or a height below 768 triggers the prompt.
             If ScrnHeight < 768 OrElse ScrnWidth < 1024 Then
                 'Change the display properties option to change the resolution
-                If MsgBox(GlobalDefines.convertToSecondryLanguage("1535") & vbNewLine & vbNewLine & "ERRCODE: " & GlobalDefines.getErrorCode("15", SplashScreen_FormCode), MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.ApplicationModal, GlobalDefines._msgBoxOperationFailed) = MsgBoxResult.Yes Then
+                If MsgBox(GlobalDefines.convertToSecondryLanguage("1535") & vbNewLine & vbNewLine & "ERRCODE: " & GlobalDefines.getErrorCode("15", SplashScreen_FormCode), MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.ApplicationModal, GlobalDefines._msgBoxOperationFailed) = MsgBoxResult.Yes Then
                     ' desk.cpl opens the Windows display settings.
                     Process.Start("desk.cpl")
                 End If
@@ -216,9 +216,11 @@ Public NotInheritable Class FAA_SplashScreen
                     End Try
                 Next
             End If
-            My.Settings.loadLanguage = False
-            My.Settings.existingVersion = currentVersion
-            My.Settings.Save()
+            If flgReloadlanguageFromExcel Then
+                My.Settings.loadLanguage = False
+                My.Settings.existingVersion = currentVersion
+                My.Settings.Save()
+            End If
         Catch ex As Exception
         End Try
         BackgroundWorker1.ReportProgress(80)
