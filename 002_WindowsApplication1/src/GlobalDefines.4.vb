@@ -91,7 +91,7 @@ Partial Module GlobalDefines
         If checkAddress.Contains("dadar and nagar haveli") OrElse _
         checkAddress.Contains("dadra and nagar haveli") OrElse _
         checkAddress.Contains("dadra & nagar haveli") OrElse _
-        checkAddress.Contains("dadar & nagar haveli") Then ht.Add("26", checkAddress.LastIndexOf("dadar"))
+        checkAddress.Contains("dadar & nagar haveli") Then ht.Add("26", Math.Max(checkAddress.LastIndexOf("dadar"), checkAddress.LastIndexOf("dadra")))
 
         If (IsNothing(ht) OrElse Not ht.ContainsKey("26")) AndAlso (checkAddress.Contains("daman and diu") OrElse checkAddress.Contains("daman & diu")) Then ht.Add("25", checkAddress.LastIndexOf("daman"))
         If checkAddress.Contains("delhi") Then ht.Add("07", checkAddress.LastIndexOf("delhi"))
