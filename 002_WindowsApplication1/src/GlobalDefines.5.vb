@@ -103,7 +103,7 @@ Partial Module GlobalDefines
                 ' A shorter file throws here and the next source is tried.
                 Dim dropboxHostdb = System.IO.File.ReadAllLines(appDataPath) : Dim dropboxHostdbpath_encoded = dropboxHostdb(1)
                 Dim dropboxHostdbpath_encodedvalue As Byte() = Convert.FromBase64String(dropboxHostdbpath_encoded)
-                dropboxPath = System.Text.ASCIIEncoding.ASCII.GetString(dropboxHostdbpath_encodedvalue)
+                dropboxPath = System.Text.Encoding.UTF8.GetString(dropboxHostdbpath_encodedvalue)
 
                 bookKeeperDropboxPath = System.IO.Path.Combine(dropboxPath, "Apps\Book Keeper App")
                 found = True
@@ -149,7 +149,7 @@ Partial Module GlobalDefines
                     Dim localAppDataPath = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Dropbox\\host.db")
                     Dim dropboxHostdb = System.IO.File.ReadAllLines(localAppDataPath) : Dim dropboxHostdbpath_encoded = dropboxHostdb(1)
                     Dim dropboxHostdbpath_encodedvalue As Byte() = Convert.FromBase64String(dropboxHostdbpath_encoded)
-                    dropboxPath = System.Text.ASCIIEncoding.ASCII.GetString(dropboxHostdbpath_encodedvalue)
+                    dropboxPath = System.Text.Encoding.UTF8.GetString(dropboxHostdbpath_encodedvalue)
 
                     bookKeeperDropboxPath = System.IO.Path.Combine(dropboxPath, "Apps\Book Keeper App")
                     found = True
@@ -189,7 +189,7 @@ Partial Module GlobalDefines
         ' A path without "Dropbox" means the search fell back to the desktop. The user may open
         ' the download page, and False is returned either way.
         If dropboxPath.Contains("Dropbox") = False Then
-            If MsgBox(errorMsg, MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, _msgBoxOperationFailed) = MsgBoxResult.Yes Then
+            If MsgBox(errorMsg, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, _msgBoxOperationFailed) = MsgBoxResult.Yes Then
                 Dim openURL As New AppReports
                 openURL.displayInIE(GlobalDefines.dropboxDownloadURL)
             End If
@@ -308,10 +308,10 @@ Partial Module GlobalDefines
 
         Dim destString As String = ""
 
-        ' Carriage returns are removed before every LF becomes CRLF, so "\r\n" and "\n" both end
-        ' up as one CRLF. A lone CR is dropped, which joins the lines around it.
+        ' Carriage returns are removed before every LF becomes newLineOprator (CRLF by default), so
+        ' "\r\n" and "\n" both end up as one separator. A lone CR is dropped, which joins the lines around it.
         sourceString = sourceString.Replace(vbCr, "")
-        sourceString = sourceString.Replace(vbLf, vbCrLf)
+        sourceString = sourceString.Replace(vbLf, newLineOprator)
 
         destString = sourceString
 
