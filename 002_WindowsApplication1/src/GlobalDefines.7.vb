@@ -151,7 +151,7 @@ Partial Module GlobalDefines
                         Return True
                     End If
                 Case "38"
-                    If pincode.ToString().Substring(0, 3) = "682" Then
+                    If pincode.ToString().Substring(0, 3) = "194" Then
                         Return True
                     End If
                 Case "97"
