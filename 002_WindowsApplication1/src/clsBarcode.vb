@@ -49,7 +49,7 @@ Public Class clsBarcode
                         <div style=""float: left; font-size: 0px; background-color: #FFFFFF; height: " & barcodeHeightInPx & "px; width: 10px""></div>" & vbCrLf & barcodeHTML
         barcodeHTML &= "<div style=""float: left; font-size: 0px; background-color: #FFFFFF; height: " & barcodeHeightInPx & "px; width: 10px""></div>
                         <div style=""clear:both; width: 100%; background-color: #FFFFFF; color: #000000; text-align: center; font-size: 10px; margin-top: 5px;"">
-                            " & barcodeValue & "
+                            " & System.Net.WebUtility.HtmlEncode(barcodeValue) & "
 						</div>
                     </div>"
 
@@ -125,7 +125,9 @@ Public Class clsBarcode
 
                 chValue = tempBarcodeValue.Substring(0, 1)
                 tempBarcodeValue = tempBarcodeValue.Substring(1)
-                getBinaryAndCharValue(chValue, tempBinary, chInt)
+                If Not getBinaryAndCharValue(chValue, tempBinary, chInt) Then
+                    Throw New ArgumentException("The value contains a character that Code B cannot encode.", "barcodeValue")
+                End If
                 binaryVal &= tempBinary
                 checkValue += chInt * nCodeNumber
                 nCodeNumber += 1
