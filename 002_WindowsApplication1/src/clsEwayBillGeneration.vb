@@ -45,11 +45,11 @@ Public Class clsEwayBillGeneration
                     ' Only a lookup copies the full result back to the caller.
                     If getEwayBillDetails Then obj_EWayResponse.result = obj_ewaybillgenerationresponse.result
                 Else
-                    ' Exact text match: on this message the stored EWay credentials are blanked
+                    ' Exact text match: on this message the stored e-Invoice credentials are blanked
                     ' and saved, so they persist across runs.
                     If obj_ewaybillgenerationresponse.message = "Invalid login credentials." Then
-                        My.MySettings.Default.EwayUserName = ""
-                        My.MySettings.Default.EwayPassword = ""
+                        My.MySettings.Default.eInvoiceUserName = ""
+                        My.MySettings.Default.eInvoicePassword = ""
                         My.MySettings.Default.Save()
                         obj_EWayResponse.message = "Invalid login credentials."
                     Else
