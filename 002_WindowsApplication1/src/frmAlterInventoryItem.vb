@@ -153,6 +153,7 @@ Public Class frmAlterInventoryItem
             MsgBox("No Units of Measure", MsgBoxStyle.Exclamation, "Exiting")
 
             Call cmdCancel_Click(sender, e)
+            Exit Sub
 
         End If
 
@@ -331,17 +332,19 @@ Public Class frmAlterInventoryItem
                 End If
             End If
 
-            ' Any stored image reference is removed first and added again only when a path is
-            ' present. Clearing the path with the Delete button therefore drops the item's image
-            ' on save.
-            Data.deleteReferenceDoc(Me.txtItemName.Text)
+            ' After a successful alter, any stored image reference is removed first and added
+            ' again only when a path is present. Clearing the path with the Delete button
+            ' therefore drops the item's image on save.
+            If Me.DialogResult = Windows.Forms.DialogResult.OK Then
+                Data.deleteReferenceDoc(Me.cmbInventoryItems.Text)
 
-            If Trim(Me.txtItemImagePath.Text) = "" Then
+                If Trim(Me.txtItemImagePath.Text) = "" Then
 
-            Else
-                Dim strFilePath As String
-                strFilePath = Me.txtItemName.Text
-                Data.addReferenceDoc(strFilePath, Me.txtItemImagePath.Text)
+                Else
+                    Dim strFilePath As String
+                    strFilePath = Trim(Me.txtItemName.Text)
+                    Data.addReferenceDoc(strFilePath, Me.txtItemImagePath.Text)
+                End If
             End If
 
         Catch ex As Exception
@@ -588,9 +591,8 @@ Public Class frmAlterInventoryItem
 
         Try
             deleted = Data.deleteInvItem(Me.cmbInventoryItems.Text)
-            ' The image reference is removed by the name in txtItemName, not by the combo text
-            ' used for the delete.
-            Data.deleteReferenceDoc(Me.txtItemName.Text)
+            ' The image reference is removed by the same combo text used for the delete.
+            Data.deleteReferenceDoc(Me.cmbInventoryItems.Text)
         Catch ex As Exception
             Log.writeExceptionToLogFile(ex, "Some error occurred." & vbNewLine & ex.Message & vbNewLine & "Kindly contact us at support@ledgerhelp.example", "Operation Failed")
         End Try
