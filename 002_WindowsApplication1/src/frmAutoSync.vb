@@ -134,7 +134,7 @@ Public Class frmAutoSync
         Catch ex As Exception
             ' Only an "already exists" failure leads to the prompt. Any other copy failure is
             ' logged and leaves createOpp False.
-            If ex.Message.Contains("already exists") Then
+            If TypeOf ex Is IOException AndAlso File.Exists(newDBPath) Then
                 ' Fields are not zero-padded, so day 5 and month 3 give "_5_3_". Two attempts
                 ' within the same second produce the same name, and the No branch then overwrites
                 ' it.
@@ -159,11 +159,11 @@ Public Class frmAutoSync
                     Else
                         createOpp = False
                     End If
-                Catch
+                Catch copyEx As Exception
                     createOpp = False
                     Dim lgFile As New LogFile
-                    lgFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine &
-                                                   ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
+                    lgFile.writeExceptionToLogFile(copyEx, convertToSecondryLanguage("1143") & vbNewLine &
+                                                   copyEx.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
 
                 End Try
             Else
