@@ -270,8 +270,9 @@ Public Class frmBankReconciliation
         Me.Cursor = Cursors.WaitCursor
         Dim cls As New AppDataHelper
         cls.openDatabase("")
+        Dim saved As Boolean = False
         Try
-            cls.insertReconTransactions(cls.convertDateFromDisplayToSqliteFormat(frmReconcile.calStatementEndingDate.Value), txtEndingBalance.Text, chkd_list, unchkd_list, frmReconcile.cmbAccountName1.Text)
+            saved = cls.insertReconTransactions(cls.convertDateFromDisplayToSqliteFormat(frmReconcile.calStatementEndingDate.Value), txtEndingBalance.Text, chkd_list, unchkd_list, frmReconcile.cmbAccountName1.Text)
         Catch ex As Exception
             Dim l As New LogFile
             l.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")
@@ -279,6 +280,11 @@ Public Class frmBankReconciliation
         cls.closeDatabase()
 
         Me.Cursor = Cursors.Default
+        ' A failed save keeps the form open and shows no success message.
+        If Not saved Then
+            MsgBox(convertToSecondryLanguage("1143") & vbCrLf & convertToSecondryLanguage("1144"), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+            Return
+        End If
         MsgBox(convertToSecondryLanguage("1323"), MsgBoxStyle.Information, _msgBoxOperationSuccess)
         QuitToolStripMenuItem_Click(sender, e)
     End Sub
