@@ -21,7 +21,7 @@ Public Class frmBetaSoftwareProgram
                     clsAppRep.displayInIE("https://beta.product.example/windows")
                 End If
             Else
-                If GlobalDefines.BK_Latest_Beta_Whats_New <> "" Then
+                If GlobalDefines.BK_Latest_Whats_New <> "" Then
                     clsAppRep.displayInIE(GlobalDefines.BK_Latest_Version_Download_Link)
                 Else
                     clsAppRep.displayInIE("https://www.product.example")
