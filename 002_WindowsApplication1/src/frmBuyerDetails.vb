@@ -174,7 +174,7 @@ Public Class frmBuyerDetails
                     cmbCustType.SelectedValue = rateTypeForMultiplePricing
                 Else
                     customerType = fetchCustomerType(aname)
-                    If customerType <> "" AndAlso custTypeHashMap.ContainsValue(customerType) Then
+                    If customerType <> "" AndAlso custTypeHashMap.ContainsKey(customerType) Then
                         cmbCustType.SelectedValue = customerType
                     Else
                         cmbCustType.SelectedValue = "Default"
