@@ -515,7 +515,10 @@ Partial Public Class frmCreateCompany
                         Dim dr As SQLiteDataReader = Nothing
                         db.selectFromDatabase("SELECT * FROM settings2 WHERE name='item_warehouse';", dr)
 
-                        If dr.Read Then
+                        Dim itemWarehouseExists As Boolean = dr.Read
+                        dr.Close()
+
+                        If itemWarehouseExists Then
                             db.nativeInsertUpdateDelete("UPDATE settings2 SET status=1, label='Site' WHERE name='item_warehouse';", False)
                         Else
                             retvalueSettings2 = db.nativeInsertUpdateDelete("INSERT INTO settings2(name, label, status, remarks) VALUES ('item_warehouse', 'Site', 1,'');", False)
@@ -886,6 +889,9 @@ Partial Public Class frmCreateCompany
             Catch ex As Exception
                 ' Any failure above is logged. The Finally block still closes the database.
                 mlog.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+                Me.Cursor = Cursors.Default
+                ProgressBar1.Visible = False
+                Exit Sub
 
             Finally
                 db.closeDatabase()
