@@ -8,6 +8,8 @@ Imports System.Net.Mail
 Partial Public Class frmCreateCompany
     Inherits System.Windows.Forms.Form
 
+    Private Declare Function DeleteObject Lib "gdi32" (ByVal hObject As IntPtr) As Boolean
+
     Private Sub frmCreateCompany_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
         If frmNewMainMenu.alterCompany = False Then
             Help.ShowHelp(Me, "BookKeeperHelp.chm", HelpNavigator.Topic, "BookKeeperUserManual.htm#_Toc414195768")
@@ -158,7 +160,9 @@ Partial Public Class frmCreateCompany
 
                         If File.Exists(companyLogo) Then
                             Using fstr As New FileStream(companyLogo, FileMode.Open, FileAccess.Read)
-                                imgCompanyLogo.Image = Image.FromStream(fstr)
+                                Using img As Image = Image.FromStream(fstr)
+                                    imgCompanyLogo.Image = New Bitmap(img)
+                                End Using
                             End Using
 
                         End If
@@ -176,7 +180,9 @@ Partial Public Class frmCreateCompany
                     Else
                         If File.Exists(companySignature) Then
                             Using fstr As New FileStream(companySignature, FileMode.Open, FileAccess.Read)
-                                imgCompanySignature.Image = Image.FromStream(fstr)
+                                Using img As Image = Image.FromStream(fstr)
+                                    imgCompanySignature.Image = New Bitmap(img)
+                                End Using
                             End Using
                         End If
                     End If
@@ -297,7 +303,9 @@ Partial Public Class frmCreateCompany
             My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, companylogo, True)
 
             Using stream As New FileStream(companylogo, FileMode.Open, FileAccess.Read)
-                imgCompanyLogo.Image = Image.FromStream(stream)
+                Using img As Image = Image.FromStream(stream)
+                    imgCompanyLogo.Image = New Bitmap(img)
+                End Using
                 stream.Dispose()
             End Using
 
@@ -310,7 +318,9 @@ Partial Public Class frmCreateCompany
     End Sub
     Function BMP_To_IMG(ByVal InBMB As Bitmap) As Image
         Dim OutImage As Image
-        OutImage = Image.FromHbitmap(InBMB.GetHbitmap)
+        Dim hBmp As IntPtr = InBMB.GetHbitmap
+        OutImage = Image.FromHbitmap(hBmp)
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DeleteObject(hBmp)
         InBMB.Dispose()
 
         Return OutImage
@@ -372,7 +382,9 @@ Partial Public Class frmCreateCompany
             My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, companySignature, True)
 
             Using stream As New FileStream(companySignature, FileMode.Open, FileAccess.Read)
-                imgCompanySignature.Image = Image.FromStream(stream)
+                Using img As Image = Image.FromStream(stream)
+                    imgCompanySignature.Image = New Bitmap(img)
+                End Using
 
             End Using
 
@@ -382,6 +394,7 @@ Partial Public Class frmCreateCompany
             End If
 
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
     End Sub
@@ -619,7 +632,7 @@ Partial Public Class frmCreateCompany
         If countryDetails.financialYear <> "" Then
             Integer.TryParse(countryDetails.financialYear, defaultStartMonth)
 
-            If defaultStartMonth < Now.Month Then
+            If defaultStartMonth <= Now.Month Then
                 DateTimePicker1.Value = New Date(Now.Year, defaultStartMonth, defaultStartDate)
             Else
                 DateTimePicker1.Value = New Date(Now.Year - 1, defaultStartMonth, defaultStartDate)
