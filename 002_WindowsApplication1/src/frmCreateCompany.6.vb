@@ -29,7 +29,7 @@ Partial Public Class frmCreateCompany
                 cmbBussinessType.Text = "Pharma/Chemist" OrElse
                 cmbBussinessType.Text = "Accounting/Financial Services" OrElse
                 cmbBussinessType.Text = "Personal Accounts" OrElse
-                cmbBussinessType.Text = "Consultant/Doctor/Lawyer/Professional/Other Services" Then
+                cmbBussinessType.Text = "Consultant/Doctor/Lawyer/Professional/Service Provider/Other Services" Then
             pnlEnableWarehousing.Visible = False
             chkWarehousing.Checked = False
         ElseIf cmbBussinessType.Text = "Contract Accounting" Then
@@ -203,7 +203,12 @@ Partial Public Class frmCreateCompany
                 pbInvalidCompanyEmailId.Visible = True
                 lblValidateEmailID.Visible = True
             End If
-        Catch
+        Catch ex As Exception
+            isCompanyEmailVerified = False
+            Dim objError As New LogFile()
+            objError.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message &
+                                             vbNewLine & convertToSecondryLanguage("1144"),
+                                             "Operation Failed")
         End Try
 
         If BackgroundWorker1.IsBusy = True Then
