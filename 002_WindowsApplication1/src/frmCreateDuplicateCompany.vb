@@ -96,6 +96,7 @@ Public Class frmCreateDuplicateCompany
             Me.Hide()
             Me.Close()
             Me.Dispose()
+            Exit Sub
         End If
 
         If txtSourceDB.Text = "" Or txtDuplicateDB.Text = "" Then
@@ -253,7 +254,7 @@ Public Class frmCreateDuplicateCompany
                         Dim accCmd As New SQLiteCommand
                         With accCmd
                             ' Without opening balances every account starts at zero.
-                            .CommandText = "UPDATE destDb.account_detail SET op_bal=" & balanceAsonDate & ", cl_bal= " & balanceAsonDate & " WHERE aname=@aname;"
+                            .CommandText = "UPDATE destDb.account_detail SET op_bal=" & balanceAsonDate.ToString(Globalization.CultureInfo.InvariantCulture) & ", cl_bal= " & balanceAsonDate.ToString(Globalization.CultureInfo.InvariantCulture) & " WHERE aname=@aname;"
                             .Parameters.AddWithValue("@aname", accName)
                         End With
                         q.nativeInsertUpdateDelete("", False, accCmd, True)
@@ -293,7 +294,7 @@ Public Class frmCreateDuplicateCompany
 
                         Dim accCmd As New SQLiteCommand
                         With accCmd
-                            .CommandText = "UPDATE destDb.account_detail SET op_bal=" & balanceAsonDate & ", cl_bal= " & balanceAsonDate & " WHERE aname=@aname;"
+                            .CommandText = "UPDATE destDb.account_detail SET op_bal=" & balanceAsonDate.ToString(Globalization.CultureInfo.InvariantCulture) & ", cl_bal= " & balanceAsonDate.ToString(Globalization.CultureInfo.InvariantCulture) & " WHERE aname=@aname;"
                             .Parameters.AddWithValue("@aname", accName)
                         End With
                         q.nativeInsertUpdateDelete("", False, accCmd, True)
@@ -422,6 +423,7 @@ Public Class frmCreateDuplicateCompany
                                 q.nativeInsertUpdateDelete("", False, sqlCmd, True)
                             End If
                         End While
+                        srd.Close()
                     End If
                 Next
 
@@ -435,8 +437,8 @@ Public Class frmCreateDuplicateCompany
                 Dim sourcePath As String = frmNewMainMenu.myDocumentPath
                 q.nativeInsertUpdateDelete("INSERT INTO destDB.employee SELECT * FROM employee ;", False, Nothing, True)
                 q.nativeInsertUpdateDelete("INSERT INTO destDB.salary SELECT * FROM salary ;", False, Nothing, True)
+                abort = False
             End If
-            abort = False
         Catch ex As Exception
             Dim lf As New LogFile
             lf.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")
@@ -450,12 +452,12 @@ Public Class frmCreateDuplicateCompany
         End Try
 
         Me.Cursor = Cursors.Default
+        cmdCancel.Visible = True
 
         If Not abort Then
             MsgBox(convertToSecondryLanguage("1084"), MsgBoxStyle.Information, _msgBoxOperationSuccess)
             ExitToolStripMenuItem_Click(sender, e)
         End If
-        cmdCancel.Visible = True
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
