@@ -1153,7 +1153,7 @@ Partial Class frmCreateEmployee
         'employeeContextMenu
         '
         Me.employeeContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.empToolStripMenuEdit, Me.empToolStripMenuDelete, Me.CreditAdvanceSalaryToolStripMenuItem, Me.CreditSalaryToolStripMenuItem, Me.ToolStripMenuItem1, Me.ViewAllSalaryToolStripMenuItem})
-        Me.employeeContextMenu.Name = "salaryContextMenu"
+        Me.employeeContextMenu.Name = "employeeContextMenu"
         resources.ApplyResources(Me.employeeContextMenu, "employeeContextMenu")
         '
         'empToolStripMenuEdit
