@@ -242,7 +242,10 @@ Partial Public Class frmCreateEmployee
     Private Sub txtBasicSalary_TextChanged(sender As Object, e As EventArgs) Handles txtBasicSalary.TextChanged
         ' With an empty basic the heads keep their last amounts, and the totals are not refreshed.
         If txtBasicSalary.Text.Trim = "" Then Exit Sub
-        If arrSalaryBreakUp.Count <= 0 Then Exit Sub
+        If arrSalaryBreakUp.Count <= 0 Then
+            loadSalaryGridFromArray()
+            Exit Sub
+        End If
         Dim basicSal As New Decimal
         Decimal.TryParse(txtBasicSalary.Text.Trim, basicSal)
 
@@ -481,9 +484,9 @@ Partial Public Class frmCreateEmployee
         objLogFile.writetolog("entering - loadEmpDataGrid()", False, False)
 
         Dim objOpenDatabase As New AppDataHelper
+        Dim dr As SQLiteDataReader = Nothing
         Try
             objOpenDatabase.openDatabase("")
-            Dim dr As SQLiteDataReader = Nothing
             dr = objOpenDatabase.getEmployeeDetails(0)
             ' The grid is cleared only after the query returns, so a failed query leaves the old
             ' rows in place.
@@ -525,6 +528,7 @@ Partial Public Class frmCreateEmployee
             objLogFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
 
         Finally
+            If dr IsNot Nothing Then dr.Close()
             objOpenDatabase.closeDatabase()
 
         End Try
