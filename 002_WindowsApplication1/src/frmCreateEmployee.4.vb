@@ -124,6 +124,7 @@ Partial Public Class frmCreateEmployee
                 txtIfscCode.Text = dr("ifscCode").ToString
                 txtBranch.Text = dr("branchName").ToString
             End If
+            dr.Close()
             dr = Nothing
             dr = commonData.getEmpSalaryDetails(empId, -1)
             While dr.Read
@@ -150,16 +151,19 @@ Partial Public Class frmCreateEmployee
                     arrSalaryBreakUp.Add(s)
                 End If
             End While
+            dr.Close()
             loadSalaryGridFromArray()
 
             txtEmpImagePath.Text = commonData.fetchReferenceDoc("empId_" & editEmpId, False)
-            ' The extension test uses Contains, so ".jpg" and ".png" match. ".jpeg" does not
-            ' contain "jpg" and is not loaded here.
+            ' The extension test uses Contains, so ".jpg", ".jpeg" and ".png" match.
             If txtEmpImagePath.Text <> "" AndAlso IO.File.Exists(txtEmpImagePath.Text) Then
                 If IO.Path.GetExtension(txtEmpImagePath.Text).ToLower.Contains("jpg") OrElse
+                    IO.Path.GetExtension(txtEmpImagePath.Text).ToLower.Contains("jpeg") OrElse
                     IO.Path.GetExtension(txtEmpImagePath.Text).ToLower.Contains("png") Then
                     Using fs As New System.IO.FileStream(txtEmpImagePath.Text, IO.FileMode.Open, IO.FileAccess.Read)
-                        imgEmployeeImage.Image = Image.FromStream(fs)
+                        Using img As Image = Image.FromStream(fs)
+                            imgEmployeeImage.Image = New Bitmap(img)
+                        End Using
                     End Using
                 End If
             End If
@@ -294,7 +298,9 @@ Partial Public Class frmCreateEmployee
             Dim fileName As String = OpenFileDialog1.FileName
             txtEmpImagePath.Text = fileName
             Using fs As New System.IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read)
-                imgEmployeeImage.Image = Image.FromStream(fs)
+                Using img As Image = Image.FromStream(fs)
+                    imgEmployeeImage.Image = New Bitmap(img)
+                End Using
             End Using
         Catch ex As Exception
             ' Any failure opening or reading the chosen file is shown as the full exception text.
@@ -350,6 +356,9 @@ Partial Public Class frmCreateEmployee
     End Sub
 
     Private Sub CreditSalaryToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CreditSalaryToolStripMenuItem.Click
+        If dgEmployee.SelectedRows.Count = 0 Then
+            Exit Sub
+        End If
         Dim empId As Integer = 0
         Integer.TryParse(dgEmployee.SelectedRows(0).Cells("empId").Value, empId)
         If empId <> Nothing Then
