@@ -15,6 +15,7 @@ Partial Public Class frmCreateInventoryItem
             Me.Hide()
             Me.Close()
             Me.Dispose()
+            Exit Sub
         End If
         If My.Settings.ItemTable_EnableBatchExpiry = True Then
             Try
@@ -465,6 +466,7 @@ Partial Public Class frmCreateInventoryItem
                             ' so the form remains open.
                             db.writetolog("Inventory Item already exists", False, False)
                             MsgBox(convertToSecondryLanguage("1118") & ControlChars.NewLine & ControlChars.NewLine & "ERRCODE: " & GlobalDefines.getErrorCode("1118", CreateInventoryItem_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                            Exit Sub
                         End If
                     End If
                     frmNewMainMenu.alteredItemName = Trim(txtItemName.Text)
