@@ -252,6 +252,7 @@ Partial Public Class frmCreateInventoryItem
         If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             txtItemCode.Text = frm.hsnCode
         End If
+        frm.Dispose()
         frm = Nothing
     End Sub
 
