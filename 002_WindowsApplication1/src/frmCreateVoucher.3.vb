@@ -649,7 +649,7 @@ Partial Public Class frmCreateVoucher
                 If v_type = "Sales" AndAlso invoice_type = 2 Then
                     isDeliveryChallan = True
                 Else
-                    If Not IsNothing(rdr("unique_server_id")) AndAlso Not IsDBNull(rdr("unique_server_id")) AndAlso rdr("unique_server_id").ToString() <> "" Then
+                    If rdr.HasRows AndAlso Not IsNothing(rdr("unique_server_id")) AndAlso Not IsDBNull(rdr("unique_server_id")) AndAlso rdr("unique_server_id").ToString() <> "" Then
                         unique_server_id = rdr("unique_server_id").ToString()
                     End If
                 End If
@@ -698,7 +698,7 @@ Partial Public Class frmCreateVoucher
                 ' target type's prefix. A plain duplicate leaves parentVoucherFromSource empty, so
                 ' it never takes this path.
                 If txtInvoiceNo.Text = "" AndAlso parentVoucherFromSource <> "" Then
-                    txtInvoiceNo.Text = DbTest.getNextSerialVchNo(getVoucherPrefix(parentVoucherFromSource, False) + "0", "")
+                    txtInvoiceNo.Text = DbTestEdit.getNextSerialVchNo(getVoucherPrefix(parentVoucherFromSource, False) + "0", "")
                 End If
 
                 ' itemMode 1 means common discount and 0 means separate discount. Combining more
