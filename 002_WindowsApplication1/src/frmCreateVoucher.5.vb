@@ -49,7 +49,7 @@ Partial Public Class frmCreateVoucher
         End If
         If chkOtherCharge.Checked Then
             Dim tmpFlag As Decimal = 0
-            tmpFlag = CDec(txtOtherCharges.Text)
+            Decimal.TryParse(txtOtherCharges.Text, tmpFlag)
             ' Other charges ticked with a zero amount untick the box and stop; the user must press
             ' save again.
             If tmpFlag = 0 Then
@@ -338,6 +338,7 @@ Partial Public Class frmCreateVoucher
                                 error_flag = True
                             End If
                         End If
+                        readerItemDetails.Close()
 
                         'check for low rate and qty subs
                         If My.Settings.TransactionSettings_DisplayZeroRateZeroQtyWarning Then
@@ -581,17 +582,6 @@ Partial Public Class frmCreateVoucher
             End If
 
 
-            ' deleteFile runs whatever error_flag already holds, and before the audit reason and
-            ' internet checks. If it returns False the save is blocked.
-            If Not edit_voucher_no_string = "" Then 'Edit mode
-                Dim check As Boolean = AppExportImport.deleteFile(voucherTypeForCreateVoucher, edit_voucher_no_string, True)
-
-                If Not check Then
-                    MsgBox(convertToSecondryLanguage("1022") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1022", CreateVoucher_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
-                    error_flag = True
-                End If
-            End If
-
             Dim reason As String = ""
             If (error_flag = False) Then
                 If (edit_voucher_no_string <> "") Then
@@ -624,6 +614,17 @@ Partial Public Class frmCreateVoucher
                                          & convertToSecondryLanguage("1144"), "Operation Failed")
             End Try
 
+
+            ' deleteFile runs only after all the checks above have passed. If it returns False the
+            ' save is blocked.
+            If Not edit_voucher_no_string = "" AndAlso error_flag = False Then 'Edit mode
+                Dim check As Boolean = AppExportImport.deleteFile(voucherTypeForCreateVoucher, edit_voucher_no_string, True)
+
+                If Not check Then
+                    MsgBox(convertToSecondryLanguage("1022") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1022", CreateVoucher_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    error_flag = True
+                End If
+            End If
 
             ' This is the last exit before the database is written.
             If error_flag = True Then
@@ -1071,6 +1072,9 @@ Partial Public Class frmCreateVoucher
                                 ElseIf create_voucher_type = "Purchase" OrElse create_voucher_type = "Sales Return" Then
                                     cmd1_success = ds.handleOtherChargeAmount(lastVoucherId, arrListOtherAmount(i), cmbSearchToCredit1.Text, arrListAccountNames(i), False) 'to update main and bill
                                 End If
+                                If Not cmd1_success Then
+                                    Throw New Exception("Error while saving values")
+                                End If
 
 
                             Next
@@ -1423,6 +1427,8 @@ Partial Public Class frmCreateVoucher
                 End Using
             Catch ex As Exception
                 error_flag = True
+                createVoucherResult = False
+                Me.DialogResult = Windows.Forms.DialogResult.None
                 ap.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine _
                  & ex.Message & vbNewLine _
                  & convertToSecondryLanguage("1144"), "Operation Failed")
@@ -1431,7 +1437,7 @@ Partial Public Class frmCreateVoucher
             End Try
 
             'code for audit trail
-            If lastVoucherId <> -1 AndAlso cmd1_success Then
+            If lastVoucherId <> -1 AndAlso cmd1_success AndAlso error_flag = False Then
                 ' Sales with the delivery challan invoice type are logged as "Delivery Challan".
                 If (create_voucher_type = "Sales" AndAlso cmbInvoiceType.SelectedIndex = Sales_Purchase_Debit_Credit_Note.invoice_type.deliveryChallan) Then
                     vchType = "Delivery Challan"
@@ -1639,7 +1645,7 @@ Partial Public Class frmCreateVoucher
                     If Not storeGSTR1_After_EwayBill_Transition Then
                         Dim result As String = totalOutstanding / 1.18
 
-                        Integer.TryParse(result, totalOutstanding)
+                        Decimal.TryParse(result, totalOutstanding)
                     End If
 
                     'code to use phone no to send sms
@@ -1707,7 +1713,11 @@ Partial Public Class frmCreateVoucher
                             ' Both WhatsApp and SMS are sent when both options are ticked.
                             ' RunWorkerAsync raises InvalidOperationException if sendSMSThread is
                             ' still busy.
-                            frmNewMainMenu.sendSMSThread.RunWorkerAsync(sms)
+                            Try
+                                frmNewMainMenu.sendSMSThread.RunWorkerAsync(sms)
+                            Catch ex As Exception
+                                ap.writeExceptionToLogFile(ex)
+                            End Try
                             'this will start the thread that sends sms
                         End If
                     End If
