@@ -746,7 +746,9 @@ Partial Public Class frmCreateVoucher
                 ' The file is opened read-only inside Using, so its handle is released when this
                 ' block ends.
                 Using fs As New IO.FileStream(imagePath, IO.FileMode.Open, IO.FileAccess.Read)
-                    frmImageViewer.imgViewer.Image = Image.FromStream(fs)
+                    Using img As Image = Image.FromStream(fs)
+                        frmImageViewer.imgViewer.Image = New Bitmap(img)
+                    End Using
                 End Using
                 frmImageViewer.ShowDialog(Me)
             Catch ex As Exception
