@@ -199,6 +199,7 @@ Partial Public Class frmCreateVoucher
                     While reader.Read
                         n_warehouse.Items.Add(reader("w_name").ToString())
                     End While
+                    reader.Close()
                     n_warehouse.Name = "warehouse"
                     n_warehouse.HeaderText = My.MySettings.Default.ItemTable_Warehouse
                     n_warehouse.MaxDropDownItems = 10
