@@ -63,10 +63,14 @@ Partial Public Class frmCreateVoucher
                     Dim newColumnWarehouse = New DataGridViewComboBoxColumn
                     newColumnWarehouse.Items.Clear()
                     Dim rd As SQLiteDataReader = Nothing
-                    appDB.getWarehouseTable(rd, True)
-                    While rd.Read()
-                        newColumnWarehouse.Items.Add(rd("w_name").ToString)
-                    End While
+                    Try
+                        appDB.getWarehouseTable(rd, True)
+                        While rd.Read()
+                            newColumnWarehouse.Items.Add(rd("w_name").ToString)
+                        End While
+                    Finally
+                        If rd IsNot Nothing Then rd.Close()
+                    End Try
                     newColumnWarehouse.Name = "warehouse"
                     newColumnWarehouse.HeaderText = My.Settings.ItemTable_Warehouse
 
