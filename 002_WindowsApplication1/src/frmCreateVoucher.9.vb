@@ -181,7 +181,7 @@ Partial Public Class frmCreateVoucher
         ElseIf e.KeyCode = Keys.Enter Then
             ' The next field depends on whether an existing voucher is being edited.
             If edit_voucher_no_string <> "" Then
-                If chkDiscount.Checked Then
+                If chkTDS.Checked Then
                     cmbTDSAccounts.Focus()
                 Else
                     txtNarration.Focus()
@@ -311,7 +311,10 @@ Partial Public Class frmCreateVoucher
             ' The filter escapes single quotes by doubling them, so item names containing an
             ' apostrophe still match. The match is case-sensitive because
             ' fillInvAvailableQtyDetail sets CaseSensitive on this table.
-            Dim table As DataRow() = dt_invAvailableQtyDetail.Select("item='" & itemNameForDetail.Replace("'", "''") & "'")
+            Dim table As DataRow() = Nothing
+            If dt_invAvailableQtyDetail IsNot Nothing AndAlso dt_invAvailableQtyDetail.Columns.Contains("item") Then
+                table = dt_invAvailableQtyDetail.Select("item='" & itemNameForDetail.Replace("'", "''") & "'")
+            End If
             If voucherTypeForCreateVoucher = "Sales" OrElse voucherTypeForCreateVoucher = "Sales Return" Then
                 If useMultiplePricing Then
                     fillItemWithMultiplePricingRateList(Trim(itemNameForDetail))
@@ -383,7 +386,9 @@ Partial Public Class frmCreateVoucher
                         ' anything else clears the picture.
                         If docPath <> "" AndAlso File.Exists(docPath) AndAlso (Path.GetExtension(docPath).ToLower.Contains("jpg") OrElse Path.GetExtension(docPath).ToLower.Contains("png")) Then
                             Using fs As New FileStream(docPath, FileMode.Open, FileAccess.Read)
-                                imgItemImage.Image = Image.FromStream(fs)
+                                Using img As Image = Image.FromStream(fs)
+                                    imgItemImage.Image = New Bitmap(img)
+                                End Using
                             End Using
                         Else
                             imgItemImage.Image = Nothing
@@ -451,7 +456,8 @@ Partial Public Class frmCreateVoucher
             ' relative picture paths, so that panel depends on this method having run first.
             compFolderPath = dbHelper.returnCompanyFolderPath
         Catch ex As Exception
-
+            Dim l As New LogFile
+            l.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")
         Finally
             dbHelper.closeDatabase()
         End Try
@@ -475,14 +481,14 @@ Partial Public Class frmCreateVoucher
                     Dim row As DataGridViewRow = DataGridView1.Rows(selectedRow)
                     DataGridView1.Rows.RemoveAt(selectedRow)
                     DataGridView1.Rows.Insert(selectedRow + 1, row)
-                    DataGridView1.CurrentCell = DataGridView1.Rows(selectedRow).Cells(selectedColumn)
+                    DataGridView1.CurrentCell = DataGridView1.Rows(selectedRow + 1).Cells(selectedColumn)
                 End If
             Else
                 If selectedRow <> 0 Then
                     Dim row As DataGridViewRow = DataGridView1.Rows(selectedRow)
                     DataGridView1.Rows.RemoveAt(selectedRow)
                     DataGridView1.Rows.Insert(selectedRow - 1, row)
-                    DataGridView1.CurrentCell = DataGridView1.Rows(selectedRow).Cells(selectedColumn)
+                    DataGridView1.CurrentCell = DataGridView1.Rows(selectedRow - 1).Cells(selectedColumn)
                 End If
             End If
         End If
