@@ -181,7 +181,6 @@ Public Class frmCreateWarehouse
                         txtWarehouseName.Focus() : Exit Sub
                     Else
                         success = dbaseHelper.insertWarehouse(txtWarehouseName.Text, txtWarehouseAddress.Text, uniqueServerid)
-                        MAX_WAREHOUSE = MAX_WAREHOUSE + 1
                     End If
                 Else 'we are going to update data
                     If isBKWebModeEnabled Then
@@ -239,6 +238,7 @@ Public Class frmCreateWarehouse
                     myTrans.Commit()
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                     If oldWId = -1 Then
+                        MAX_WAREHOUSE = MAX_WAREHOUSE + 1
                         MsgBox(String.Format(convertToSecondryLanguage("1128"), My.MySettings.Default.ItemTable_Warehouse), MsgBoxStyle.Information, _msgBoxOperationSuccess)
                     Else
                         MsgBox(String.Format(convertToSecondryLanguage("1129"), My.MySettings.Default.ItemTable_Warehouse), MsgBoxStyle.Information, _msgBoxOperationSuccess)
