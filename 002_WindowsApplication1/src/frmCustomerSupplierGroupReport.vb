@@ -90,7 +90,7 @@ Public Class frmCustomerSupplierGroupReport
         If frmNewMainMenu.DisplayZeroBalanceAccountsToolStripMenuItem.Checked = True OrElse (frmNewMainMenu.DisplayZeroBalanceAccountsToolStripMenuItem.Checked = False AndAlso x <> 0) Then
             ' Indentation is 40 px per tree level, e.g. Level 2 gives 80 px. The link carries the
             ' node's FullPath for the Navigating handler.
-            htmlOutPut(1) = "<tr><td style='padding-left:" & (40 * n.Level) & "px; border-bottom:1px solid #ddd;'>" & "&#8627;" & "<a href='bk://ledger?" & n.FullPath & "'>" & n.Text & "</a><td align=right style='border-bottom:1px solid #ddd;'>" & x.ToString("c", cur) & childTotals(1)
+            htmlOutPut(1) = "<tr><td style='padding-left:" & (40 * n.Level) & "px; border-bottom:1px solid #ddd;'>" & "&#8627;" & "<a href='bk://ledger?" & System.Net.WebUtility.HtmlEncode(n.FullPath) & "'>" & System.Net.WebUtility.HtmlEncode(n.Text) & "</a><td align=right style='border-bottom:1px solid #ddd;'>" & x.ToString("c", cur) & childTotals(1)
         Else
             htmlOutPut(1) = childTotals(1)
         End If
@@ -405,8 +405,8 @@ Public Class frmCustomerSupplierGroupReport
     End Sub
 
     Private Sub cmbAccountGroup_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbAccountGroup.KeyDown
-        If e.KeyCode = Keys.Escape OrElse (e.KeyCode = Keys.Shift AndAlso e.KeyCode = Keys.Enter) Then
-            cmbAccountGroup.Focus()
+        If e.KeyCode = Keys.Escape OrElse (e.Shift AndAlso e.KeyCode = Keys.Enter) Then
+            cmbAccountsName.Focus()
             Return
         ElseIf e.KeyCode = Keys.Enter Then
             If cmbAccountGroup.Items.Contains(cmbAccountGroup.Text) Then
