@@ -302,6 +302,8 @@ Public Class frmCustomerSupplierList
             Else
                 If optSupplierList.Checked = True Then
                     optSupplierList.Focus()
+                ElseIf optGroupwiseList.Checked = True Then
+                    optGroupwiseList.Focus()
                 Else
                     optCustomer.Focus()
                 End If
@@ -380,7 +382,7 @@ Public Class frmCustomerSupplierList
         If optGroupwiseList.Checked = True Then
             ' Groups are read from the database only when the list is empty, so they load once per
             ' check of this option. Names that are blank are skipped, and any load error is
-            ' swallowed, which leaves the combo empty.
+            ' logged, which leaves the combo empty or partial.
             If cmbGroupwiseList.Items.Count = 0 Then
                 Dim dbHelper As New AppDataHelper
                 Try
@@ -394,6 +396,8 @@ Public Class frmCustomerSupplierList
                     End While
 
                 Catch ex As Exception
+                    Dim log As New LogFile
+                    log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbNewLine + ex.Message + vbNewLine + convertToSecondryLanguage("1144"), "Operation Failed")
                 Finally
                     dbHelper.closeDatabase()
                 End Try
