@@ -66,6 +66,7 @@ Public Class frmCustomizeChequePrinting
         ' unchecked.
         chkCustomDPI.Checked = My.Settings.cheque_PrinterCustomDpi
         getDpi()
+        nud_ValueChanged(Me, EventArgs.Empty)
         loadControlsLanguage(Me)
     End Sub
 
@@ -147,7 +148,8 @@ Public Class frmCustomizeChequePrinting
     End Function
     ''' <summary>
     ''' Uses the typed DPI when custom is checked. Otherwise it uses the default printer's
-    ''' horizontal resolution, or the saved DPI when no printer is installed. One value serves both
+    ''' horizontal resolution, or the saved DPI when no printer is installed or the printer reports
+    ''' no explicit dpi. One value serves both
     ''' axes.
     ''' </summary>
     Private Function getDpi() As Decimal
@@ -159,7 +161,9 @@ Public Class frmCustomizeChequePrinting
                 Dim sPrinters As New System.Drawing.Printing.PrinterSettings
                 Dim customPaperSize As System.Drawing.Printing.PrinterResolution
                 customPaperSize = sPrinters.DefaultPageSettings.PrinterResolution
-                dpi = customPaperSize.X
+                If customPaperSize.X > 0 Then
+                    dpi = customPaperSize.X
+                End If
             End If
         End If
         Return dpi
