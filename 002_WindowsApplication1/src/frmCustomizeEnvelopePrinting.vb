@@ -110,7 +110,8 @@ Public Class frmCustomizeEnvelopePrinting
 
     ''' <summary>
     ''' Starts from the saved DPI. With custom DPI off, the default printer's horizontal resolution
-    ''' replaces it and is used for both axes. If no printer is installed, the saved value stays.
+    ''' replaces it and is used for both axes. If no printer is installed, or its resolution is not
+    ''' a dot count, the saved value stays.
     ''' </summary>
     Private Sub getDPI()
         dpi = My.Settings.EnvelopePrintingDPI
@@ -121,7 +122,7 @@ Public Class frmCustomizeEnvelopePrinting
                 Dim pr As New PrinterSettings
                 Dim reso As Printing.PrinterResolution
                 reso = pr.DefaultPageSettings.PrinterResolution
-                dpi = reso.X
+                If reso.Kind = PrinterResolutionKind.Custom Then dpi = reso.X
             End If
         End If
     End Sub
@@ -196,6 +197,8 @@ Public Class frmCustomizeEnvelopePrinting
         nudDPI.Value = My.Settings.EnvelopePrintingDPI
         nudPrinterAdjustmentX.Value = My.Settings.EnvelopePrintingPrinterAdjustment.X
         nudPrinterAdjustmentY.Value = My.Settings.EnvelopePrintingPrinterAdjustment.Y
+        getDPI()
+        setPixcelTommForControls()
     End Sub
 
     Private Sub SaveSettings()
