@@ -175,6 +175,7 @@ Partial Public Class frmDGAllAccountsNew
                     Dim reader As SQLiteDataReader = Nothing
                     dbHelper.getVoucherDetails(CInt(voucherNo), reader, Nothing)
                     If reader.Read() Then debitValue = reader("debit").ToString()
+                    reader.Close()
                 End If
             End If
         Catch ex As Exception
@@ -258,6 +259,7 @@ Partial Public Class frmDGAllAccountsNew
                         vType = CStr(reader("v_type"))
                         vDate = CStr(reader("date"))
                     End If
+                    reader.Close()
                     Dim isDeleted As Boolean = False
                     ' Sales vouchers are never deleted while the GCC e-invoice QR code is on for a
                     ' VAT GCC company. They are reported as failed, with their serial numbers.
@@ -284,6 +286,7 @@ Partial Public Class frmDGAllAccountsNew
                                     billCount += 1
                                 End If
                             End While
+                            billReader.Close()
                         End If
                         isDeleted = dbHelper.callDeleteVoucher(voucherId, False)
                         If GlobalDefines.isBKWebModeEnabled AndAlso isDeleted Then
@@ -298,6 +301,7 @@ Partial Public Class frmDGAllAccountsNew
                                 bill.Add("due_date", billReader("due_date"))
                                 bills.Add(bill)
                             End While
+                            billReader.Close()
                             deleteData.Add("bill", bills)
                             deleteData.Add("v_id", voucherId)
                             deleteData.Add("company_key", GlobalDefines.companyKeyForBKWeb)
