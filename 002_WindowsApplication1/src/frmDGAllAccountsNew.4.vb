@@ -55,6 +55,7 @@ Partial Public Class frmDGAllAccountsNew
                         voucherType = voucherDetailsDataReader("v_type")
                         voucherDate = voucherDetailsDataReader("date")
                     End If
+                    voucherDetailsDataReader.Close()
 
                     Dim cancelTransaction, skipCancel_boolean As Boolean
                     cancelTransaction = False
