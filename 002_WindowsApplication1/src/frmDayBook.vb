@@ -709,10 +709,9 @@ Public Class frmDayBook
                         Dim creditACs As Hashtable = voucher.creditAcc
                         Dim creditAmt As Decimal = 0.0
                         Decimal.TryParse(dataset("crAmount"), creditAmt)
-                        ' The key is the bucketed credit name, so a voucher whose two lines fall
-                        ' in the same bucket makes Add throw. The Catch below then ends the read,
-                        ' and only the vouchers gathered so far reach the sheet.
-                        creditACs.Add(dataset("credit"), creditAmt)
+                        ' The key is the bucketed credit name, so lines of a voucher that fall
+                        ' in the same bucket are added together under one entry.
+                        creditACs(dataset("credit")) = CDec(creditACs(dataset("credit"))) + creditAmt
                         voucher.creditAcc = creditACs
 
                         vchList.Remove(v_id)
@@ -749,6 +748,9 @@ Public Class frmDayBook
         Catch ex As Exception
             Dim logFile As New LogFile
             logFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+            Me.Cursor = Cursors.Default
+            MsgBox(convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), vbExclamation, _msgBoxOperationFailed)
+            Exit Sub
 
         Finally
             obj.closeDatabase()
@@ -795,7 +797,7 @@ Public Class frmDayBook
 
 
             Dim rowIndex As Integer = 2
-            For Each vchKey As Integer In vchList.Keys
+            For Each vchKey As Integer In vchList.Keys.Cast(Of Integer)().OrderBy(Function(k) k)
                 Dim vch As structSalesDayBook = vchList.Item(vchKey)
 
 
@@ -820,7 +822,7 @@ Public Class frmDayBook
                 Dim colIndex As Integer = 18
                 ' Each credit entry takes two cells, the name and then the amount, so colIndex
                 ' moves by 2 for each ledger.
-                For Each creditACName In crAcs.Keys
+                For Each creditACName In crAcs.Keys.Cast(Of Object)().OrderBy(Function(k) creditOrder(k.ToString))
                     xlsSheet.Cells(rowIndex, colIndex).Value = creditACName.ToString
                     colIndex += 1
                     ' Formatting with decimalFormat and converting back rounds the amount to the
@@ -872,6 +874,15 @@ Public Class frmDayBook
 
     End Sub
 
+
+    Private Function creditOrder(creditName As String) As Integer
+        Dim name As String = creditName.ToUpperInvariant
+        If name.Contains("SALE") AndAlso Not name.Contains("DISCOUNT") Then Return 0
+        If name.Contains("IGST") OrElse name.Contains("CGST") Then Return 1
+        If name.Contains("SGST") Then Return 2
+        If name.Contains("CESS") Then Return 3
+        Return 4
+    End Function
 
     Private Sub InternalReportForBookkeeperOnlyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InternalReportForBookkeeperOnlyToolStripMenuItem.Click
         generateExcelForInternalUseOnly()
