@@ -27,6 +27,7 @@ Public Class frmGSTR2AReconcilanciliationReport
         ' so cancelling leaves no file selected.
         If importFileName.Count > 0 Then
             importFileName.Clear()
+            txtFleName.Text = ""
         End If
 
         OpenFileDialog1.Filter = "Excel Files|*.xlsx"
@@ -136,11 +137,13 @@ Public Class frmGSTR2AReconcilanciliationReport
             Dim rowCount As Integer = 6
             ' A separate Excel instance is started for each file.
             Dim xlApp As New Excel.Application
-            Dim xlWorkBook As Excel.Workbook = xlApp.Workbooks.Open(iFileName)
+            Dim xlWorkBook As Excel.Workbook = Nothing
             ' Each file must contain a sheet named B2B.
-            Dim xlWorkSheet As Excel.Worksheet = xlWorkBook.Worksheets("B2B")
+            Dim xlWorkSheet As Excel.Worksheet = Nothing
 
             Try
+                xlWorkBook = xlApp.Workbooks.Open(iFileName)
+                xlWorkSheet = xlWorkBook.Worksheets("B2B")
                 'check for column 
                 While (Not (isHeaderRow1Found) Or Not (isheaderRow2Found))
                     'create object for gstr2type
@@ -196,11 +199,10 @@ Public Class frmGSTR2AReconcilanciliationReport
                                 Dim alGstr2AData As Hashtable = CType(htGovPortalGSTR2A(sKey), Hashtable)
 
                                 '2.2 add tax rate
-                                alGstr2AData.Add(iGstr2Type.rate, iGstr2Type)
+                                alGstr2AData(iGstr2Type.rate) = iGstr2Type
                                 ' Rows for the same key from all selected files are merged here,
-                                ' one entry per rate. Hashtable.Add throws on a rate already
-                                ' present for that key. That ends reading of the current file
-                                ' through the Catch below, and rows read before it are kept.
+                                ' one entry per rate. A rate already present for that key is
+                                ' replaced by the later row.
                                 htGovPortalGSTR2A(sKey) = alGstr2AData
                             Else
                                 '2.1 if gstin and supplier invoice does not exists add the same
@@ -219,15 +221,18 @@ Public Class frmGSTR2AReconcilanciliationReport
                 objLogFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine _
                                                    & ex.Message & vbNewLine _
                                                    & convertToSecondryLanguage("1144"), "Operation Failed")
-
+                MsgBox(convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & _
+                       convertToSecondryLanguage("1144"), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                Me.Cursor = Cursors.Default
+                Exit Sub
             Finally
                 ' Always runs. It closes the workbook without saving, quits Excel, then releases
                 ' the COM references in reverse order of creation so the Excel process can end.
-                xlWorkBook.Close(False, iFileName)
+                If Not IsNothing(xlWorkBook) Then xlWorkBook.Close(False, iFileName)
                 xlApp.Quit()
 
-                releaseObject(xlWorkSheet)
-                releaseObject(xlWorkBook)
+                If Not IsNothing(xlWorkSheet) Then releaseObject(xlWorkSheet)
+                If Not IsNothing(xlWorkBook) Then releaseObject(xlWorkBook)
                 releaseObject(xlApp)
             End Try
         Next
@@ -243,13 +248,14 @@ Public Class frmGSTR2AReconcilanciliationReport
             'generate report
             sReport = generateHTMLForGSTR2ReconcileReport(htGovPortalGSTR2A, htUsersGSTR2)
             iAppReports.displayReport(sReport, webGSTR2AReconciliation)
-            Me.Cursor = Cursors.Default
         Catch ex As Exception
             objLogFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine _
                                                & ex.Message & vbNewLine _
                                                & convertToSecondryLanguage("1144"), "Operation Failed")
-
+            MsgBox(convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & _
+                   convertToSecondryLanguage("1144"), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
         Finally
+            Me.Cursor = Cursors.Default
             objAppDataHelper.closeDatabase()
         End Try
     End Sub
@@ -689,6 +695,8 @@ Public Class frmGSTR2AReconcilanciliationReport
                 ' with its values. Rates found on both sides were already written by the loop
                 ' above.
                 If Not htUserGSTR2Voucher.ContainsKey(dType) Then
+                    ' A portal-only rate adds one row to each block.
+                    iUserDTypeCount = iUserDTypeCount + 1
                     'add in table
                     sGovtTRHTML = sGovtTRHTML + "<tr>"
                     sUserTRHTML = sUserTRHTML + "<tr>"
@@ -734,10 +742,12 @@ Public Class frmGSTR2AReconcilanciliationReport
             Next
 
             'add to voucher body
+            ' Both blocks now hold one row per rate found on either side, so both counts equal it.
+            iGovtDTypeCount = iUserDTypeCount
             sVoucherBody = sVoucherBody & "<tr>"
-            ' The shared columns span the book rate count plus the portal rate count. When both
-            ' sides carry the same rates, this equals the block height. Rates 5 and 18 on both
-            ' sides give two User Data rows and two Govt. Portal Data rows, so the rowspan is 4.
+            ' The shared columns span both blocks, twice the number of rates found on either side.
+            ' Rates 5 and 18 on both sides give two User Data rows and two Govt. Portal Data rows,
+            ' so the rowspan is 4.
             sVoucherBody = sVoucherBody + "<td rowspan=" & iUserDTypeCount + iGovtDTypeCount & "; align=left " & _
                     IIf(isDataMismatch = True, sDataCellNumberMisMatchCSS, sDataCellNumberMatchCSS) & _
                     ">" & sDate & "</td>"
@@ -829,7 +839,7 @@ Public Class frmGSTR2AReconcilanciliationReport
                 Else
                     'convert to display format
                     Dim dTempDate As Date = Now.Date
-                    Date.TryParse(iUserGstr2.voucher_date, dTempDate)
+                    If Not Date.TryParse(iUserGstr2.voucher_date, dTempDate) Then dTempDate = Now.Date
                     sDate = dTempDate.ToString("dd-MMM-yyyy")
                     sVoucherNumber = sLongDash
                     iCount = iUserGstr2.invoice_amount
@@ -861,7 +871,7 @@ Public Class frmGSTR2AReconcilanciliationReport
             sVoucherBody = sVoucherBody + "<td rowspan=" & iTotalRateWiseCounter & "; align=left " & sDataCellNumberCSS & ">" & System.Net.WebUtility.HtmlEncode(sSupplierInvoiceNumber) & "</td>"
             sVoucherBody = sVoucherBody + "<td rowspan=" & iTotalRateWiseCounter & "; align=left " & sDataCellNumberCSS & ">" & System.Net.WebUtility.HtmlEncode(sStateCodeWithStateName) & "</td>"
 
-            sVoucherBody = sVoucherBody + "<td rowspan='" & iTotalRateWiseCounter & "'; align=left " & sDataCellNumberCSS & ">" & "User Data" & "</td>"
+            sVoucherBody = sVoucherBody + "<td rowspan='" & iTotalRateWiseCounter & "'; align=left " & sDataCellNumberCSS & ">" & IIf(IsNothing(htUserGSTR2Voucher), "Govt. Portal Data", "User Data") & "</td>"
             sVoucherBody = sVoucherBody + "<td rowspan='" & iTotalRateWiseCounter & "'; align=right " & sDataCellNumberCSS & ">" & Format(iCount, decimalFormat) & "</td>" & sDataCount.Substring(4)
             ' An invoice found on one side only always counts as mismatched.
             isDataMismatch = True
