@@ -246,13 +246,14 @@ Public Class frmImportCustomerSupplier
 
         Dim xlApp As Microsoft.Office.Interop.Excel.Application
 
-        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
+        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
 
-        Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
 
         Dim dSheet1Path As String = desktopBKPath & "\import_accounts.xlsx"
 
         xlApp = New Microsoft.Office.Interop.Excel.Application
+        Try
 
         ' Any earlier desktop copy is overwritten.
         FileIO.FileSystem.CopyFile(GlobalDefines.myDocumentBKPath & "\import_excel.xlsx", dSheet1Path, True)
@@ -277,19 +278,21 @@ Public Class frmImportCustomerSupplier
         xlWorkSheet.Columns.AutoFit()
 
         xlWorkBook.Save()
-        xlWorkBook.Close()
-        xlApp.Quit()
+        Finally
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+            xlApp.Quit()
 
-        ' COM objects are released after Quit, from the sheet outward.
-        releaseObject(xlWorkSheet)
-        releaseObject(xlWorkBook)
-        releaseObject(xlApp)
+            ' COM objects are released after Quit, from the sheet outward.
+            If xlWorkSheet IsNot Nothing Then releaseObject(xlWorkSheet)
+            If xlWorkBook IsNot Nothing Then releaseObject(xlWorkBook)
+            releaseObject(xlApp)
+        End Try
 
         Select Case MsgBox("Excel file has been saved on your Desktop." & vbNewLine & _
                       "Do you want to open it now?", MsgBoxStyle.Information + vbYesNo, "Operation Success")
             Case MsgBoxResult.Yes
                 ' open in excel
-                Process.Start("excel", dSheet1Path)
+                Process.Start("excel", """" & dSheet1Path & """")
         End Select
     End Sub
 End Class
