@@ -129,6 +129,7 @@ Public Class frmImportExcel
             Me.Hide()
             Me.Close()
             Me.Dispose()
+            Exit Sub
         End If
         txtLog.Text = Now.ToString
         prgBar.Visible = True
@@ -483,10 +484,18 @@ Public Class frmImportExcel
         Dim fileName As String = desktopBKPath & "\import_items.xlsx"
 
         xlApp = New ExcelApplication()
-        ' Overwrites any existing import_items.xlsx on the desktop with a fresh copy of the
-        ' template.
-        My.Computer.FileSystem.CopyFile(myDocumentBKPath & "\import_excel.xlsx", fileName, True)
-        xlWorkBook = xlApp.Workbooks.Open(fileName)
+        Try
+            ' Overwrites any existing import_items.xlsx on the desktop with a fresh copy of the
+            ' template.
+            My.Computer.FileSystem.CopyFile(myDocumentBKPath & "\import_excel.xlsx", fileName, True)
+            xlWorkBook = xlApp.Workbooks.Open(fileName)
+        Catch ex As Exception
+            xlApp.Quit()
+            releaseObject(xlApp)
+            Dim l As New LogFile
+            l.writeExceptionToLogFile(ex, "Some error occurred." & vbNewLine & ex.Message & vbNewLine & "Kindly contact us at support@helpdesk.example", "Operation Failed")
+            Exit Sub
+        End Try
 
         xlWorkSheet = xlWorkBook.Worksheets("Sheet1")
         xlWorkSheet.Cells(1, 1).Value = "Item Name"
