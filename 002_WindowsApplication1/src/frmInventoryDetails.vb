@@ -422,7 +422,7 @@ Public Class frmInventoryDetails
                     cmbBrandName.Items.Add("ALL")
 
                     ' Each batch and brand value is listed once across all items, after "ALL".
-                    ' Brands are read only for item names that are keys of the batch map.
+                    ' Batches and brands are each read from the keys of their own map.
                     For Each itemNameKey As String In itemBatchHashMap.Keys
                         Dim itemNameBatchList As ArrayList = Nothing
                         itemNameBatchList = CType(itemBatchHashMap(itemNameKey), ArrayList)
@@ -433,7 +433,9 @@ Public Class frmInventoryDetails
                                 End If
                             Next
                         End If
+                    Next
 
+                    For Each itemNameKey As String In itemBrandHashMap.Keys
                         Dim itemNameBrandList As ArrayList = Nothing
                         itemNameBrandList = CType(itemBrandHashMap(itemNameKey), ArrayList)
                         If itemNameBrandList IsNot Nothing Then
@@ -942,8 +944,8 @@ Public Class frmInventoryDetails
             chkWarehouseWiseOpnCloBal.Visible = False
             lblWarehouseLabel.Visible = False
         Else
-            'if the user selects voucher not as estimate then show profitpercentage, warhouse options and branch options
-            chkShowProfitPercentage.Visible = True
+            'if the user selects voucher not as estimate then show profitpercentage (item reports only), warhouse options and branch options
+            chkShowProfitPercentage.Visible = Not isServiceReport
 
             cmbWarehouseName.Visible = isWarehouseEnabled
             chkWarehouseWiseOpnCloBal.Visible = isWarehouseEnabled
