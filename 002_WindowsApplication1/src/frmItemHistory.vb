@@ -261,6 +261,8 @@ Public Class frmItemHistory
                 End If
 
             End While
+            db1.Close()
+            cmd1.Dispose()
             ' The same reader variable is reused for the sales query.
             db1 = Nothing
 
@@ -341,6 +343,8 @@ Public Class frmItemHistory
                     dgLast5Sales.Rows(newRowIndex).Cells(6).Value = Format(discount, GlobalDefines.decimalFormat) & "%"
                 End If
             End While
+            db1.Close()
+            cmd1.Dispose()
         Catch ex As Exception
             Dim obj1 As New LogFile
             obj1.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")
