@@ -196,7 +196,9 @@ Public Class frmItemStockLevel
                         ' file clears the picture.
                         If IO.Path.GetExtension(iPath).ToLower.Contains("jpg") OrElse IO.Path.GetExtension(iPath).ToLower.Contains("png") Then
                             Using fileReader As New System.IO.FileStream(iPath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                                imgItemImage.Image = System.Drawing.Image.FromStream(fileReader)
+                                Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fileReader)
+                                    imgItemImage.Image = New System.Drawing.Bitmap(img)
+                                End Using
                             End Using
                         Else
                             imgItemImage.Image = Nothing
@@ -474,7 +476,9 @@ Public Class frmItemStockLevel
                     If IO.File.Exists(iPath) = True Then
                         If IO.Path.GetExtension(iPath).ToLower.Contains("jpg") OrElse IO.Path.GetExtension(iPath).ToLower.Contains("png") Then
                             Using fileReader As New System.IO.FileStream(iPath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                                imgItemImage.Image = System.Drawing.Image.FromStream(fileReader)
+                                Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fileReader)
+                                    imgItemImage.Image = New System.Drawing.Bitmap(img)
+                                End Using
                             End Using
                         Else
                             imgItemImage.Image = Nothing
