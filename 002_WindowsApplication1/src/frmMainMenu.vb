@@ -51,7 +51,7 @@ Public Class frmMainMenu
             Dim appSettingsObj As AppSettings = New AppSettings
             appSettingsObj.writeSettings("", False)
 
-            logObj.writetolog("default password set to abc123")
+            logObj.writetolog("default password set")
 
         End If
 
