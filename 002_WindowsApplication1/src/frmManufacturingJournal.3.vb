@@ -60,7 +60,7 @@ Partial Public Class frmManufacturingJournal
                     Dim currentIStock As Decimal = tmpDataHelper.getItemUnitsLeft(itemName, tmpDataHelper.convertDateFromDisplayToSqliteFormat(Now), False, "")     'this will be used to determine rate of items. If present stock>0 then use stock balance otherwise use previous purchase rate.
                     ' With no stock the rate comes from the previous purchase price. Otherwise it
                     ' is the average stock cost: stock value 500 over 20 units gives a rate of 25.
-                    If currentIStock = 0 Then
+                    If currentIStock <= 0 Then
                         dg.Rows(n).Cells(dgType & "rate").Value = Format(tmpDataHelper.getPreviousPurchasePriceGivenItemName(itemName, "", True), decimalFormat)
                     Else
                         Dim currentIValue As Decimal = tmpDataHelper.getItemInvValue(itemName, tmpDataHelper.convertDateFromDisplayToSqliteFormat(Now), False)
@@ -365,6 +365,7 @@ Partial Public Class frmManufacturingJournal
                 'update value and discount 
                 If dgMfg.Rows(i).Cells("mfgqty").Value = 0 OrElse dgMfg.Rows(i).Cells("mfgdiscount").Value = 0 Then
                     dgMfg.Rows(i).Cells("mfgrate").Value = 0
+                    dgMfg.Rows(i).Cells("mfgvalue").Value = 0
                 Else
                     ' Rate is the product's slice of the total divided by its quantity. With total
                     ' 1,000, share 40 and qty 8, the value is 400 and the rate is 50.
