@@ -3,8 +3,8 @@ Partial Public Class frmManufacturingJournal
 
 
     ''' <summary>
-    ''' Saves the voucher. The order is: optional web refresh, duplicate-number check, removal of
-    ''' the old export file, audit reason, value adjustment, then one transaction for all inserts.
+    ''' Saves the voucher. The order is: optional web refresh, duplicate-number check, audit
+    ''' reason, removal of the old export file, value adjustment, then one transaction for all inserts.
     ''' If any check fails, the method exits before the transaction opens.
     ''' </summary>
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
@@ -15,6 +15,7 @@ Partial Public Class frmManufacturingJournal
             Me.Hide()
             Me.Close()
             Me.Dispose()
+            Exit Sub
         End If
 
 
@@ -82,19 +83,6 @@ Partial Public Class frmManufacturingJournal
 
         Dim dontCheckForErrors As Boolean
         dontCheckForErrors = False
-        If edit_voucher_no <> "" Then
-            Dim res As Boolean = False
-            ' This runs outside the transaction. If removing the old export file fails, the save
-            ' stops before anything is deleted.
-            res = AppExportImport.deleteFile(voucherTypeForCreateVoucher, edit_voucher_no, True)
-
-            If res = False Then
-                MsgBox(convertToSecondryLanguage("1022") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1022", ManufacturingJournal_FormCode), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, _msgBoxOperationFailed)
-
-                dontCheckForErrors = True
-            End If
-        End If
-
 
         Dim reasonForAlterVoucherText As String = ""
         If edit_voucher_no <> "" Then
@@ -104,6 +92,20 @@ Partial Public Class frmManufacturingJournal
                 If reasonForAlterVoucherText.Trim = "" Then
                     dontCheckForErrors = True
                 End If
+            End If
+        End If
+
+
+        If edit_voucher_no <> "" AndAlso dontCheckForErrors = False Then
+            Dim res As Boolean = False
+            ' This runs outside the transaction. If removing the old export file fails, the save
+            ' stops before anything is deleted.
+            res = AppExportImport.deleteFile(voucherTypeForCreateVoucher, edit_voucher_no, True)
+
+            If res = False Then
+                MsgBox(convertToSecondryLanguage("1022") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1022", ManufacturingJournal_FormCode), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, _msgBoxOperationFailed)
+
+                dontCheckForErrors = True
             End If
         End If
 
@@ -366,11 +368,11 @@ Partial Public Class frmManufacturingJournal
                     value = 0
                     Decimal.TryParse(dg.Rows(rowNum).Cells(prefix & "value").Value.ToString, value)
                     unitRate = value / qty
-                    dg.Rows(rowNum).Cells(prefix & "rate").Value = String.Format(unitRate, decimalFormat)
+                    dg.Rows(rowNum).Cells(prefix & "rate").Value = Format(unitRate, decimalFormat)
                 End If
                 If dg.Columns(tmp.X).Name = "mfgrate" Then
                     Decimal.TryParse(dg.Rows(rowNum).Cells(prefix & "rate").Value.ToString, unitRate)
-                    dg.Rows(rowNum).Cells(prefix & "rate").Value = String.Format(unitRate, decimalFormat)
+                    dg.Rows(rowNum).Cells(prefix & "rate").Value = Format(unitRate, decimalFormat)
                 End If
                 If dg.Columns(tmp.X).Name = "mfgrate" OrElse dg.Columns(tmp.X).Name = "mfgvalue" OrElse dg.Columns(tmp.X).Name = "mfgdisplayQty" Then
                     Dim gt As Decimal
@@ -402,7 +404,7 @@ Partial Public Class frmManufacturingJournal
                         End If
                         ' Value is rebuilt from the percentage. For example, total 1000 at 20
                         ' gives 200.
-                        dg.Rows(rowNum).Cells("mfgvalue").Value = String.Format((gt * discount) / 100, decimalFormat)
+                        dg.Rows(rowNum).Cells("mfgvalue").Value = Format((gt * discount) / 100, decimalFormat)
                     End If
                 End If
             End If
