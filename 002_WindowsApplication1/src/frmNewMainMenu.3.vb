@@ -238,7 +238,7 @@ Partial Public Class frmNewMainMenu
 
             Case TaxComputationReportToolStripMenuItem.Text
                 sendAnalytics("ReportsPanel", "TaxComputationReport", "")
-
+                frmTaxReport.isAuditReport = False
                 frmTaxReport.ShowDialog(Me)
 
             Case DayBookToolStripMenuItem.Text, UserTransactionsListToolStripMenuItem.Text, PostDatedVouchersToolStripMenuItem.Text
@@ -343,7 +343,6 @@ Partial Public Class frmNewMainMenu
             Me.dgMenu.Focus()
         End If
 
-        OpenCompanyFromDropboxToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
 End Class
