@@ -139,10 +139,10 @@ Partial Public Class frmNewMainMenu
             pbBookDemo.Visible = False
         End If
 
-        ' Versions are compared as strings. A minimum that sorts after currentVersion shows the
+        ' Versions are compared part by part as numbers. A minimum above currentVersion shows the
         ' message, opens the download page and ends the process.
         If BK_Minimum_Allowed_Version <> "" Then
-            If String.Compare(BK_Minimum_Allowed_Version, currentVersion) > 0 Then
+            If compareVersionStrings(BK_Minimum_Allowed_Version, currentVersion) > 0 Then
                 MsgBox(BK_Minimum_Version_Message.Replace("<br>", vbCrLf), MsgBoxStyle.Exclamation, "Obsolete Bookkeeper Version.")
                 Dim frmObj As New AppReports
                 frmObj.displayInIE(BK_Latest_Version_Download_Link)
@@ -154,10 +154,10 @@ Partial Public Class frmNewMainMenu
         End If
 
         If BK_Latest_Version <> "" Then
-            If String.Compare(BK_Latest_Version, currentVersion) > 0 Then
+            If compareVersionStrings(BK_Latest_Version, currentVersion) > 0 Then
                 ToolStripButtonNewUpdateAvailable.Visible = True
             End If
-            If String.Compare(BK_Latest_Beta_Version, currentVersion) > 0 Then
+            If compareVersionStrings(BK_Latest_Beta_Version, currentVersion) > 0 Then
                 BookKeeperBetaSoftwareProgramToolStripMenuItem.Visible = True
             Else
                 BookKeeperBetaSoftwareProgramToolStripMenuItem.Visible = False
@@ -253,7 +253,7 @@ Partial Public Class frmNewMainMenu
             Const F5 As String = "123,456,789.89"
             Select Case System.Globalization.RegionInfo.CurrentRegion.TwoLetterISORegionName
                 Case "US"
-                    My.Settings.currencyFormat = F1
+                    My.Settings.currencyFormat = F5
                 Case "IN"
                     My.Settings.currencyFormat = F1
                 Case "FR"
@@ -382,6 +382,15 @@ Partial Public Class frmNewMainMenu
     End Sub
 
 #Region "ALL METHODES"
+    Private Function compareVersionStrings(ByVal a As String, ByVal b As String) As Integer
+        Dim va As Version = Nothing
+        Dim vb As Version = Nothing
+        If Version.TryParse(a, va) AndAlso Version.TryParse(b, vb) Then
+            Return va.CompareTo(vb)
+        End If
+        Return String.Compare(a, b)
+    End Function
+
     Private Sub processCreateNewCompany()
         If LicenseVerified Then
             Dim objLog As New LogFile
@@ -422,6 +431,7 @@ Partial Public Class frmNewMainMenu
                                     unique_server_id = getUniqueServerID()
                                 End If
                             End If
+                            reader.Close()
                             AppExportImport.createItemCategory(itemCategoryName, itemCategoryId, "", jsonItemCategory, unique_server_id)
                             serverSyncObj.sendCallToCreateUpdateAndDeleteOperations(jsonItemCategory, urlAPIforCreateUpdateAndDeleteItemCategory, "Post", ItemCategoryServerId, "", False, "", Nothing, Nothing)
                             ' The local category keeps its own id unless the server call filled
@@ -430,7 +440,9 @@ Partial Public Class frmNewMainMenu
                                 ObjDBH.updateIDForCreatedItemCategory(itemCategoryName, ItemCategoryServerId)
                             End If
 
-                            ObjDBH.nativeInsertUpdateDelete("UPDATE item_subcategory SET category_id=" & ItemCategoryServerId & " Where category_id=" & itemCategoryId & ";", False, Nothing, False)
+                            If ItemCategoryServerId <> "" AndAlso itemCategoryId <> "" Then
+                                ObjDBH.nativeInsertUpdateDelete("UPDATE item_subcategory SET category_id=" & ItemCategoryServerId & " Where category_id=" & itemCategoryId & ";", False, Nothing, False)
+                            End If
 
                             'create item subcategory
                             Dim jsonItemSubCategory As String = ""
@@ -449,6 +461,7 @@ Partial Public Class frmNewMainMenu
                                     unique_server_id_for_sub_category = getUniqueServerID()
                                 End If
                             End If
+                            reader.Close()
 
                             AppExportImport.createItemSubCategory(subcateogry_name, itemCategoryName, subcategory_id, "", jsonItemSubCategory, ItemCategoryServerId, unique_server_id_for_sub_category)
                             serverSyncObj.sendCallToCreateUpdateAndDeleteOperations(jsonItemSubCategory, urlAPIforCreateUpdateAndDeleteItemSubCategory, "Post", itemSubCategoryServerID, "", False, "", Nothing, Nothing)
