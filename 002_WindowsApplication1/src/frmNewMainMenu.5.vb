@@ -48,7 +48,7 @@ Partial Public Class frmNewMainMenu
 
                         operationDone = dbCon.deleteUnitsOfMeasure(uomNameToDelete)
 
-                        If isBKWebModeEnabled Then
+                        If operationDone AndAlso isBKWebModeEnabled Then
                             Dim appServerApi As New AppServerAPIs
                             Dim response = appServerApi.sendCallToCreateUpdateAndDeleteOperations(appServerApi.createJasonToDeleteOperations(uomNameToDelete, "DeleteUOM"), urlAPIforCreateUpdateAndDeleteUOM, "DELETE")
                         End If
@@ -236,8 +236,8 @@ Partial Public Class frmNewMainMenu
                 Dim noIssuesInMarkingItem = True
 
                 dbCon.openDatabase()
-                ' The grid cell is set before the commit decision, and a rollback does not put the
-                ' old value back in the cell.
+                ' The grid cell is set before the commit decision, and a rollback puts the old
+                ' value back in the cell.
                 Using sqlTrans = dbCon.con.BeginTransaction
                     dbCon.markActiveInactiveItem(invItemName, isInvItemActive)
                     dgInventoryItems.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = isInvItemActive
@@ -267,6 +267,7 @@ Partial Public Class frmNewMainMenu
                         sqlTrans.Commit()
                     Else
                         sqlTrans.Rollback()
+                        dgInventoryItems.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = itemStatusAsBoolean
                         If isBKWebModeEnabled Then
                             ' This throw is caught below and only logged. Without web mode a
                             ' rollback cannot happen here, because noIssuesInMarkingItem never
