@@ -478,7 +478,8 @@ Partial Public Class frmNewMainMenu
                 Next
             End If
         Catch ex As Exception
-
+            Dim logFile As New LogFile
+            logFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
         End Try
 
     End Sub
