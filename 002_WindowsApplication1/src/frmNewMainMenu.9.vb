@@ -123,7 +123,7 @@ Partial Public Class frmNewMainMenu
                     myCustomTrans.Commit()
                 End If
             End Using
-            MsgBox(convertToSecondryLanguage("1556"), MsgBoxStyle.Information, _msgBoxOperationSuccess)
+            If ok Then MsgBox(convertToSecondryLanguage("1556"), MsgBoxStyle.Information, _msgBoxOperationSuccess)
         Catch ex As Exception
             lg.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & convertToSecondryLanguage("1144"), "Operation Failed")
         Finally
