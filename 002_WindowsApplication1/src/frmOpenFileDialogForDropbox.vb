@@ -101,7 +101,7 @@ Public Class frmOpenFileDialogForDropbox
                 Try
                     Dim companyKey = cmp("company_key").ToString
                     Dim companyName = cmp("c_name").ToString
-                    Dim databaseName = CStr(cmp("dbname"))
+                    Dim databaseName = cmp("dbname").ToString
 
                     Dim row_index As Integer = DataGridView1.Rows().Add()
 
@@ -425,15 +425,15 @@ Public Class frmOpenFileDialogForDropbox
 
         ElseIf e.KeyCode = Keys.Tab AndAlso e.Modifiers = (Keys.Shift Or Keys.Control) Then
             If tabControl1.SelectedIndex = 0 Then
-                ' Going back from the first tab wraps to index 2.
-                tabControl1.SelectedIndex = 2
+                ' Going back from the first tab wraps to the last tab.
+                tabControl1.SelectedIndex = tabControl1.TabPages.Count - 1
             Else
                 tabControl1.SelectedIndex = tabControl1.SelectedIndex - 1
             End If
 
         ElseIf e.Modifiers = Keys.Control AndAlso e.KeyCode = Keys.Tab Then
-            ' Going forward from index 2 wraps to the first tab.
-            If tabControl1.SelectedIndex = 2 Then
+            ' Going forward from the last tab wraps to the first tab.
+            If tabControl1.SelectedIndex = tabControl1.TabPages.Count - 1 Then
                 tabControl1.SelectedIndex = 0
             Else
                 tabControl1.SelectedIndex = tabControl1.SelectedIndex + 1
