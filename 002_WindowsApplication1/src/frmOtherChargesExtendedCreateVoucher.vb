@@ -132,7 +132,11 @@ Public Class frmOtherChargesExtendedCreateVoucher
             dgAccounts.Rows(newRow).Cells("Amount").Value = Format(accountAmount, decimalFormat)
 
             ' The percentage is derived again from the stored amount and the current subTotal.
-            dgAccounts.Rows(newRow).Cells("Percentage").Value = Format((accountAmount / subTotal) * 100, decimalFormat)
+            If subTotal <> 0 Then
+                dgAccounts.Rows(newRow).Cells("Percentage").Value = Format((accountAmount / subTotal) * 100, decimalFormat)
+            Else
+                dgAccounts.Rows(newRow).Cells("Percentage").Value = 0
+            End If
         Next
 
         ' newRow holds the index of the last row added, so the grid takes focus only when three or
@@ -276,6 +280,8 @@ Public Class frmOtherChargesExtendedCreateVoucher
         ' Both lists are rebuilt from the grid on every submit. Entry i of arrListAccountNames
         ' pairs with entry i of arrListOtherAmount, and fillAlreadySelectedAccounts reads them
         ' back by that same index.
+        Dim previousAccountNames As System.Collections.ArrayList = frmCreateVoucher.arrListAccountNames
+        Dim previousOtherAmount As System.Collections.ArrayList = frmCreateVoucher.arrListOtherAmount
         frmCreateVoucher.arrListAccountNames = Nothing
         frmCreateVoucher.arrListOtherAmount = Nothing
 
@@ -293,10 +299,9 @@ Public Class frmOtherChargesExtendedCreateVoucher
                     If frmCreateVoucher.arrListAccountNames.Contains(Trim(dgAccounts.Rows(iRow).Cells("Account").Value)) Then
                         MsgBox(GlobalDefines.convertToSecondryLanguage("1136") + vbNewLine + vbNewLine + _
                                "ERRCODE: " + GlobalDefines.getErrorCode("1136", OtherChargesExtendedCreateVoucher_FormCode), MsgBoxStyle.Exclamation, GlobalDefines._msgBoxOperationFailed)
-                        ' Both lists are left as Nothing here, so fillAlreadySelectedAccounts
-                        ' restores no rows the next time the form loads.
-                        frmCreateVoucher.arrListAccountNames = Nothing
-                        frmCreateVoucher.arrListOtherAmount = Nothing
+                        ' Both lists are put back to what they held before this submit.
+                        frmCreateVoucher.arrListAccountNames = previousAccountNames
+                        frmCreateVoucher.arrListOtherAmount = previousOtherAmount
                         Exit Sub
                     End If
 
@@ -401,6 +406,7 @@ Public Class frmOtherChargesExtendedCreateVoucher
             ' The amount of every grid row is added to totalForRoundOff during this loop, so the
             ' round-off below is worked out on subtotal plus existing charges. On a duplicate
             ' account the saved value is put back.
+            totalForRoundOff = subTotal
             Dim tempTotal As Decimal = totalForRoundOff
 
             For index As Integer = 0 To dgAccounts.RowCount - 1
@@ -442,7 +448,11 @@ Public Class frmOtherChargesExtendedCreateVoucher
                     Dim roundOffNumber As Decimal = allTotalNumber - totalForRoundOff
 
                     dgAccounts.Rows(newRow).Cells("Amount").Value = roundOffNumber
-                    dgAccounts.Rows(newRow).Cells("Percentage").Value = Format((roundOffNumber / subTotal) * 100, decimalFormat)
+                    If subTotal <> 0 Then
+                        dgAccounts.Rows(newRow).Cells("Percentage").Value = Format((roundOffNumber / subTotal) * 100, decimalFormat)
+                    Else
+                        dgAccounts.Rows(newRow).Cells("Percentage").Value = 0
+                    End If
                 End If
 
                 Try
