@@ -107,9 +107,9 @@ Public Class frmPOSOList
 
                 deleteSuccessful = objAppContext.deletePurchaseSaleOrder(voucherNo)
 
-                ' The web call is made after the local delete whether or not it reported success;
+                ' The web call is made after the local delete only when it reported success;
                 ' an exception from either is only logged.
-                If isBKWebModeEnabled Then
+                If deleteSuccessful AndAlso isBKWebModeEnabled Then
                     Dim objAPI As New AppServerAPIs
                     Dim strJason As String = objAPI.createJasonToDeleteOperations(voucherNo, "DeletePOSOAndVoucher", "", Nothing)
                     objAPI.sendCallToCreateUpdateAndDeleteOperations(strJason, urlAPIforCreateUpdateAndDeletePOSOVoucher, "DELETE", "", "", False, "", Nothing, Nothing)
@@ -304,14 +304,14 @@ Public Class frmPOSOList
 
             While readerPOSO.Read
                 _v_id = Convert.ToInt32(readerPOSO("v_id"))
-                ' Unlike vch_no and status, these fields are assigned without a DBNull check; a
-                ' null here throws, the Catch below logs it and the grid keeps only the rows added
-                ' before it.
+                ' Unlike vch_no, status, narration and terms, these fields are assigned without a
+                ' DBNull check; a null here throws, the Catch below logs it and the grid keeps only
+                ' the rows added before it.
                 _Date = readerPOSO("date")
                 _account_name = readerPOSO("aname")
                 _gross_amount = Convert.ToDecimal(readerPOSO("amount"))
-                _narration = readerPOSO("narration")
-                _terms = readerPOSO("terms")
+                _narration = readerPOSO("narration").ToString()
+                _terms = readerPOSO("terms").ToString()
                 _vID = Convert.ToInt32(readerPOSO("v_id"))
                 ' Purchase orders list only Sundry Creditors accounts and estimates only Sundry
                 ' Debtors; a row whose account has any other type is skipped and never shown.
