@@ -85,7 +85,7 @@ Public Class frmPayrollReport
             While otherReader.Read
                 If otherReader("empcode") <> "" AndAlso otherReader("empname") <> "" Then
                     cmbEmployee.Items.Insert(i, otherReader("empcode") & "-" & otherReader("empname"))
-                    ' Hashtable.Add throws on a duplicate "code-name" key. The empty Catch below
+                    ' Hashtable.Add throws on a duplicate "code-name" key. The Catch below
                     ' then ends the whole load, so later employees are missing from both the combo
                     ' and this map.
                     Me.empCodeAndNameHashMap.Add(otherReader("empcode") & "-" & otherReader("empname"), otherReader("empcode"))
@@ -94,7 +94,9 @@ Public Class frmPayrollReport
             End While
             cmbEmployee.SelectedIndex = 0
         Catch ex As Exception
-
+            Dim log As New LogFile
+            log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine _
+                                            & convertToSecondryLanguage("1144"), "Operation Failed")
         Finally
             dbHelper.closeDatabase()
         End Try
