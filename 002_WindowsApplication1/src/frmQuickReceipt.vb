@@ -340,8 +340,8 @@ Public Class frmQuickReceipt
                             myVno = userVno
                         End If
                         If ado.checkDuplicateVoucherNumber(myVno, "", True, "Receipt") = True Then
-                            returnValue = False
                             If MsgBox(String.Format(convertToSecondryLanguage("1023"), myVno) + convertToSecondryLanguage("do_you_want_to_continue"), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Query") = MsgBoxResult.No Then
+                                returnValue = False
                                 Return False
                             End If
                         End If
