@@ -112,7 +112,11 @@ Public Class frmSearchHSNCode
                     If entireHSN <> "" Then
                         ' Keeps the text before the first "-": for "8471-Computers", IndexOf gives
                         ' 4 and Mid(…, 1, 4) gives "8471".
-                        hsnCode = Mid(entireHSN, 1, entireHSN.IndexOf("-"))
+                        If entireHSN.IndexOf("-") >= 0 Then
+                            hsnCode = Mid(entireHSN, 1, entireHSN.IndexOf("-"))
+                        Else
+                            hsnCode = entireHSN
+                        End If
                     End If
                 End If
             End If
