@@ -48,8 +48,12 @@ Public Class frmSendMultipleSMS
     Private Sub sendSMS(ByVal phone As String, ByVal messageToSend As String, ByRef success As Boolean)
         Try
             Dim smsAlertObjPass As New SMSAlert(phone, messageToSend, My.Settings.MessageAPIKey, My.Settings.MessageSenderID)
-            ' If the worker is still busy from an earlier call, RunWorkerAsync throws, the message
-            ' box shows and success keeps the caller's value.
+            ' If the worker is still busy from an earlier call, wait for it to finish before
+            ' starting this send.
+            Do While frmNewMainMenu.sendSMSThread.IsBusy
+                Application.DoEvents()
+                System.Threading.Thread.Sleep(500)
+            Loop
             frmNewMainMenu.sendSMSThread.RunWorkerAsync(smsAlertObjPass)
 
             Dim countIter As Integer = 0
@@ -112,6 +116,7 @@ Public Class frmSendMultipleSMS
 
     '06/05/2016. SMS sending will be done by backgroundWorker (frmNewMainMenu.sendSMSThread), instead of individually here
     Private Sub cmdSend_Click(sender As System.Object, e As System.EventArgs) Handles cmdSend.Click
+        cmdSend.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         lblFailedCount.Text = 0
         lblSendCount.Text = 0
@@ -186,6 +191,7 @@ Public Class frmSendMultipleSMS
 
 
         Me.Cursor = Cursors.Default
+        cmdSend.Enabled = True
     End Sub
 
     ''' <summary>
