@@ -90,6 +90,7 @@ Public Class frmSplitCompany
             Me.Hide()
             Me.Close()
             Me.Dispose()
+            Exit Sub
         End If
         If MsgBox(convertToSecondryLanguage("1355"), MsgBoxStyle.YesNo + MsgBoxStyle.Question, convertToSecondryLanguage("1548")) = MsgBoxResult.No Then Exit Sub
         Dim isSuccess As Boolean = False
@@ -324,6 +325,7 @@ Public Class frmSplitCompany
                                     Dim isSuccess1 As Boolean = _AppDataHelper.nativeInsertUpdateDelete("", False, cmd, True)
                                 End If
                             End While
+                            reader.Close()
 
                         End If
 
