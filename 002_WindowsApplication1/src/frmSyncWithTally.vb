@@ -32,8 +32,8 @@ Public Class frmSyncWithTally
         lblFileName.Text = ""
 
         If (OpenFileDialog1.ShowDialog <> DialogResult.Cancel) Then
-            ' The comparison is case-sensitive, so "Master.XML" is rejected.
-            If System.IO.Path.GetExtension(OpenFileDialog1.FileName) <> ".xml" Then
+            ' The comparison ignores case, so "Master.XML" is accepted.
+            If Not String.Equals(System.IO.Path.GetExtension(OpenFileDialog1.FileName), ".xml", StringComparison.OrdinalIgnoreCase) Then
                 MsgBox("Imcompatible file format.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Operation Failed")
             Else
                 importFileName = OpenFileDialog1.FileName
@@ -214,7 +214,7 @@ Public Class frmSyncWithTally
                                                 End If
                                             ElseIf stockGrandChildNode.Name = "STATEWISEDETAILS.LIST" Then
                                                 For Each stockGreatGrandChildNode As XmlNode In stockGrandChildNode
-                                                    If stockGreatGrandChildNode.Name = "RATEDETAILS.LIST" AndAlso stockGreatGrandChildNode.FirstChild.Name = "GSTRATEDUTYHEAD" AndAlso stockGreatGrandChildNode.FirstChild.InnerText = "Integrated Tax" Then
+                                                    If stockGreatGrandChildNode.Name = "RATEDETAILS.LIST" AndAlso stockGreatGrandChildNode.FirstChild IsNot Nothing AndAlso stockGreatGrandChildNode.FirstChild.Name = "GSTRATEDUTYHEAD" AndAlso stockGreatGrandChildNode.FirstChild.InnerText = "Integrated Tax" Then
                                                         ' The rate is taken from the last child of the rate
                                                         ' block, whatever its name.
                                                         Dim taxPercentage As String = Trim(stockGreatGrandChildNode.LastChild.InnerText)
@@ -306,9 +306,10 @@ Public Class frmSyncWithTally
 
         Catch exp As Exception
             Dim lg As New LogFile
-            ' Parsing failures are only logged. The import below still runs with whatever records
-            ' were collected before the failure.
+            ' Parsing failures are logged and nothing is written to the database.
             lg.writeExceptionToLogFile(exp, "Error while parsing XML file." & vbNewLine & exp.Message & vbNewLine & "Kindly regenerate XML file from Tally and try again.", "Operation Failed")
+            txtLog.Text = "Error while parsing XML file." & vbNewLine & exp.Message
+            Return
         End Try
         '=========end of parse code === 
 
