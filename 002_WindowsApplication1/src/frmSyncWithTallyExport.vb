@@ -1045,14 +1045,14 @@ Public Class frmSyncWithTallyExport
     End Function
     Private Function createTallyNonInvoiceVoucherDetailXml(ByVal ledgerName As String, ByVal isDeemedPositive As String, ByVal isPartyLedger As String, ByVal isLastDeemedPositive As String, ByVal amount As String) As String
         Dim _xml As String = ""
-        _xml = String.Format("<ALLLEDGERENTRIES.LIST>
+        _xml = "<ALLLEDGERENTRIES.LIST>
 <LEDGERNAME>" & removeSpecialChar(ledgerName) & "</LEDGERNAME>
 <ISDEEMEDPOSITIVE>" & isDeemedPositive & "</ISDEEMEDPOSITIVE>
 <ISPARTYLEDGER>" & isPartyLedger & "</ISPARTYLEDGER>
 <ISLASTDEEMEDPOSITIVE>" & isLastDeemedPositive & "</ISLASTDEEMEDPOSITIVE>
 <AMOUNT>" & amount & "</AMOUNT>
 </ALLLEDGERENTRIES.LIST>
-")
+"
         Return _xml
     End Function
     ''' <summary>
@@ -1077,6 +1077,8 @@ Public Class frmSyncWithTallyExport
     Private Function createTallyXmlForInvoiceHeader(ByVal v_type As String, ByVal v_date As String, ByVal v_stateName As String, ByVal v_naration As String, ByVal v_country As String, ByVal v_partyName As String, ByVal v_refrence As String, ByVal v_vchNo As String, ByVal v_isPartyLedger As String, ByVal v_isDeemedPositive As String, ByVal v_amount As String, ByVal v_buyerName As String, ByVal v_buyerGstin As String, ByVal v_AccountGstin As String) As String
         Dim _xml As String = ""
         Dim tempXmlBuyerInfo As String = ""
+        v_partyName = removeSpecialChar(v_partyName)
+        v_buyerName = removeSpecialChar(v_buyerName)
         If v_type = "Sales" Then
             ' GSTIN and buyer name are only written for Sales. The buyer's own GSTIN is preferred
             ' over the party account's. Regular is added only when the account has none (empty or
@@ -1103,8 +1105,6 @@ Public Class frmSyncWithTallyExport
         ElseIf v_type = "Purchase Return" OrElse v_type = "Purchases Return" Then
             v_type = "Debit Note"
         End If
-        v_partyName = removeSpecialChar(v_partyName)
-        v_buyerName = removeSpecialChar(v_buyerName)
 
         ' REFERENCE is written only when the party is not deemed positive, which the voucher query
         ' sets for Purchase and Sales Return.
