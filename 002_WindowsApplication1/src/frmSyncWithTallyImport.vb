@@ -5,6 +5,7 @@
 Public Class frmSyncWithTallyImport
 
     Dim importFileName As String
+    Dim importRunning As Boolean
 
     ''' <summary>
     ''' Keyed by the unit's original name; the symbol is what items refer to.
@@ -117,6 +118,9 @@ Public Class frmSyncWithTallyImport
     End Sub
 
     Private Sub QuitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuitToolStripMenuItem.Click, quitToolbarButton.Click
+        If importRunning Then
+            Exit Sub
+        End If
         Me.Hide()
         Me.Close()
         Me.Dispose()
@@ -136,8 +140,8 @@ Public Class frmSyncWithTallyImport
             Exit Sub
         End If
         Dim extension As String = System.IO.Path.GetExtension(OpenFileDialog1.FileName)
-        ' The comparison is case-sensitive, so "Master.XML" is rejected.
-        If extension <> ".xml" Then
+        ' The comparison ignores case, so "Master.XML" is accepted.
+        If Not String.Equals(extension, ".xml", StringComparison.OrdinalIgnoreCase) Then
             MsgBox(convertToSecondryLanguage("1213") + vbNewLine + vbNewLine + "ERRCODE: " + getErrorCode("1213", SyncWithTallyImport_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             Exit Sub
         End If
@@ -147,6 +151,9 @@ Public Class frmSyncWithTallyImport
 
 
     Private Sub cmdStartImport_Click(sender As Object, e As EventArgs) Handles cmdStartImport.Click
+        If importRunning Then
+            Exit Sub
+        End If
         sendAnalytics("Tools", "SyncWithTally", "Save")
         If importFileName = "" Then
             MsgBox(convertToSecondryLanguage("1214") + vbNewLine + vbNewLine + "ERRCODE: " + getErrorCode("1214", SyncWithTallyImport_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
@@ -161,7 +168,12 @@ Public Class frmSyncWithTallyImport
         ' The wait cursor is restored after startImport returns; startImport catches its own
         ' exceptions.
         Me.Cursor = Cursors.WaitCursor
-        startImport(importFileName)
+        importRunning = True
+        Try
+            startImport(importFileName)
+        Finally
+            importRunning = False
+        End Try
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -169,8 +181,8 @@ Public Class frmSyncWithTallyImport
         ProgressBar1.Visible = True
         ProgressBar1.Value = 0
         ' Each Hashtable copies an empty dictionary, so it is untyped and values are read back
-        ' with CType. Add throws on a repeated key. That ends parsing at the catch below, but
-        ' entries already added are still imported.
+        ' with CType. Add throws on a repeated key. That ends parsing at the catch below, and
+        ' nothing is imported.
         Dim db As New Hashtable(New Dictionary(Of String, UNIT))
         Dim ditem As New Hashtable(New Dictionary(Of String, ITEM))
         Dim daccount As New Hashtable(New Dictionary(Of String, ACCOUNT))
@@ -272,7 +284,7 @@ Public Class frmSyncWithTallyImport
                                                 End If
                                             ElseIf gst.Name = "STATEWISEDETAILS.LIST" Then
                                                 For Each state As Xml.XmlNode In gst
-                                                    If state.Name = "RATEDETAILS.LIST" Then
+                                                    If state.Name = "RATEDETAILS.LIST" AndAlso state.FirstChild IsNot Nothing Then
                                                         ' Later RATEDETAILS entries overwrite the scheme set
                                                         ' from TAXABILITY because they come later in the
                                                         ' document. If TAXABILITY comes after them, it
@@ -409,15 +421,17 @@ Public Class frmSyncWithTallyImport
             Next
 
         Catch ex As Exception
-            ' A parse failure is only logged. The import still runs with whatever units, items and
-            ' ledgers were collected before it.
+            ' A parse failure is logged and shown, and nothing is imported.
             Dim lf As New LogFile
             lf.writeExceptionToLogFile(ex, convertToSecondryLanguage("1376") + vbNewLine + ex.Message + vbNewLine + convertToSecondryLanguage("1377"), "Operation Failed")
+            txtLog.Text = convertToSecondryLanguage("1376") + vbNewLine + ex.Message
+            ProgressBar1.Visible = False
+            Exit Sub
         Finally
 
         End Try
 
-        ' The total counts only entries collected before any parse failure. When it is 0, no loop
+        ' The total counts all collected entries. When it is 0, no loop
         ' runs, so there is no division by zero.
         Dim total As Integer = 0
         total += db.Count
