@@ -101,7 +101,7 @@ Public Class frmTaxComputationDetailed
     End Sub
 
     Private Sub loadTaxAccounts()
-        Dim dreader As SQLiteDataReader
+        Dim dreader As SQLiteDataReader = Nothing
         Dim accName As String
         Dim index As Integer
         Dim taxPer As Decimal
@@ -135,6 +135,9 @@ Public Class frmTaxComputationDetailed
                                                 "Operation Failed")
         Finally
             ' This runs in Finally, so the database is closed even when opening or reading fails.
+            If dreader IsNot Nothing Then
+                dreader.Close()
+            End If
             objdatahelper.closeDatabase()
         End Try
     End Sub
