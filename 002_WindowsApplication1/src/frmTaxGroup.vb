@@ -47,6 +47,7 @@ Public Class frmTaxGroup
                 If reader1.Read Then
                     dgTaxGroups.Rows(_rowIndex).Cells(2).Value = reader1(0).ToString
                 End If
+                reader1.Close()
 
             End While
         Catch ex As Exception
@@ -295,6 +296,7 @@ Public Class frmTaxGroup
                 End If
             End Using
         Catch ex As Exception
+            _continue = False
             Dim _LogFile As New LogFile
             _LogFile.writeExceptionToLogFile(ex, GlobalDefines.convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & GlobalDefines.convertToSecondryLanguage("1144"), "Operation Failed")
         Finally
@@ -351,7 +353,7 @@ Public Class frmTaxGroup
             _AppDataHelper.openDatabase("")
 
             Using DBtransaction As SQLite.SQLiteTransaction = _AppDataHelper.con.BeginTransaction()
-                If _AppDataHelper.taxGroupExists(newName) Then
+                If _AppDataHelper.taxGroupExists(newName) OrElse _AppDataHelper.accountExists(newName) Then
                     _continue = False
                     MsgBox(GlobalDefines.convertToSecondryLanguage("1383") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1383", TaxGroup_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                 End If
@@ -429,6 +431,7 @@ Public Class frmTaxGroup
                         End Using
 
                     Catch ex As Exception
+                        _continue = False
                         Dim _LogFile As New LogFile
                         _LogFile.writeExceptionToLogFile(ex, GlobalDefines.convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & GlobalDefines.convertToSecondryLanguage("1144"), "Operation Failed")
                     Finally
