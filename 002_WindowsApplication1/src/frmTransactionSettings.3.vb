@@ -410,6 +410,8 @@ Partial Public Class frmTransactionSettings
                 'show the last voucher number for each vouchers
                 Call loadSingleSeriesValuesFromServer()
             Catch ex As Exception
+                Dim objLogFile As New LogFile
+                Call objLogFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
             Finally
                 Me.Cursor = Cursors.Default
             End Try
