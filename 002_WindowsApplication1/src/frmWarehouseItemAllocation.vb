@@ -226,6 +226,8 @@ Partial Public Class frmWarehouseItemAllocation
                 lblRemainingQuantity.Text = String.Format(convertToSecondryLanguage("total_{0}"), MyDB.convertDecimalUnitsToHyphen(itemName, total, True, "", "", False, False))
             Catch ex As Exception
 
+            Finally
+                MyDB.closeDatabase()
             End Try
         End If
     End Sub
