@@ -20,7 +20,7 @@ Public Class GridMfgDateControl
 
             ' Ensure that the cell used for the template is a mfgCalendarCell.
             If value IsNot Nothing AndAlso _
-                    Not value.[GetType]().IsAssignableFrom(GetType(mfgCalendarCell)) Then
+                    Not GetType(mfgCalendarCell).IsAssignableFrom(value.[GetType]()) Then
                 Throw New InvalidCastException("Must be a CalendarCell")
             End If
             MyBase.CellTemplate = value
@@ -52,7 +52,7 @@ Public Class mfgCalendarCell
         ' A DBNull value leaves both the cell and the picker unchanged. An empty value is filled
         ' from the picker's current date, written as text in the setting format.
         If Me.Value IsNot DBNull.Value Then
-            If Me.Value IsNot Nothing AndAlso Me.Value <> "" Then
+            If Me.Value IsNot Nothing AndAlso Me.Value.ToString() <> "" Then
                 ' A value containing "00:00", as a midnight Date.ToString produces, is taken as a
                 ' full date-time string and parsed directly. Anything else is read by position
                 ' against the setting format.
