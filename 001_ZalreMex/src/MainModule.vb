@@ -603,6 +603,11 @@ Module MainModule
 
             request.ProtocolVersion = HttpVersion.Version10
             request.KeepAlive = False
+            If Not headers Is Nothing Then
+                For Each header As DictionaryEntry In headers
+                    request.Headers.Add(header.Value.header_key, header.Value.header_value)
+                Next
+            End If
             Dim requestWriter As StreamWriter
             If ContentType = "application/x-www-form-urlencoded" AndAlso Not IsNothing(bodyDataHashMap) Then
                 Dim postData As String = ""
@@ -618,13 +623,9 @@ Module MainModule
                 requestWriter = New StreamWriter(request.GetRequestStream())
                 requestWriter.Write(body)
                 requestWriter.Flush()
+                requestWriter.Close()
             End If
 
-            If Not headers Is Nothing Then
-                For Each header As DictionaryEntry In headers
-                    request.Headers.Add(header.Value.header_key, header.Value.header_value)
-                Next
-            End If
             Using responsestream As HttpWebResponse = request.GetResponse()
                 Using sr As StreamReader = New StreamReader(responsestream.GetResponseStream())
                     response = sr.ReadToEnd()
