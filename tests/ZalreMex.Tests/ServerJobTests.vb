@@ -110,6 +110,35 @@ Public Class ServerJobTests
     End Sub
 
     <Fact>
+    Public Sub MasterSyncDeletesOnlyTheBillReceiptPairsAsked()
+        Dim company = s.NewCompany("pairs")
+        Dim logPath = Path.Combine(s.Home, "pairs.log")
+        Dim sync = Function() As String
+                       File.Delete(logPath)
+                       Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", "K3", "db_file", company, "logPath", logPath)))
+                       Return Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again"))
+                   End Function
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/bill_receipt_payment?company_key=K3", "[{""action_status"":""1"",""voucher_id"":""1"",""b_v_id"":""10"",""amount"":""100""},{""action_status"":""1"",""voucher_id"":""1"",""b_v_id"":""20"",""amount"":""200""},{""action_status"":""1"",""voucher_id"":""2"",""b_v_id"":""10"",""amount"":""300""},{""action_status"":""1"",""voucher_id"":""2"",""b_v_id"":""20"",""amount"":""400""}]")
+        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal(4L, Servers.Query(company, "select count(*) from bill_receipt_payment"))
+
+        ' Receipt 1 against bill 10 and receipt 2 against bill 20 are removed; receipt 1 against bill 20 and receipt 2 against bill 10 stay.
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/bill_receipt_payment?company_key=K3", "[{""action_status"":""0"",""voucher_id"":""1"",""b_v_id"":""10""},{""action_status"":""0"",""voucher_id"":""2"",""b_v_id"":""20""}]")
+        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal("1-20,2-10", Convert.ToString(Servers.Query(company, "select group_concat(r_p_v_id || '-' || b_v_id) from (select * from bill_receipt_payment order by r_p_v_id, b_v_id)")))
+    End Sub
+
+    <Fact>
+    Public Sub MasterSyncTakesAUnitWithoutIsSimpleUnit()
+        Dim company = s.NewCompany("units")
+        Dim logPath = Path.Combine(s.Home, "units.log")
+        s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/units_measure?company_key=K4", "[{""action_status"":""1"",""units_name"":""Box"",""symbol"":""bx"",""unique_server_id"":""u1""},{""action_status"":""1"",""units_name"":""Dozen"",""symbol"":""dz"",""isSimpleUnit"":""0"",""unique_server_id"":""u2""}]")
+        Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", "K4", "db_file", company, "logPath", logPath)))
+        Assert.Equal("Completed... 100%", Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again")))
+        Assert.Equal("Box,Dozen", Convert.ToString(Servers.Query(company, "select group_concat(units_name) from (select units_name from units_measure where unique_server_id in ('u1','u2') order by units_name)")))
+    End Sub
+
+    <Fact>
     Public Sub CloseServerStopsTheProcess()
         Try
             Assert.Equal(Tuple.Create(200, "Closing"), s.Send("GET", "http://127.0.0.1:3045/CloseServer/"))
