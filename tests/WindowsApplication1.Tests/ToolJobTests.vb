@@ -44,6 +44,34 @@ Public Class ToolJobTests
     End Sub
 
     <Fact>
+    Public Sub TallyItemWithAnEmptyRateDetailsListKeepsTheRecordsAfterIt()
+        p.NewCompany("Tally Rates Co")
+        Dim file = Path.Combine(p.Desktop, "Master.xml")
+        IO.File.WriteAllText(file,
+            "<ENVELOPE><BODY><IMPORTDATA><REQUESTDATA>" &
+            "<TALLYMESSAGE><UNIT NAME=""Box""><NAME>Box</NAME><ORIGINALNAME>Boxes</ORIGINALNAME><GSTREPUOM>BOX-BOX</GSTREPUOM></UNIT></TALLYMESSAGE>" &
+            "<TALLYMESSAGE><STOCKITEM NAME=""Chalk""><BASEUNITS>Box</BASEUNITS><GSTDETAILS.LIST><HSNCODE>9609</HSNCODE><TAXABILITY>Taxable</TAXABILITY>" &
+            "<STATEWISEDETAILS.LIST><STATENAME>Any</STATENAME><RATEDETAILS.LIST></RATEDETAILS.LIST>" &
+            "<RATEDETAILS.LIST><GSTRATEDUTYHEAD>Integrated Tax</GSTRATEDUTYHEAD><GSTRATE>12</GSTRATE></RATEDETAILS.LIST></STATEWISEDETAILS.LIST></GSTDETAILS.LIST></STOCKITEM></TALLYMESSAGE>" &
+            "<TALLYMESSAGE><LEDGER NAME=""Ravi Stores""><PARENT>Sundry Debtors</PARENT><OPENINGBALANCE>-750</OPENINGBALANCE></LEDGER></TALLYMESSAGE>" &
+            "</REQUESTDATA></IMPORTDATA></BODY></ENVELOPE>")
+        Dim log = ""
+        p.InDialog(Of frmSyncWithTallyImport)(Sub(f)
+                                                  Program.ChooseFile(file)
+                                                  f.cmdBrowse.PerformClick()
+                                                  f.cmdStartImport.PerformClick()
+                                                  log = f.txtLog.Text
+                                                  f.quitToolbarButton.PerformClick()
+                                              End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.SyncWithTallyToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Assert.Equal("IMPORT COMPLETE." & vbNewLine & "KINDLY VERIFY YOUR DATA.", log)
+        Assert.Equal({"9609", "GST@12%"}, Program.Table("SELECT sku, scheme_name FROM item_measure WHERE item = 'Chalk'").Rows(0).ItemArray.Select(Function(v) CStr(v)))
+        Assert.Equal("Sundry Debtors", Program.Query("SELECT a_type FROM account_detail WHERE aname = 'Ravi Stores'"))
+    End Sub
+
+    <Fact>
     Public Sub ImportMastersFromBusy()
         p.NewCompany("Busy Masters Co")
         Dim file = Path.Combine(p.Desktop, "Masters.DAT")
@@ -134,6 +162,20 @@ Public Class ToolJobTests
         Assert.Equal(300000, interval)
         Assert.Equal("rm", Program.Query("SELECT symbol FROM units_measure WHERE units_name = 'ream'"))
         Assert.False(IO.File.Exists(second))
+    End Sub
+
+    <Fact>
+    Public Sub UsersPurchaseTaxRecordKeepsItsCategoryAndInputCredit()
+        p.NewCompany("Shared Tax Co")
+        Dim userFolder = Path.Combine(Path.GetDirectoryName(frmNewMainMenu.fname), Path.GetFileNameWithoutExtension(frmNewMainMenu.fname), "ravi")
+        Directory.CreateDirectory(userFolder)
+        Dim record = Path.Combine(userFolder, "TaxAccount_1.json")
+        IO.File.WriteAllText(record, "{""unique_server_id"":"""",""scheme_name"":""Input VAT 5%"",""input_credit"":""no"",""tax_category"":""purchase"",""percentage"":5,""date_created"":""" &
+                             CStr(Program.Query("SELECT IFNULL(MIN(date_created),'') FROM account_detail")) & """,""op_bal"":500}")
+        p.Run(Sub() Program.Forms.frmNewMainMenu.ImportRefreshToolStripMenuItem.PerformClick())
+        Assert.EndsWith("1 / 1", Assert.Single(p.TakeMessages()))
+        Assert.Equal({"no", "purchase", "5"}, Program.Table("SELECT input_credit, tax_category, percentage FROM tax WHERE scheme_name = 'Input VAT 5%'").Rows(0).ItemArray.Select(Function(v) CStr(v)))
+        Assert.Equal(-500.0, CDbl(Program.Query("SELECT op_bal FROM account_detail WHERE aname = 'Input VAT 5%'")))
     End Sub
 
     <Fact>
