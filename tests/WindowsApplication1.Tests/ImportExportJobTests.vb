@@ -98,6 +98,52 @@ Public Class ImportExportJobTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DayBookSalesToExcelKeepsTheVouchersAfterOneWithTwoSalesLines()
+        p.NewCompany("Day Book Lines Co")
+        Dim vouchers As New VoucherJobTests(p)
+        vouchers.itemAndTax()
+        p.InDialog(Of frmCreateTaxAccount)(Sub(f)
+                                               f.txtSchemeName.Text = "Sales Tax 5%"
+                                               f.txtPercentage.Text = "5"
+                                               f.cmdSaveTaxAccount.PerformClick()
+                                           End Sub)
+        p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateNewTaxAccountToolStripMenuItem.PerformClick())
+        p.NoFailures()
+        ' A Pen at 100 with Sales Tax 5%: the sales line and the tax line both go under the sales ledger column.
+        vouchers.enter(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Customer A", "Sales", Nothing,
+                       Sub(f)
+                           f.optCommonDiscount.Checked = True
+                           f.cmbInventoryItem1.Text = "Pen"
+                           f.cmdAddInventoryItem.PerformClick()
+                           f.chkTax.Checked = True
+                           f.cmbSelectTaxAccount.Text = "Sales Tax 5%"
+                       End Sub)
+        vouchers.enter(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Customer B", "Sales", "640")
+        For Each old In Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")
+            IO.File.Delete(old)
+        Next
+        p.InDialog(Of frmDayBook)(Sub(f)
+                                      f.InternalReportForBookkeeperOnlyToolStripMenuItem.PerformClick()
+                                      f.Close()
+                                  End Sub)
+        p.Answer("No") ' to opening it in Excel
+        p.Run(Sub()
+                  Dim main = Program.Forms.frmNewMainMenu
+                  main.DayBookToolStripMenuItem.PerformClick()
+                  main.cmdDisplayReport.PerformClick()
+              End Sub)
+        p.NoFailures()
+        Using s = IO.File.OpenRead(Assert.Single(Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")))
+            Dim sheet = WorkbookFactory.Create(s).GetSheet("Sheet1")
+            Dim text = Function(r As Integer, c As Integer) sheet.GetRow(r).GetCell(c).ToString()
+            Assert.Equal({"Customer A", "SALES & SERVICE-CENTRAL"}, {text(1, 4), text(1, 17)})
+            Assert.Equal(105.0, sheet.GetRow(1).GetCell(18).NumericCellValue)
+            Assert.Equal({"Customer B", "SALES & SERVICE-CENTRAL"}, {text(2, 4), text(2, 17)})
+            Assert.Equal(640.0, sheet.GetRow(2).GetCell(18).NumericCellValue)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' On the import screen that the menu item opens: downloads the sheet of that kind, fills it in as a user does
     ''' in Excel, picks it in the file dialog and starts the import.
