@@ -127,7 +127,7 @@ Partial Public Class frmCreateCompany
                                                         "ERRCODE: " &
                                                         getErrorCode("1168",
                                                                      CreateUnitsOfMeasure_FormCode),
-                        MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question,
+                        MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical,
                         _msgBoxOperationFailed)
             Else
 
