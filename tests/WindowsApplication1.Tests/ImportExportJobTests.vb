@@ -40,6 +40,21 @@ Public Class ImportExportJobTests
     End Sub
 
     <Fact>
+    Public Sub ImportReadsDatesInTheDateFormatOfTheCompanysCountry()
+        Dim putBack = Program.KeptSettings()
+        Try
+            p.NewCompany("Oslo Co", Sub(f) f.cmbCountryList.Text = "Norway")
+            ' Norway writes a date as day.month.year.
+            Dim day = If(Today.Month = 1, Today.AddMonths(-1), Today)
+            import(Function(m) m.ImportTransactionsFromExcelToolStripMenuItem, "Receipt From Customer", {day.ToString("dd.MM.yyyy", Globalization.CultureInfo.InvariantCulture), "RC-1", "Cash", "Customer A", "500", "imported"})
+            Assert.Equal(day.ToString("yyyy-MM-dd"), Program.Query("SELECT date FROM vouchers WHERE vch_no = 'RC-1'"))
+        Finally
+            putBack()
+            p.Run(Sub() Program.Forms.frmNewMainMenu.loadMySettings(False, False))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ImportSuppliersPastedFromTheTemplate()
         p.NewCompany("Suppliers Co")
         Dim file = Path.Combine(p.Desktop, "import_accounts.xlsx")
