@@ -63,6 +63,26 @@ Public Class CompanyJobTests
     End Sub
 
     <Fact>
+    Public Sub DuplicateWithBalancesAsOnADayBeforeTheYearIsRefused()
+        Dim yearStart = New Date(Today.Year - 1, 4, 15)
+        p.NewCompany("Mid Month Co", Sub(f) f.DateTimePicker1.Value = yearStart)
+        Dim copy = Path.Combine(p.Home, "Mid Month Copy.db")
+        p.InDialog(Of frmCreateDuplicateCompany)(Sub(f)
+                                                     f.txtDuplicateDB.Text = copy
+                                                     f.chkSetOpeningBalances.Checked = True
+                                                     f.calAsOn.Value = yearStart.AddDays(-5)
+                                                     f.cmdCreateDuplicate.PerformClick()
+                                                     f.cmdCancel.PerformClick()
+                                                 End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.CreateDuplicateToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        Dim shown = p.TakeMessages()
+        Assert.Contains(shown, Function(m) m.Contains(": 1083"))
+        Assert.DoesNotContain(shown, Function(m) m.Contains(": 1084"))
+        Assert.False(File.Exists(copy))
+    End Sub
+
+    <Fact>
     Public Sub SplitCompanyMakesOneFilePerPeriod()
         p.NewCompany("Split Co")
         Dim file = frmNewMainMenu.fname
