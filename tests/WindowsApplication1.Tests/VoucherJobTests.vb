@@ -133,6 +133,46 @@ Public Class VoucherJobTests
     End Sub
 
     <Fact>
+    Public Sub QuickReceiptOnATakenNumberIsSavedWhenTheUserGoesOn()
+        p.NewCompany("Quick Receipt Co")
+        ' Receipts numbered by hand, the latest with the lower number: the next receipt number, 2, is taken.
+        For Each number In {"2", "1"}
+            enter(Sub(m) m.createReceiptFromCustomer(Nothing, Nothing), "Cash", "Customer A", Nothing, Sub(f)
+                                                                                                       f.txtAmount.Text = "10"
+                                                                                                       f.txtInvoiceNo.Text = number
+                                                                                                   End Sub)
+        Next
+        itemAndTax()
+        Dim quickReceipt = Program.Settings.TransactionSettings_enableQuickReceipt
+        Program.Settings.TransactionSettings_enableQuickReceipt = True
+        Try
+            ' The invoice is saved with its receipt: 100 in cash, going on past the taken number.
+            p.InDialog(Of frmCreateVoucher)(Sub(f)
+                                                f.cmbSearchByDebit1.Text = "Customer A"
+                                                f.cmbSearchToCredit1.Text = "Sales"
+                                                f.optCommonDiscount.Checked = True
+                                                f.cmbInventoryItem1.Text = "Pen"
+                                                f.cmdAddInventoryItem.PerformClick()
+                                                p.InDialog(Of frmQuickReceipt)(Sub(r)
+                                                                                   r.cmbBankCashAccount1.Text = "Cash"
+                                                                                   r.txtAmt1.Text = "100"
+                                                                                   p.Answer("Yes")
+                                                                                   r.cmdSaveCreateVoucher.PerformClick()
+                                                                               End Sub)
+                                                f.cmdSaveAndReceipt.PerformClick()
+                                            End Sub)
+            p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
+            p.WaitForDialogs()
+        Finally
+            Program.Settings.TransactionSettings_enableQuickReceipt = quickReceipt
+        End Try
+        p.NoFailures()
+        Dim receipt = Program.Table("SELECT vch_no, debit, credit, amount FROM vouchers WHERE v_type = 'Receipt' ORDER BY v_id DESC").Rows
+        Assert.Equal(3, receipt.Count)
+        Assert.Equal({"2", "Cash", "Customer A", "100"}, {receipt(0)("vch_no"), receipt(0)("debit"), receipt(0)("credit"), CStr(CDbl(receipt(0)("amount")))})
+    End Sub
+
+    <Fact>
     Public Sub PurchaseWithItem()
         p.NewCompany("Purchase Co")
         itemAndTax()
