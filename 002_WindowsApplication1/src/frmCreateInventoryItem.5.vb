@@ -71,7 +71,9 @@ Partial Public Class frmCreateInventoryItem
         imgItemImage.Image = Nothing
         If txtItemImagePath.Text = "" OrElse Not IO.File.Exists(txtItemImagePath.Text) Then Exit Sub
         Using fs As New IO.FileStream(txtItemImagePath.Text, IO.FileMode.Open, IO.FileAccess.Read)
-            imgItemImage.Image = Image.FromStream(fs)
+            Using img As Image = Image.FromStream(fs)
+                imgItemImage.Image = New Bitmap(img)
+            End Using
         End Using
     End Sub
 
