@@ -78,6 +78,41 @@ Public Class EntryJobTests
     End Sub
 
     <Fact>
+    Public Sub TaxGroupIsNotRenamedToATaxAccount()
+        p.NewCompany("Tax Group Rename Co")
+        For Each tax In {"CGST", "SGST"}
+            p.InDialog(Of frmCreateTaxAccount)(Sub(f)
+                                                   f.txtSchemeName.Text = tax
+                                                   f.txtPercentage.Text = "6"
+                                                   f.cmdSaveTaxAccount.PerformClick()
+                                               End Sub)
+            p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateNewTaxAccountToolStripMenuItem.PerformClick())
+        Next
+        p.InDialog(Of frmDGAllAccountsNew)(Sub(f)
+                                               f.toolbarTaxGroup.PerformClick()
+                                               f.quitToolbarButton.PerformClick()
+                                           End Sub)
+        p.InDialog(Of frmTaxGroup)(Sub(f)
+                                       f.txtGroupName.Text = "GST 12"
+                                       For Each tax In {"CGST", "SGST"}
+                                           f.cmbSelectTaxAccount.Text = f.cmbSelectTaxAccount.Items.Cast(Of Object).Select(Function(i) CStr(i)).First(Function(i) i.StartsWith(tax & " "))
+                                           Program.Press(f.cmbSelectTaxAccount, Keys.Enter)
+                                       Next
+                                       f.cmdAddTaxGroup.PerformClick()
+                                       ' The group's name is edited in the list to the name of the tax account.
+                                       f.dgTaxGroups.CurrentCell = f.dgTaxGroups.Rows(0).Cells(0)
+                                       f.dgTaxGroups.Rows(0).Cells(0).Value = "CGST"
+                                       GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgTaxGroups, {New DataGridViewCellEventArgs(0, 0)})
+                                       f.quitToolbarButton.PerformClick()
+                                   End Sub)
+        p.Run(Sub() main().ViewAllAccountsToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        Assert.Contains(p.TakeMessages(), Function(m) m.Contains("1383"))
+        Assert.Equal(1L, CLng(Program.Query("SELECT COUNT(*) FROM tax WHERE scheme_name = 'CGST'")))
+        Assert.Equal(2L, CLng(Program.Query("SELECT COUNT(*) FROM tax_group WHERE group_name = 'GST 12'")))
+    End Sub
+
+    <Fact>
     Public Sub ClosingStockEnteredAndAlteredFromTheStockPanel()
         p.NewCompany("Stock Value Co")
         p.InDialog(Of frmStockAccount)(Sub(f)
