@@ -337,6 +337,28 @@ Public Class AdminJobTests
     End Sub
 
     <Fact>
+    Public Sub EnvelopeLayoutSavedAgainKeepsItsDotsPerInch()
+        Dim putBack = Program.KeptSettings()
+        Try
+            ' A layout kept at the printer's 300 dpi (custom dpi off); no printer here, so the kept value is the printer's.
+            Program.Settings.EnvelopePrintingCustomDPI = False : Program.Settings.EnvelopePrintingDPI = 300
+            Dim senderLeft As String = ""
+            p.InDialog(Of frmCustomizeEnvelopePrinting)(Sub(f)
+                                                            f.nudSenderX.Value = 150
+                                                            senderLeft = f.mmSenderLeft.Text
+                                                            f.SaveToolStripButton.PerformClick()
+                                                        End Sub)
+            p.Run(Sub() Program.Forms.frmCustomizeEnvelopePrinting.ShowDialog(main()))
+            p.WaitForDialogs()
+            p.NoFailures()
+            ' 150 dots at 300 dpi are 12.7 mm, and saving the moved sender keeps 300 dpi.
+            Assert.Equal({"12.7mm", "300"}, {senderLeft, CStr(Program.Settings.EnvelopePrintingDPI)})
+        Finally
+            putBack()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ChequeManagerMarksAChequeDeposited()
         p.NewCompany("Cheque Co")
         ' A cheque received from a customer, as a receipt by cheque records it.
