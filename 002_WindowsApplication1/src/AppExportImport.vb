@@ -125,7 +125,7 @@ Partial Module AppExportImport
             End If
 
             Dim isSimpleUnit As Integer = 0
-            If IsNothing(result("isSimpleUnit").ToString) Then
+            If IsNothing(result("isSimpleUnit")) Then
             Else
                 Integer.TryParse(result("isSimpleUnit").ToString, isSimpleUnit)
             End If
@@ -135,12 +135,12 @@ Partial Module AppExportImport
             ' second_unit and conversion are read only for compound units (isSimpleUnit = 1).
             ' Otherwise they are stored as "" and 0.
             If isSimpleUnit = 1 Then
-                If IsNothing(result("second_unit").ToString) Then
+                If IsNothing(result("second_unit")) Then
                 Else
                     second_unit = result("second_unit").ToString
                 End If
 
-                If IsNothing(result("conversion").ToString) Then
+                If IsNothing(result("conversion")) Then
                 Else
                     Integer.TryParse(result("conversion").ToString, conversion)
                 End If
