@@ -47,7 +47,7 @@ Public Class EntryJobTests
 
     <Fact>
     Public Sub TaxGroupFromTheAccountsList()
-        p.NewCompany("Tax Group Co")
+        p.NewCompany("Tax Group List Co")
         For Each tax In {"CGST", "SGST"}
             p.InDialog(Of frmCreateTaxAccount)(Sub(f)
                                                    f.txtSchemeName.Text = tax

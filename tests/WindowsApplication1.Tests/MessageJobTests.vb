@@ -56,7 +56,7 @@ Public Class MessageJobTests
     End Sub
     <Fact>
     Public Sub SettingsWindowLeavesNoWindowBehindOnSaveAndCancel()
-        p.NewCompany("Settings Co")
+        p.NewCompany("Window Settings Co")
         Dim closed As New List(Of Form)
         p.InDialog(Of frmMessageEmailSettings)(Sub(f)
                                                    closed.Add(f)
