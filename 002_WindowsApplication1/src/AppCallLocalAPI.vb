@@ -127,8 +127,8 @@ Public Class AppCallLocalAPI
             ' text are logged and yield Nothing.
             json = DirectCast(JsonConvert.DeserializeObject(str), Newtonsoft.Json.Linq.JObject)
         Catch ex As Exception
-            Dim conOBJECTtoServer As New AppAPIs.ConnectServerAPIs
-            conOBJECTtoServer.sendWindowsException(ex, "")
+            Dim serverApis As New AppAPIs.ConnectServerAPIs
+            serverApis.sendWindowsException(ex, "")
 
             Dim objWriteLogFile = New LogFile
             objWriteLogFile.writetolog("readJsonFromServer ---- " + ex.Message, False, False)

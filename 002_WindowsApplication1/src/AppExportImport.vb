@@ -67,8 +67,8 @@ Partial Module AppExportImport
             File.WriteAllText(pathWithFileName, contentToWrite)
             result = True
         Catch ex As Exception
-            Dim objSentryAPIs As New AppAPIs.ConnectServerAPIs()
-            objSentryAPIs.sendWindowsException(ex, "")
+            Dim serverApis As New AppAPIs.ConnectServerAPIs()
+            serverApis.sendWindowsException(ex, "")
             Dim objLogFile As LogFile = New LogFile()
             objLogFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1502") & vbNewLine & vbNewLine & pathWithFileName & vbNewLine & vbNewLine & convertToSecondryLanguage("1265") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1502", AppExportImport_FormCode), "Operation Failed")
         End Try
