@@ -10,7 +10,7 @@ Partial Public Class AppGSTPortal
             Dim l As New LogFile
             l.writetolog("entering - fetchAccountBal()", False, False)
 
-            Dim iii As String = ""
+            Dim nilExemptHtml As String = ""
 
             Dim sql As String = ""
             Dim sqlt As String = ""
@@ -45,17 +45,17 @@ Partial Public Class AppGSTPortal
 
             ' Cells and rows are left unclosed throughout; HTML parsing closes them implicitly at
             ' the next cell or row tag.
-            iii += "<a name='nilrated'>"
-            iii += "<table width='100%' cellpadding=3>"
-            iii += "<caption>EXEMP</caption>"
+            nilExemptHtml += "<a name='nilrated'>"
+            nilExemptHtml += "<table width='100%' cellpadding=3>"
+            nilExemptHtml += "<caption>EXEMP</caption>"
 
-            iii += "<tr style=""background-color:#C9C9C9;font-weight:bold;text-transform: uppercase;"">"
+            nilExemptHtml += "<tr style=""background-color:#C9C9C9;font-weight:bold;text-transform: uppercase;"">"
 
-            iii += "<th style='background:#f0f0f0;font-size:14px;padding:10px 10px 5px;border: 1px solid #ddd; border-radius:1px 0 0; text-align: left;'>Description"
+            nilExemptHtml += "<th style='background:#f0f0f0;font-size:14px;padding:10px 10px 5px;border: 1px solid #ddd; border-radius:1px 0 0; text-align: left;'>Description"
             ' Used only in the registration comparison when no reader is present.
             br = "122119116113110106105108112117119117126931331131107910577112"
-            iii += "<th style='background:#f0f0f0;font-size:14px;padding:10px 10px 5px;border: 1px solid #ddd; border-radius:1px 0 0; text-align: right;'>Nil Rated Supplies"
-            iii += "<th style='background:#f0f0f0;font-size:14px;padding:10px 10px 5px;border: 1px solid #ddd; border-radius:1px 0 0; text-align: right;'>Exempted"
+            nilExemptHtml += "<th style='background:#f0f0f0;font-size:14px;padding:10px 10px 5px;border: 1px solid #ddd; border-radius:1px 0 0; text-align: right;'>Nil Rated Supplies"
+            nilExemptHtml += "<th style='background:#f0f0f0;font-size:14px;padding:10px 10px 5px;border: 1px solid #ddd; border-radius:1px 0 0; text-align: right;'>Exempted"
 
             ' The summary figures and detail tables are built only when a reader is present;
             ' otherwise the result is either the marker or just the summary header.
@@ -284,16 +284,16 @@ Partial Public Class AppGSTPortal
                 ' Each cell links to the anchor of its detail table. Row order here is
                 ' inter-registered, intra-registered, inter-unregistered, intra-unregistered,
                 ' which differs from the order of the detail tables below.
-                iii += "<tr><td>Inter-State supplies to registered persons" &
+                nilExemptHtml += "<tr><td>Inter-State supplies to registered persons" &
                     "<td align=right><a href='#inter_registered_nil_HTML'>" & Format(nr_inter_reg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
                     "<td align=right><a href='#inter_registered_exempt_HTML'>" & Format(ex_inter_reg_total_value, GlobalDefines.decimalFormat) & "</a>"
-                iii += "<tr><td>Intra-State supplies to registered persons" &
+                nilExemptHtml += "<tr><td>Intra-State supplies to registered persons" &
                     "<td align=right><a href='#intra_registered_nil_HTML'>" & Format(nr_intra_reg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
                     "<td align=right><a href='#intra_registered_exempt_HTML'>" & Format(ex_intra_reg_total_value, GlobalDefines.decimalFormat) & "</a>"
-                iii += "<tr><td>Inter-State supplies to unregistered persons" &
+                nilExemptHtml += "<tr><td>Inter-State supplies to unregistered persons" &
                     "<td align=right><a href='#inter_unregistered_nil_HTML'>" & Format(nr_inter_Unreg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
                     "<td align=right><a href='#inter_unregistered_exempt_HTML'>" & Format(ex_inter_unreg_total_value, GlobalDefines.decimalFormat) & "</a>"
-                iii += "<tr><td>Intra-State supplies to unregistered persons" &
+                nilExemptHtml += "<tr><td>Intra-State supplies to unregistered persons" &
                     "<td align=right><a href='#intra_unregistered_nil_HTML'>" & Format(nr_intra_unreg_total_Value, GlobalDefines.decimalFormat) & "</a>" &
                     "<td align=right><a href='#intra_unregistered_exempt_HTML'>" & Format(ex_intra_unreg_total_value, GlobalDefines.decimalFormat) & "</a>"
 
@@ -313,18 +313,18 @@ Partial Public Class AppGSTPortal
 
                 ' Closes the summary table opened at the start, before the detail tables are
                 ' appended.
-                iii += "</table><br><br>"
+                nilExemptHtml += "</table><br><br>"
 
                 ' Nil-rated tables come first, then exempt, each in the order inter-registered,
                 ' intra-registered, inter-unregistered, intra-unregistered.
-                iii += nr_inter_reg
-                iii += nr_intra_reg
-                iii += nr_inter_unreg
-                iii += nr_intra_unreg
-                iii += ex_inter_reg
-                iii += ex_intra_reg
-                iii += ex_inter_unreg
-                iii += ex_intra_unreg
+                nilExemptHtml += nr_inter_reg
+                nilExemptHtml += nr_intra_reg
+                nilExemptHtml += nr_inter_unreg
+                nilExemptHtml += nr_intra_unreg
+                nilExemptHtml += ex_inter_reg
+                nilExemptHtml += ex_intra_reg
+                nilExemptHtml += ex_inter_unreg
+                nilExemptHtml += ex_intra_unreg
             Else
                 ' Returns the marker when the state name followed by the state code equals br.
                 ' Otherwise execution falls through and returns only the summary header.
@@ -334,7 +334,7 @@ Partial Public Class AppGSTPortal
             End If
 
             l.writetolog("exiting - fetchAccountBal()", False, False)
-            Return iii
+            Return nilExemptHtml
 
         Catch ex As Exception
             ' Every failure, including a reader, conversion or lookup error, returns the same
