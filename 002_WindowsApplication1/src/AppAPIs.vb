@@ -975,11 +975,11 @@ Module AppAPIs
         End Sub
         Public Sub sendAnalyticsApi()
             Try
-                Dim anveName = ""
+                Dim analyticsAppName = ""
                 If DEVICE_TYPE = WindowsDeviceType Then
-                    anveName = "BookKeeperWindows"
+                    analyticsAppName = "BookKeeperWindows"
                 Else
-                    anveName = "BookKeeperMac"
+                    analyticsAppName = "BookKeeperMac"
                 End If
                 Dim screenrHeight As Integer
                 Dim screenWidth As Integer
@@ -1013,7 +1013,7 @@ Module AppAPIs
                 If deviceId = "" Then
                     deviceId = DEVICE_IMEI
                 End If
-                Dim obj_device As String = "v=1&t=event&tid=UA-XXXXXXXX-X&cid=" & DEVICE_IMEI & "&an=" & anveName & "&av=" & currentVersion & "&ec=" & _ec & "&ea=" & _ea & "&ua=" & My.Computer.Info.OSFullName & "&sr=" & screenWidth & "x" & screenrHeight & "&ul=" & screenResolutionName & "&ds=" & dsParamName & el
+                Dim obj_device As String = "v=1&t=event&tid=UA-XXXXXXXX-X&cid=" & DEVICE_IMEI & "&an=" & analyticsAppName & "&av=" & currentVersion & "&ec=" & _ec & "&ea=" & _ea & "&ua=" & My.Computer.Info.OSFullName & "&sr=" & screenWidth & "x" & screenrHeight & "&ul=" & screenResolutionName & "&ds=" & dsParamName & el
 
                 Dim httWrapperObj As New HTTPWrappers
                 Dim response As responseHeader

@@ -684,8 +684,8 @@ function attachFilter(table, filterRow) {
         ' events are dropped rather than queued.
         If frmNewMainMenu.analyticsThread.IsBusy <> True Then
             ' Start the asynchronous operation.
-            Dim _ana As New AppAPIs.AnalyticsAPIs(ec, ea, el)
-            frmNewMainMenu.analyticsThread.RunWorkerAsync(_ana)
+            Dim analyticsEvent As New AppAPIs.AnalyticsAPIs(ec, ea, el)
+            frmNewMainMenu.analyticsThread.RunWorkerAsync(analyticsEvent)
         End If
     End Sub
 
