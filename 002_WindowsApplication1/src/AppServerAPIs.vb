@@ -215,17 +215,17 @@ Public Class AppServerAPIs
     End Function
     Sub sendLoginLogoutLogToBKWeb(ByVal isLogin As Boolean)
         Try
-            Dim sstrans As New Hashtable()
-            sstrans.Add("company_key", companyKeyForBKWeb)
-            sstrans.Add("user_id", My.Settings.lastLoginUserName)
-            sstrans.Add("device_id", deviceId)
+            Dim loginLogoutEntry As New Hashtable()
+            loginLogoutEntry.Add("company_key", companyKeyForBKWeb)
+            loginLogoutEntry.Add("user_id", My.Settings.lastLoginUserName)
+            loginLogoutEntry.Add("device_id", deviceId)
             If isLogin Then
-                sstrans.Add("task", "Login")
+                loginLogoutEntry.Add("task", "Login")
             Else
-                sstrans.Add("task", "Logout")
+                loginLogoutEntry.Add("task", "Logout")
             End If
 
-            Dim jason As String = AppExportImport.createJson(sstrans)
+            Dim jason As String = AppExportImport.createJson(loginLogoutEntry)
             ' The result is ignored. This call catches its own exceptions, so the message box
             ' covers failures in building the request.
             sendCallToCreateUpdateAndDeleteOperations(jason, urlAPIToInsertLoginLogoutAuditLog, "POST")
