@@ -173,19 +173,19 @@ Public Class AppCallLocalAPI
         Dim apiResponse As String = ""
         Dim hMap As Hashtable = New Hashtable()
         Dim companyEmailId As String = ""
-        Dim adb As AppDataHelper = New AppDataHelper
+        Dim db As AppDataHelper = New AppDataHelper
         Dim errorFound As Boolean = False
         Dim companyName As String = ""
 
         Try
-            adb.openDatabase("")
+            db.openDatabase("")
             Dim dr As SQLiteDataReader = Nothing
             Dim sql As String = "SELECT * FROM company;"
             Dim cmd As SQLiteCommand = New SQLiteCommand With {
                 .CommandText = sql
             }
 
-            adb.selectFromDatabase("", dr, cmd)
+            db.selectFromDatabase("", dr, cmd)
             ' Only the first company row is used.
             If (dr.Read()) Then
                 companyEmailId = dr("email_id").ToString
@@ -196,7 +196,7 @@ Public Class AppCallLocalAPI
             lg.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
 
         Finally
-            adb.closeDatabase()
+            db.closeDatabase()
         End Try
 
         ' Without an e-mail address no confirmation is asked, and the request is sent without
@@ -235,17 +235,17 @@ Public Class AppCallLocalAPI
                     ' lowercase text, so both false and "False" count as success.
                     If (json.Item("error").ToString.ToLower() = "false") Then
                         Try
-                            adb.openDatabase("")
+                            db.openDatabase("")
                             ' Single quotes are doubled because the returned password is placed
                             ' inside an SQL string literal.
-                            If (adb.nativeInsertUpdateDelete("update passwords set pwd= '" + encryptPassword(json.Item("data").ToString).Replace("'", "''") + "' where uname='admin';", False, Nothing, False)) Then
+                            If (db.nativeInsertUpdateDelete("update passwords set pwd= '" + encryptPassword(json.Item("data").ToString).Replace("'", "''") + "' where uname='admin';", False, Nothing, False)) Then
                                 MsgBox("Password has been sent to the company email id " + companyEmailId)
                             End If
                         Catch ex As Exception
                             Dim lg As LogFile = New LogFile
                             lg.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
                         Finally
-                            adb.closeDatabase()
+                            db.closeDatabase()
                         End Try
                     End If
                 End If

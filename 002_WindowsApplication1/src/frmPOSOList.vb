@@ -80,8 +80,8 @@ Public Class frmPOSOList
                 Cursor = Cursors.Default
                 Return
             End If
-            Dim flobj As New LogFile
-            flobj.writetolog("entering - cmdDeletePOSO_Click()", False, False)
+            Dim log As New LogFile
+            log.writetolog("entering - cmdDeletePOSO_Click()", False, False)
             Dim retVal As Boolean
             If orderTypePurchase Then
                 retVal = AppExportImport.deleteFile("PO", voucherNo, True)
@@ -115,7 +115,7 @@ Public Class frmPOSOList
                     objAPI.sendCallToCreateUpdateAndDeleteOperations(strJason, urlAPIforCreateUpdateAndDeletePOSOVoucher, "DELETE", "", "", False, "", Nothing, Nothing)
                 End If
             Catch ex As Exception
-                flobj.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+                log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
             Finally
                 objAppContext.closeDatabase()
             End Try
@@ -128,7 +128,7 @@ Public Class frmPOSOList
                 frmPOSOList_Load(vbNull, EventArgs.Empty)
             End If
 
-            flobj.writetolog("exiting - cmdDeletePOSO_Click()", False, False)
+            log.writetolog("exiting - cmdDeletePOSO_Click()", False, False)
             Cursor = Cursors.Default
         End If
     End Sub
@@ -175,8 +175,8 @@ Public Class frmPOSOList
                         html_str = objAppContext.generatePOSOOrderHTML(voucherNo(0), orderTypePurchase)
                         objAppContext.fetchAndFillEmailDetails("", voucherNo(0), False)
                     Catch ex As Exception
-                        Dim flobj As New LogFile
-                        flobj.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+                        Dim log As New LogFile
+                        log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
                     Finally
                         objAppContext.closeDatabase()
                     End Try
@@ -228,8 +228,8 @@ Public Class frmPOSOList
                     ' loadTransaction reads.
                     objAppContext.markOpenClosed(voucherNo(0), 0)
                 Catch ex As Exception
-                    Dim flobj As New LogFile
-                    flobj.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+                    Dim log As New LogFile
+                    log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
                 Finally
                     objAppContext.closeDatabase()
                 End Try
@@ -243,8 +243,8 @@ Public Class frmPOSOList
                     objAppContext.openDatabase("")
                     objAppContext.markOpenClosed(voucherNo(0), 1)
                 Catch ex As Exception
-                    Dim flobj As New LogFile
-                    flobj.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+                    Dim log As New LogFile
+                    log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
                 Finally
                     objAppContext.closeDatabase()
                 End Try
@@ -411,8 +411,8 @@ Public Class frmPOSOList
             End While
             '-----------------end
         Catch ex As Exception
-            Dim flobj As New LogFile
-            flobj.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
+            Dim log As New LogFile
+            log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
         Finally
             objAppContext.closeDatabase()
         End Try

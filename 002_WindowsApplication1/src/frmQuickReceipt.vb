@@ -52,26 +52,26 @@ Public Class frmQuickReceipt
 
         Dim accType As String = ""
 
-        Dim ado As New AppDataHelper
+        Dim db As New AppDataHelper
         Dim log As New LogFile
         Dim datareader As SQLite.SQLiteDataReader
 
         Try
-            ado.openDatabase("")
+            db.openDatabase("")
             datareader = Nothing
-            ado.getVoucherDetails(invoice_v_id, datareader, Nothing)
+            db.getVoucherDetails(invoice_v_id, datareader, Nothing)
             If datareader.Read Then
                 Decimal.TryParse(datareader("amount").ToString, totInvoiceAmt)
                 customerAccount = datareader("debit").ToString
-                accType = ado.getAccountType(customerAccount)
+                accType = db.getAccountType(customerAccount)
             End If
             ' Every receipt saved from this dialog is dated the day the form was loaded, not the
             ' invoice date.
-            voucherDateSQLite = ado.convertDateFromDisplayToSqliteFormat(Date.Now)
+            voucherDateSQLite = db.convertDateFromDisplayToSqliteFormat(Date.Now)
         Catch ex As Exception
             log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
         Finally
-            ado.closeDatabase()
+            db.closeDatabase()
         End Try
         If accType = "Sundry Debtors" OrElse accType = "Sundry Creditors" Then
 
@@ -98,23 +98,23 @@ Public Class frmQuickReceipt
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub fillListBoxes()
-        Dim ado As New AppDataHelper
+        Dim db As New AppDataHelper
         Dim forAccountsList(MAX_ACCOUNT_TYPE) As String
         Try
-            ado.openDatabase("")
+            db.openDatabase("")
             forAccountsList(0) = "Cash-in-hand"
             forAccountsList(1) = "Bank A/Cs"
             forAccountsList(2) = "Bank OD A/C"
             forAccountsList(3) = ""
             ' getGroupList fills three lists that are kept parallel. Index i of the phone and
             ' email lists belongs to account i, and the autocomplete filter relies on this.
-            ado.getGroupList(forAccountsList, cashBankAccountList, debitPhoneList, debitEmailList)
+            db.getGroupList(forAccountsList, cashBankAccountList, debitPhoneList, debitEmailList)
 
         Catch ex As Exception
             Dim log As New LogFile
             log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
         Finally
-            ado.closeDatabase()
+            db.closeDatabase()
         End Try
 
         cmbBankCashAccount1.AutoCompleteList = cashBankAccountList
@@ -172,11 +172,11 @@ Public Class frmQuickReceipt
             ' Enter is handled only for a known account or a blank box. Any other text leaves the
             ' key unhandled, and focus stays.
             If cashBankAccountList.Contains(modeOfPayment) OrElse modeOfPayment = "" Then
-                Dim ado As New AppDataHelper
+                Dim db As New AppDataHelper
 
                 Try
-                    ado.openDatabase("")
-                    Dim accType As String = ado.getAccountType(modeOfPayment)
+                    db.openDatabase("")
+                    Dim accType As String = db.getAccountType(modeOfPayment)
                     Dim isAccTypeBank As Boolean = False
                     ' Only "Bank A/Cs" accounts ask for bank details; "Bank OD A/C" and cash
                     ' accounts do not.
@@ -196,7 +196,7 @@ Public Class frmQuickReceipt
                     Dim log As New LogFile
                     log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
                 Finally
-                    ado.closeDatabase()
+                    db.closeDatabase()
                 End Try
                 If goToNext = True Then
                     Me.SelectNextControl(sender, True, True, True, True)
@@ -314,16 +314,16 @@ Public Class frmQuickReceipt
         Dim log As New LogFile
         Try
             Dim voucher_id As Integer = -1
-            Dim ado As New AppDataHelper
+            Dim db As New AppDataHelper
             Dim myVno As String = ""
             Try
-                ado.openDatabase("")
+                db.openDatabase("")
                 ' The transaction is committed only when returnValue is still True. Leaving the
                 ' Using block without a commit, including the early Return after the user answers
                 ' No, disposes the transaction and rolls the insert back.
-                Using sqlTransactionObj As SQLite.SQLiteTransaction = ado.con.BeginTransaction
-                    Dim myut As New AppAPIs.UnixTimeStamp
-                    Dim time As Long = myut.convertDateTimeToUnixTimestamp(DateTime.Now)
+                Using sqlTransactionObj As SQLite.SQLiteTransaction = db.con.BeginTransaction
+                    Dim unixTimeObject As New AppAPIs.UnixTimeStamp
+                    Dim time As Long = unixTimeObject.convertDateTimeToUnixTimestamp(DateTime.Now)
                     ' In single-series web mode the number is left as "Auto Generated" and the
                     ' duplicate-number check is skipped.
                     If My.Settings.Enable_SingleSeries_For_Invoicing = True AndAlso isBKWebModeEnabled Then
@@ -331,15 +331,15 @@ Public Class frmQuickReceipt
                     Else
                         Dim flagerror As Boolean = False
                         Dim userVno As String = ""
-                        userVno = ado.getMaxSerialVchNoGivenVchType("Receipt", 0, "")
+                        userVno = db.getMaxSerialVchNoGivenVchType("Receipt", 0, "")
                         ' With no earlier receipt number found, numbering starts from the receipt
                         ' prefix followed by "0".
                         If userVno = "" Then
-                            myVno = ado.getNextSerialVchNo(getVoucherPrefix("Receipt", False) + "0", "")
+                            myVno = db.getNextSerialVchNo(getVoucherPrefix("Receipt", False) + "0", "")
                         Else
                             myVno = userVno
                         End If
-                        If ado.checkDuplicateVoucherNumber(myVno, "", True, "Receipt") = True Then
+                        If db.checkDuplicateVoucherNumber(myVno, "", True, "Receipt") = True Then
                             If MsgBox(String.Format(convertToSecondryLanguage("1023"), myVno) + convertToSecondryLanguage("do_you_want_to_continue"), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Query") = MsgBoxResult.No Then
                                 returnValue = False
                                 Return False
@@ -353,10 +353,10 @@ Public Class frmQuickReceipt
                         chequeType = "New"
                     End If
 
-                    If ado.insertVoucher(0, cashBankAccount, customerAccount, receiptAmt, voucherDateSQLite, txtNarration.Text, "Receipt", True, myVno, -1, "", Nothing, Nothing, Nothing, 0, "", "", Nothing, 0, chequeType, "", voucherDateSQLite, 0, 0, time, Nothing, bankDetails.paymentMode, bankDetails.bankName, bankDetails.cardAccNumber, bankDetails.bankTransactionRemarks, 0, 0, Nothing, Nothing, "", 0, "", "", "", "", "", "", "", "", "", "", "", "", AppUserPermissions.currentUserName, Nothing, "") Then
+                    If db.insertVoucher(0, cashBankAccount, customerAccount, receiptAmt, voucherDateSQLite, txtNarration.Text, "Receipt", True, myVno, -1, "", Nothing, Nothing, Nothing, 0, "", "", Nothing, 0, chequeType, "", voucherDateSQLite, 0, 0, time, Nothing, bankDetails.paymentMode, bankDetails.bankName, bankDetails.cardAccNumber, bankDetails.bankTransactionRemarks, 0, 0, Nothing, Nothing, "", 0, "", "", "", "", "", "", "", "", "", "", "", "", AppUserPermissions.currentUserName, Nothing, "") Then
                         ' The new voucher's id is taken as the highest voucher id straight after
                         ' the insert, while the same transaction is still open.
-                        voucher_id = ado.getMaxVoucherID
+                        voucher_id = db.getMaxVoucherID
                         Dim invoicingScheme As Integer = 0
                         Dim totTax As Decimal = 0
                         Dim totOutstanding As Decimal = 0
@@ -372,10 +372,10 @@ Public Class frmQuickReceipt
                         If IsNothing(originalVidList) = False Then
                             ' The two lists are parallel: originalVidList(i) is settled by amt(i).
                             ' Here that is one invoice and this receipt's amount.
-                            ado.setOffPaymentAgainstUnpaidPurchaseOrSale(originalVidList, amt, voucher_id)
+                            db.setOffPaymentAgainstUnpaidPurchaseOrSale(originalVidList, amt, voucher_id)
                         End If
 
-                        ado.insertIntoAllVouchersTable(voucher_id, True, totOutstanding, False)
+                        db.insertIntoAllVouchersTable(voucher_id, True, totOutstanding, False)
 
                         createVoucherResult = True
                         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -390,7 +390,7 @@ Public Class frmQuickReceipt
                 returnValue = False
                 log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
             Finally
-                ado.closeDatabase()
+                db.closeDatabase()
             End Try
             ' Export and audit logging run only after the commit and after the first connection is
             ' closed. A failure here is only logged and does not undo the saved receipt.
@@ -402,12 +402,12 @@ Public Class frmQuickReceipt
                 xmlLogTagID = voucher_id
 
                 Try
-                    ado.openDatabase("")
-                    ado.writeToAuditLog(xmlLogTagName, xmlLogTagID, myVno, AppUserPermissions.currentUserName, "", "created", "Receipt", voucherDateSQLite, 0)
+                    db.openDatabase("")
+                    db.writeToAuditLog(xmlLogTagName, xmlLogTagID, myVno, AppUserPermissions.currentUserName, "", "created", "Receipt", voucherDateSQLite, 0)
                 Catch ex As Exception
                     log.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") + vbCrLf + ex.Message + vbCrLf + convertToSecondryLanguage("1144"), "Operation Failed")
                 Finally
-                    ado.closeDatabase()
+                    db.closeDatabase()
                 End Try
             End If
         Catch ex As Exception
