@@ -518,7 +518,7 @@ Partial Public Class AppDataHelper
     ''' <summary>
     ''' tableName is one of the code's fixed table names holding a v_id column.
     ''' </summary>
-    Public Function idV_IDExistInDB(v_id As String, tableName As String) As Boolean
+    Public Function vIdExistsInTable(v_id As String, tableName As String) As Boolean
         Return vchValue("SELECT 1 FROM " & tableName & " WHERE v_id = @v_id;", "@v_id", v_id) IsNot Nothing
     End Function
 

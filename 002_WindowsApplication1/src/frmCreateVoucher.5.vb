@@ -195,7 +195,7 @@ Partial Public Class frmCreateVoucher
                         ds.openDatabase("")
                         ' If the edited voucher no longer exists, the save stops. Return inside
                         ' the Try still runs the Finally and closes the database.
-                        If (ds.idV_IDExistInDB(edit_voucher_no_string, "vouchers") = False) Then
+                        If (ds.vIdExistsInTable(edit_voucher_no_string, "vouchers") = False) Then
                             MsgBox("Either voucher does not exist or it has been modified" & vbNewLine & "Plese close this form and open again", MsgBoxStyle.OkOnly, error_flag)
                             Return
                         ElseIf (voucherTypeForCreateVoucher = "Receipt" OrElse voucherTypeForCreateVoucher = "Payment" OrElse voucherTypeForCreateVoucher = "Sales Return") OrElse voucherTypeForCreateVoucher = "Purchases Return" Then

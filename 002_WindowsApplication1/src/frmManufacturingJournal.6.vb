@@ -32,7 +32,7 @@ Partial Public Class frmManufacturingJournal
             If edit_voucher_no <> "" Then
                 Try
                     obj.openDatabase("")
-                    If obj.idV_IDExistInDB(edit_voucher_no, "vouchers") = False Then
+                    If obj.vIdExistsInTable(edit_voucher_no, "vouchers") = False Then
                         MsgBox("Either voucher does not exist or it has been modified" & vbNewLine & _
                                     "Plese close this form and open again", , _msgBoxOperationFailed)
                         Exit Sub
