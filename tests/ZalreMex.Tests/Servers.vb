@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Http
 
-''' <summary>Starts ZalreMex.exe and the web services stand-in as the README does, and talks to them.</summary>
+''' <summary>Starts ZalreMex.exe and the web services webServices-in as the README does, and talks to them.</summary>
 Public Class Servers
     Implements IDisposable
 
@@ -10,11 +10,11 @@ Public Class Servers
     Public ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "zalremex-tests-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly Client As New HttpClient With {.Timeout = TimeSpan.FromSeconds(60)}
     Public ZalreMex As Process
-    Private ReadOnly stand As Process
+    Private ReadOnly webServices As Process
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(Home, "BookKeeperApp"))
-        stand = start("WebServices.exe", "3046 """ & Path.Combine(Home, "webservices") & """")
+        webServices = start("WebServices.exe", "3046 """ & Path.Combine(Home, "webservices") & """")
         waitFor("http://127.0.0.1:3046/ping")
         startZalreMex()
     End Sub
@@ -91,7 +91,7 @@ Public Class Servers
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each p In {ZalreMex, stand}
+        For Each p In {ZalreMex, webServices}
             Try
                 If Not p.HasExited Then p.Kill()
             Catch ex As Exception
