@@ -783,7 +783,7 @@ Partial Public Class AppDataHelper
     ''' The reverse of convertDecimalUnitsToHyphen: "2-6" of a box of 12 gives 2.5.
     ''' </summary>
     Public Function convertHyphenUnitsToDecimal(itemName As String, displayQty As String) As Decimal
-        Dim parts As String() = CStr(displayQty).Split("-"c)
+        Dim parts As String() = displayQty.Split("-"c)
         Dim unit As compoundUnitStruct = compoundUnitOf(itemName, False)
         If parts.Length < 2 OrElse unit.isSimpleUnit Then Return CDec(Val(displayQty))
         Return CDec(Val(parts(0))) + CDec(Val(parts(1))) / unit.conversion

@@ -545,7 +545,7 @@ Partial Public Class AppDataHelper
     Public Function setValuesForCreateVoucherGivenVoucherNo(v_id As String) As Boolean
         Dim vType As String = getVoucherType(v_id)
         Dim againstBill As Boolean = isVoucherAgainstBill(v_id)
-        setValuesForCreateVoucher(vType, If(againstBill AndAlso vType = _v_type_receipt, "2", If(againstBill AndAlso vType = _v_type_payment, "5", "-1")))
+        setValuesForCreateVoucher(vType, If(againstBill AndAlso vType = _v_type_receipt, CStr(RECEIPT_FROM_CUSTOMER), If(againstBill AndAlso vType = _v_type_payment, CStr(PAYMENT_TO_SUPPLIER), "-1")))
         Return (vType = _v_type_payment OrElse vType = _v_type_receipt OrElse vType = _v_type_journal) AndAlso Not againstBill AndAlso
             vchValue("SELECT 1 FROM combined_vouchers WHERE v_id = @v_id;", "@v_id", v_id) IsNot Nothing
     End Function
