@@ -71,7 +71,7 @@ Public Class frmProgressBar
                     readStatusLog(bkWebStatusLogFile, isError, errmessage, dbFetchPercentage, TryWithBlankDb)
 
                     ' An "error" status gives Abort, "try again" gives Retry, and 100% gives OK.
-                    If (isError = True) Then ' #19
+                    If (isError = True) Then
                         readLogFileUntilComplete = False
 
                         If (TryWithBlankDb = False) Then
@@ -83,7 +83,7 @@ Public Class frmProgressBar
                         End If
 
 
-                    ElseIf (dbFetchPercentage < 100) Then 'Send feedback to main thread so it can be used by progress bar control #12
+                    ElseIf (dbFetchPercentage < 100) Then 'Send feedback to main thread so it can be used by progress bar control
                         BackgroundWorker1.ReportProgress(dbFetchPercentage)
                     Else
                         'Set readLogFileUntilComplete to false so that we come out of time and the thread finishes its job
@@ -94,7 +94,7 @@ Public Class frmProgressBar
                     End If
 
                 Else
-                    'Status file does not exist, something went wrong with the updation process. #19
+                    'Status file does not exist, something went wrong with the updation process.
                     readLogFileUntilComplete = False
                     e.Result = System.Windows.Forms.DialogResult.Abort
                     'do things in the calling form such as login with older data     
@@ -109,7 +109,7 @@ Public Class frmProgressBar
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         'The process has finished, so just close the progress bar screen
-        'and pass control to the CALLER (typically login process) #13
+        'and pass control to the CALLER (typically login process)
         Me.DialogResult = CType(e.Result, DialogResult)
 
     End Sub
