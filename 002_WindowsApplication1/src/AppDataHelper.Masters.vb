@@ -305,7 +305,7 @@ Partial Public Class AppDataHelper
 #Region "Accounts and groups"
 
     ''' <summary>
-    ''' 002's shape of insertAccountDetail: no account status (stored empty), and everything after
+    ''' WindowsApplication1's shape of insertAccountDetail: no account status (stored empty), and everything after
     ''' displayName optional. The leading values may come straight from an imported JSON record.
     ''' </summary>
     Public Function insertAccountDetail(aname As Object, address As Object, phone As Object, atype As Object, _date As Object, address2 As Object, emailid As Object,
@@ -493,7 +493,7 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' 002's shape: the item's row comes back in dr.
+    ''' WindowsApplication1's shape: the item's row comes back in dr.
     ''' </summary>
     Public Function isItemExist(itemName As String, ByRef dr As SQLiteDataReader) As Boolean
         dr = vchReader("SELECT * FROM item_measure WHERE item = @item;", "@item", convertWritableString(itemName))
@@ -577,7 +577,7 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' 002's full alter of an item, found by its old name: everything but its subcategory and
+    ''' WindowsApplication1's full alter of an item, found by its old name: everything but its subcategory and
     ''' active status.
     ''' </summary>
     Public Function alterInvInItemMeasure(oldInvName As String, newInvName As String, newUnitsName As String, itemDesc As String, remarks As String, barcode As String, sku As String,
@@ -618,14 +618,14 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' 002's shape: the id is given by the table.
+    ''' WindowsApplication1's shape: the id is given by the table.
     ''' </summary>
     Public Function createItemCategory(categoryName As String, uniqueServerID As String) As Boolean
         Return vchExecute("INSERT INTO item_category (category_name, unique_server_id) VALUES (@name, @usid);", "@name", convertWritableString(categoryName), "@usid", uniqueServerID)
     End Function
 
     ''' <summary>
-    ''' 002's shape: the subcategory goes under the category of that name; its id is given by the
+    ''' WindowsApplication1's shape: the subcategory goes under the category of that name; its id is given by the
     ''' table.
     ''' </summary>
     Public Function createItemSubCategory(subCategoryName As String, categoryName As String, uniqueServerID As String) As Boolean
@@ -698,7 +698,7 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' 002's shape: the unit found by its name is renamed and given the symbol.
+    ''' WindowsApplication1's shape: the unit found by its name is renamed and given the symbol.
     ''' </summary>
     Public Function alterUnitsInUnitMeasure(oldUnitName As String, unitName As String, symbol As String) As Boolean
         Return vchExecute("UPDATE units_measure SET units_name = @name, symbol = @symbol WHERE units_name = @old;", "@name", unitName, "@symbol", symbol, "@old", oldUnitName)
@@ -932,7 +932,7 @@ Partial Public Class AppDataHelper
     End Function
 
     ''' <summary>
-    ''' 002's shape of updateWarehouse: the warehouse is found by its w_id.
+    ''' WindowsApplication1's shape of updateWarehouse: the warehouse is found by its w_id.
     ''' </summary>
     Public Function updateWarehouse(w_id As Integer, w_name As String, w_address As String) As Boolean
         Return vchExecute("UPDATE warehouse SET w_name = @name, w_address = @address WHERE w_id = @w_id;", "@name", Trim(w_name), "@address", Trim(w_address), "@w_id", w_id)
@@ -1143,7 +1143,7 @@ Partial Public Class AppDataHelper
 
 #End Region
 
-#Region "002's shape of 001's selectFromDatabase"
+#Region "WindowsApplication1's shape of ZalreMex's selectFromDatabase"
 
     ''' <summary>
     ''' The query text may be left out, as in selectFromDatabase(, rs, cmd); cmdQuery then runs.
