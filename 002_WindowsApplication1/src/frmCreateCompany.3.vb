@@ -27,47 +27,47 @@ Partial Public Class frmCreateCompany
         ' so it is checked before anything is written.
         If cnameString.Contains("\") Then
             MsgBox(convertToSecondryLanguage("1058") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1058", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1058", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains("/") Then
             MsgBox(convertToSecondryLanguage("1059") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1059", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1059", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains(":") Then
             MsgBox(convertToSecondryLanguage("1060") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1060", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1060", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains("*") Then
             MsgBox(convertToSecondryLanguage("1061") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1061", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1061", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains("?") Then
             MsgBox(convertToSecondryLanguage("1062") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1062", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1062", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains("""") Then
             MsgBox(convertToSecondryLanguage("1063") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1063", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1063", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains("<") Then
             MsgBox(convertToSecondryLanguage("1064") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1064", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1064", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains(">") Then
             MsgBox(convertToSecondryLanguage("1065") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1065", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1065", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.Contains("|") Then
             MsgBox(convertToSecondryLanguage("1066") + vbCrLf + vbCrLf + _
-                    "ERRCODE: " + getErrorCode("1066", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                    "ERRCODE: " + getErrorCode("1066", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.EndsWith(".") Then
             MsgBox(convertToSecondryLanguage("1558") + vbCrLf + vbCrLf + _
-                   "ERRCODE: " + getErrorCode("1558", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                   "ERRCODE: " + getErrorCode("1558", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         ElseIf cnameString.EndsWith(" ") Then
             MsgBox(convertToSecondryLanguage("1559") + vbCrLf + vbCrLf + _
-                   "ERRCODE: " + getErrorCode("1558", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                   "ERRCODE: " + getErrorCode("1558", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtCompanyName.Focus()
         Else
             cnameString = Nothing
@@ -76,7 +76,7 @@ Partial Public Class frmCreateCompany
             txtCompanyName.Text = Trim(txtCompanyName.Text)
             If Trim(txtCompanyName.Text) = "" Then
                 MsgBox(convertToSecondryLanguage("1067") + vbCrLf + vbCrLf + _
-                       "ERRCODE: " + getErrorCode("1067", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                       "ERRCODE: " + getErrorCode("1067", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                 txtCompanyName.Focus()
                 Exit Sub
             End If
@@ -90,7 +90,7 @@ Partial Public Class frmCreateCompany
                     Else
                         If chkCreateCompanyOnWeb.Checked = True Then
                             MsgBox(convertToSecondryLanguage("1068") + vbCrLf + vbCrLf + _
-                                   "ERRCODE: " + getErrorCode("1068", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                                   "ERRCODE: " + getErrorCode("1068", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                             tabControl1.SelectedIndex = 0
                             txtEmailId.Focus()
                             Exit Sub
@@ -109,13 +109,13 @@ Partial Public Class frmCreateCompany
                     End If
                 Else
                     MsgBox(convertToSecondryLanguage("1068") + vbCrLf + vbCrLf + _
-                           "ERRCODE: " + getErrorCode("1068", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                           "ERRCODE: " + getErrorCode("1068", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                     txtEmailId.Focus()
                     Exit Sub
                 End If
             Else
                 MsgBox(convertToSecondryLanguage("1069") + vbCrLf + vbCrLf + _
-                       "ERRCODE: " + getErrorCode("1069", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                       "ERRCODE: " + getErrorCode("1069", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                 txtEmailId.Focus()
                 Exit Sub
             End If
@@ -135,7 +135,7 @@ Partial Public Class frmCreateCompany
             ' sets the tax registration label.
             If chkEnableGSTIndia.Checked = True AndAlso chkEnableVATGCC.Checked = True Then
                 MsgBox(convertToSecondryLanguage("1071") + vbCrLf + vbCrLf + _
-                      "ERRCODE: " + getErrorCode("1071", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                      "ERRCODE: " + getErrorCode("1071", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                 chkEnableGSTIndia.Focus()
                 Exit Sub
             End If
@@ -143,7 +143,7 @@ Partial Public Class frmCreateCompany
             If chkEnableCompanyPassword.Checked = True Then
                 If txtNewPassword.Text <> txtRepeatPassword.Text Then
                     MsgBox(convertToSecondryLanguage("1072") + vbCrLf + vbCrLf + _
-                           "ERRCODE: " + getErrorCode("1072", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                           "ERRCODE: " + getErrorCode("1072", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                     tabControl1.SelectedTab = TabPage4
                     txtNewPassword.Focus()
                     Exit Sub
@@ -156,7 +156,7 @@ Partial Public Class frmCreateCompany
                     ' input.
                     If encryptPassword(txtOldPassword.Text) <> hiddenOldPassword Then
                         MsgBox(convertToSecondryLanguage("1073") + vbCrLf + vbCrLf + _
-                               "ERRCODE: " + getErrorCode("1073", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                               "ERRCODE: " + getErrorCode("1073", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                         tabControl1.SelectedTab = TabPage4
                         txtOldPassword.Focus()
                         Exit Sub
@@ -166,7 +166,7 @@ Partial Public Class frmCreateCompany
                 ' Creating the company on the web requires a company password.
                 If chkCreateCompanyOnWeb.Checked = True Then
                     MsgBox(convertToSecondryLanguage("1572") + vbCrLf + vbCrLf + _
-                            "ERRCODE: " + getErrorCode("1072", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                            "ERRCODE: " + getErrorCode("1072", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                     tabControl1.SelectedTab = TabPage4
                     chkEnableCompanyPassword.Focus()
                     Exit Sub
@@ -215,7 +215,7 @@ Partial Public Class frmCreateCompany
                             End If
                         Else
                             MsgBox(convertToSecondryLanguage("1068") + vbCrLf + vbCrLf +
-                                   "ERRCODE: " + getErrorCode("1068", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                                   "ERRCODE: " + getErrorCode("1068", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                             txtSubscriptionEmailId.Focus()
                             Exit Sub
                         End If
@@ -243,7 +243,7 @@ Partial Public Class frmCreateCompany
 
                 Catch ex As Exception
                     MsgBox(convertToSecondryLanguage("1074") + vbCrLf + ex.Message + vbCrLf + vbCrLf + _
-                           "ERRCODE: " + getErrorCode("1074", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+                           "ERRCODE: " + getErrorCode("1074", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
                     txtCompanyName.Focus()
                     Exit Sub
 

@@ -540,7 +540,7 @@ Partial Public Class frmCreateCompany
                 End If
             End If
         Catch ex As Exception
-            MsgBox(convertToSecondryLanguage("1080") + vbNewLine + vbNewLine + "ERRCODE: " + getErrorCode("1080", CreateUnitsOfMeasure_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
+            MsgBox(convertToSecondryLanguage("1080") + vbNewLine + vbNewLine + "ERRCODE: " + getErrorCode("1080", CreateCompany_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
         End Try
     End Sub
 

@@ -126,7 +126,7 @@ Partial Public Class frmCreateCompany
                 MsgBox(convertToSecondryLanguage("1168") & vbNewLine & vbNewLine &
                                                         "ERRCODE: " &
                                                         getErrorCode("1168",
-                                                                     CreateUnitsOfMeasure_FormCode),
+                                                                     CreateCompany_FormCode),
                         MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical,
                         _msgBoxOperationFailed)
             Else
@@ -134,7 +134,7 @@ Partial Public Class frmCreateCompany
                 MsgBox(convertToSecondryLanguage("1162") & vbNewLine & vbNewLine &
                                         "ERRCODE: " &
                                         getErrorCode("1162",
-                                                     CreateUnitsOfMeasure_FormCode),
+                                                     CreateCompany_FormCode),
                         MsgBoxStyle.Exclamation,
                         _msgBoxOperationFailed)
             End If

@@ -18,7 +18,7 @@ Partial Public Class frmCreateCompany
     ''' A Public Const is copied into every assembly that reads it at compile time. Changing this
     ''' value only takes effect elsewhere once those callers are rebuilt.
     ''' </summary>
-    Public Const CreateUnitsOfMeasure_FormCode As Integer = 1005
+    Public Const CreateCompany_FormCode As Integer = 1005
     Dim logoPath As String
     Dim signaturePath As String
     Dim hiddenOldPassword As String
