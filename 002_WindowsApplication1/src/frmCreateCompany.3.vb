@@ -740,27 +740,27 @@ Partial Public Class frmCreateCompany
                             If curr_ctr_details.taxAcc1 <> "" Then
                                 taxAccName1 = curr_ctr_details.taxAcc1
 
-                                Dim atpos1 = curr_ctr_details.taxAcc1.ToString.IndexOf("@")
-                                Dim fnpose1 = curr_ctr_details.taxAcc1.ToString.IndexOf("%")
+                                Dim atPos = curr_ctr_details.taxAcc1.ToString.IndexOf("@")
+                                Dim percentPos = curr_ctr_details.taxAcc1.ToString.IndexOf("%")
 
-                                ' Mid is 1-based, so start atpos1 + 2 is the first character after
-                                ' "@", and length fnpose1 - atpos1 - 1 takes everything up to but
+                                ' Mid is 1-based, so start atPos + 2 is the first character after
+                                ' "@", and length percentPos - atPos - 1 takes everything up to but
                                 ' not including "%". For "VAT @ 20%", "@" is at index 4 and "%" at
                                 ' index 8, so Mid(s, 6, 3) gives " 20" and the rate is 20. The
                                 ' account name keeps the whole text. If the slice is not a number,
                                 ' the rate stays 0.
-                                Decimal.TryParse(Mid(curr_ctr_details.taxAcc1.ToString, atpos1 + 2, fnpose1 - atpos1 - 1), taxAccRate1)
+                                Decimal.TryParse(Mid(curr_ctr_details.taxAcc1.ToString, atPos + 2, percentPos - atPos - 1), taxAccRate1)
                             End If
 
                             If curr_ctr_details.taxAcc2 <> "" Then
                                 taxAccName2 = curr_ctr_details.taxAcc2
 
-                                Dim atpos1 = curr_ctr_details.taxAcc2.ToString.IndexOf("@")
-                                Dim fnpose1 = curr_ctr_details.taxAcc2.ToString.IndexOf("%")
+                                Dim atPos = curr_ctr_details.taxAcc2.ToString.IndexOf("@")
+                                Dim percentPos = curr_ctr_details.taxAcc2.ToString.IndexOf("%")
 
                                 ' Same slicing as the first tax account: the rate is the text
                                 ' between "@" and "%", read with 1-based Mid offsets.
-                                Decimal.TryParse(Mid(curr_ctr_details.taxAcc2.ToString, atpos1 + 2, fnpose1 - atpos1 - 1), taxAccRate2)
+                                Decimal.TryParse(Mid(curr_ctr_details.taxAcc2.ToString, atPos + 2, percentPos - atPos - 1), taxAccRate2)
                             End If
 
                             If taxAccName1 <> "" Then
@@ -843,11 +843,11 @@ Partial Public Class frmCreateCompany
 
 
                                 Dim json_pass As New Hashtable
-                                Dim rth_passwords As New ArrayList
-                                rth_passwords.Add(admin_data)
+                                Dim passwordRows As New ArrayList
+                                passwordRows.Add(admin_data)
 
                                 json_pass.Add("company_key", companyKeyForBKWeb)
-                                json_pass.Add("passwords", rth_passwords)
+                                json_pass.Add("passwords", passwordRows)
 
                                 new_json_api_response = AppExportImport.createJson(json_pass)
 

@@ -491,8 +491,8 @@ Partial Public Class frmCreateCompany
 
     Private Sub txt_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtRegnNumber.KeyPress, txtRegnNumber2.KeyPress, txtRegnNumber3.KeyPress
         If Char.IsLower(e.KeyChar) Then
-            Dim trt As TextBox = CType(sender, TextBox)
-            trt.SelectedText = Char.ToUpper(e.KeyChar)
+            Dim regnBox As TextBox = CType(sender, TextBox)
+            regnBox.SelectedText = Char.ToUpper(e.KeyChar)
             e.Handled = True
         End If
     End Sub
