@@ -346,8 +346,7 @@ Partial Public Class frmCreateCompany
             Dim ms As New MemoryStream()
             bImage.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
             Dim byteImage() As Byte = ms.ToArray()
-            Dim imgStr As String = Convert.ToBase64String(byteImage)
-            Return imgStr
+            Return Convert.ToBase64String(byteImage)
         Catch ex As Exception
             Return ""
         End Try
