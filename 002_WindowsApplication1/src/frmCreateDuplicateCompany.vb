@@ -314,9 +314,7 @@ Public Class frmCreateDuplicateCompany
                 ' batch/expiry on. That is the only case where the batch branch below can run;
                 ' otherwise the table stays empty.
                 If Not q.isWarehouse() And My.Settings.ItemTable_EnableBatchExpiry Then
-                    Dim srd As SQLiteDataReader = Nothing
-                    srd = q.getItemUnitsLeftBatchWise(asOn, False, "", "", "", "")
-                    allItemsTable.Load(srd)
+                    allItemsTable.Load(q.getItemUnitsLeftBatchWise(asOn, False, "", "", "", ""))
                 End If
                 ' Case-sensitive matching, so the item filter below does not also pick up rows of
                 ' items whose names differ only in case.
