@@ -399,13 +399,13 @@ Public Class frmCreateDuplicateCompany
                         End If
                     Else
                         ''warehouse company
-                        Dim srd As SQLiteDataReader = Nothing
-                        q.getWarehouseTable(srd, True)
-                        While srd.Read
+                        Dim warehouseReader As SQLiteDataReader = Nothing
+                        q.getWarehouseTable(warehouseReader, True)
+                        While warehouseReader.Read
                             Dim unitsLeftInWarehouse As Decimal = 0
                             ' Stock per warehouse is measured as of purchaseDate. Only warehouses
                             ' holding a non-zero quantity get a row.
-                            unitsLeftInWarehouse = q.getItemUnitsLeft(itm, purchaseDate, False, CStr(srd("w_name")))
+                            unitsLeftInWarehouse = q.getItemUnitsLeft(itm, purchaseDate, False, CStr(warehouseReader("w_name")))
                             If unitsLeftInWarehouse <> 0 Then
                                 ''this item has a non zero stock in this warehouse, so insert a purchase into this warehouse
                                 Dim sql As String = "INSERT INTO destDb.purchases(v_id, date, item, cost_per_unit, units, w_name) VALUES (-1,@_date,@item,@costPerUnit,@units,@w_name);"
@@ -416,12 +416,12 @@ Public Class frmCreateDuplicateCompany
                                     .Parameters.AddWithValue("@item", convertWritableString(itm))
                                     .Parameters.AddWithValue("@costPerUnit", convertWritableNumber(costPerUnit))
                                     .Parameters.AddWithValue("@units", unitsLeftInWarehouse)
-                                    .Parameters.AddWithValue("@w_name", srd("w_name"))
+                                    .Parameters.AddWithValue("@w_name", warehouseReader("w_name"))
                                 End With
                                 q.nativeInsertUpdateDelete("", False, sqlCmd, True)
                             End If
                         End While
-                        srd.Close()
+                        warehouseReader.Close()
                     End If
                 Next
 
