@@ -125,15 +125,15 @@ Public Class frmAutoSync
         Dim fileName As String = Path.GetFileNameWithoutExtension(frmNewMainMenu.fname) & ".db"
 
         Dim newDBPath As String = Path.Combine(dropbPath, fileName)
-        Dim createOpp As Boolean = False
+        Dim copied As Boolean = False
 
         Try
             File.Copy(frmNewMainMenu.fname, newDBPath)
-            createOpp = True
+            copied = True
 
         Catch ex As Exception
             ' Only an "already exists" failure leads to the prompt. Any other copy failure is
-            ' logged and leaves createOpp False.
+            ' logged and leaves copied False.
             If TypeOf ex Is IOException AndAlso File.Exists(newDBPath) Then
                 ' Fields are not zero-padded, so day 5 and month 3 give "_5_3_". Two attempts
                 ' within the same second produce the same name, and the No branch then overwrites
@@ -150,24 +150,24 @@ Public Class frmAutoSync
                     ' Cancel aborts without changes.
                     If apply1 = MsgBoxResult.Yes Then ' overwrite file
                         File.Copy(frmNewMainMenu.fname, newDBPath, True)
-                        createOpp = True
+                        copied = True
 
                     ElseIf apply1 = MsgBoxResult.No Then  'create as another unique file name
                         newDBPath = Path.Combine(dropbPath, anotherName)
                         File.Copy(frmNewMainMenu.fname, newDBPath, True)
-                        createOpp = True
+                        copied = True
                     Else
-                        createOpp = False
+                        copied = False
                     End If
                 Catch copyEx As Exception
-                    createOpp = False
+                    copied = False
                     Dim lgFile As New LogFile
                     lgFile.writeExceptionToLogFile(copyEx, convertToSecondryLanguage("1143") & vbNewLine &
                                                    copyEx.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
 
                 End Try
             Else
-                createOpp = False
+                copied = False
                 Dim lgFile As New LogFile
                 lgFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine &
                                                ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
@@ -175,7 +175,7 @@ Public Class frmAutoSync
 
         End Try
 
-        If createOpp Then
+        If copied Then
             MsgBox(convertToSecondryLanguage("1318") & " " & Path.GetFileNameWithoutExtension(newDBPath) & ".db", MsgBoxStyle.Information, _msgBoxOperationSuccess)
 
             ' The main menu receives the path of the new copy. The company file itself is copied,
@@ -189,31 +189,31 @@ Public Class frmAutoSync
         ' For "acme.db" the backup is "acme.db_BookKeeper_backup" on the Desktop. An existing
         ' backup is overwritten without asking.
         Dim fileName As String = Path.GetFileNameWithoutExtension(frmNewMainMenu.fname) & ".db_BookKeeper_backup"
-        Dim general_annexure As String = Path.Combine(FileIO.SpecialDirectories.Desktop, fileName)
-        Dim createOpp As Boolean = False
+        Dim backupPath As String = Path.Combine(FileIO.SpecialDirectories.Desktop, fileName)
+        Dim copied As Boolean = False
 
         Try
 
-            ' Nothing is copied unless the user confirms. No leaves createOpp False, so the main
+            ' Nothing is copied unless the user confirms. No leaves copied False, so the main
             ' menu is not told of any new file.
             If MsgBox(convertToSecondryLanguage("1319"), MsgBoxStyle.Question + MsgBoxStyle.YesNo, convertToSecondryLanguage("query")) = MsgBoxResult.Yes Then
-                File.Copy(frmNewMainMenu.fname, general_annexure, True)
-                createOpp = True
+                File.Copy(frmNewMainMenu.fname, backupPath, True)
+                copied = True
             Else
-                createOpp = False
+                copied = False
             End If
         Catch ex As Exception
-            createOpp = False
+            copied = False
             Dim lgFile As New LogFile
             lgFile.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine &
                                            ex.Message & vbNewLine & convertToSecondryLanguage("1144"), "Operation Failed")
         End Try
 
-        If createOpp Then
+        If copied Then
             MsgBox(convertToSecondryLanguage("1320") & " " & fileName, MsgBoxStyle.Information, _msgBoxOperationSuccess)
 
             ' The Desktop backup path becomes the replacement file handed to the main menu.
-            frmNewMainMenu.autoSyncFormReplacedFile = general_annexure
+            frmNewMainMenu.autoSyncFormReplacedFile = backupPath
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
 
