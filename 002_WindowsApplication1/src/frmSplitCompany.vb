@@ -391,9 +391,9 @@ Public Class frmSplitCompany
                     ' Index 1 holds the split date, so the day before it is the last day of the
                     ' first period. Profit or loss runs from the source financial year start to
                     ' that day, using inventory values at both ends.
-                    Dim finrStrt As Date = startDateArrayList(1)
-                    finrStrt = finrStrt.AddDays(-1)
-                    Dim day2 As String = _AppDataHelper.convertDateFromDisplayToSqliteFormat(finrStrt.Date)
+                    Dim firstPeriodEnd As Date = startDateArrayList(1)
+                    firstPeriodEnd = firstPeriodEnd.AddDays(-1)
+                    Dim day2 As String = _AppDataHelper.convertDateFromDisplayToSqliteFormat(firstPeriodEnd.Date)
                     Dim totalInvVal1 As Decimal = _AppDataHelper.getInvValue(finYr, True)
                     Dim totalInvVal2 As Decimal = _AppDataHelper.getInvValue(day2, False)
                     Dim proftLoss As Decimal = _AppDataHelper.computeNetProfitOrLoss(finYr, _AppDataHelper.convertDateFromSqliteToDisplayFormat(day2), True, totalInvVal1, totalInvVal2)
