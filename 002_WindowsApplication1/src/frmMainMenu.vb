@@ -121,9 +121,9 @@ Public Class frmMainMenu
             logObj.writetolog("Saving new password")
 
             Dim tripleDes = New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
-            Dim wyrFileObj As New IO.StreamWriter(s)
-            wyrFileObj.WriteLine(tripleDes.EncryptData(txtNewPassword.Text))
-            wyrFileObj.Close()
+            Dim passwordWriter As New IO.StreamWriter(s)
+            passwordWriter.WriteLine(tripleDes.EncryptData(txtNewPassword.Text))
+            passwordWriter.Close()
 
         Catch ex As Exception
 
