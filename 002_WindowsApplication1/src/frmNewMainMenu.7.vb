@@ -186,8 +186,8 @@ Partial Public Class frmNewMainMenu
 
     Private Sub ViewLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewLedgerToolStripMenuItem.Click
         ' Column 1 and the stored row index are passed as if that cell had been double-clicked.
-        Dim dckevent As New DataGridViewCellEventArgs(1, itemRowIndex)
-        dgInventoryItems_CellDoubleClick(sender, dckevent)
+        Dim doubleClickArgs As New DataGridViewCellEventArgs(1, itemRowIndex)
+        dgInventoryItems_CellDoubleClick(sender, doubleClickArgs)
     End Sub
 
 #End Region
@@ -215,12 +215,12 @@ Partial Public Class frmNewMainMenu
         If fname <> "" AndAlso LicenseVerified Then
             Try
                 adh.openDatabase("")
-                Dim dtrSync As SQLite.SQLiteDataReader = Nothing
+                Dim roleReader As SQLite.SQLiteDataReader = Nothing
                 ' Sync is allowed only if the 'admin' account still has role 'admin'. A missing
                 ' row, or any database error, leaves adminRoleFound False and shows message 1289.
-                adh.selectFromDatabase("SELECT role FROM passwords WHERE uname='admin';", dtrSync, Nothing)
-                If dtrSync.Read Then
-                    If dtrSync("role") = "admin" Then adminRoleFound = True
+                adh.selectFromDatabase("SELECT role FROM passwords WHERE uname='admin';", roleReader, Nothing)
+                If roleReader.Read Then
+                    If roleReader("role") = "admin" Then adminRoleFound = True
                 End If
             Catch ex As Exception
                 Dim logFile As New LogFile
