@@ -339,13 +339,13 @@ Public Class frmChequeManager
             Try
                 Dim currentCellRow As Integer = CType(sender, DataGridView).CurrentCell.RowIndex
                 Dim currentCellCol As Integer = CType(sender, DataGridView).CurrentCell.ColumnIndex
-                Dim kycounter As Integer = 0
+                Dim retries As Integer = 0
                 ' gridEnterPressFunc returns False when it lands on a hidden cell, having already
                 ' moved row and column. Each retry steps one further, and the loop stops after 11
                 ' tries.
                 While Not gridEnterPressFunc(CType(sender, DataGridView), currentCellRow, currentCellCol, IIf(e.Modifiers = Keys.Shift AndAlso e.KeyCode = Keys.Enter, False, True))
-                    kycounter += 1
-                    If kycounter > 10 Then
+                    retries += 1
+                    If retries > 10 Then
                         Exit While
                     End If
 
