@@ -443,11 +443,11 @@ Partial Public Class frmTransactionSettings
 
     Private Sub loadSingleSeriesValuesFromServer()
         Dim objConnServerAPIs As New AppAPIs.ConnectServerAPIs
-        Dim HttpExtRes As New Newtonsoft.Json.Linq.JObject
-        If objConnServerAPIs.getBKWebVoucherSeriesList(HttpExtRes) Then
+        Dim seriesListReply As New Newtonsoft.Json.Linq.JObject
+        If objConnServerAPIs.getBKWebVoucherSeriesList(seriesListReply) Then
             'load the result to Array
             Dim jsonArray As New Newtonsoft.Json.Linq.JArray
-            jsonArray = Newtonsoft.Json.JsonConvert.DeserializeObject(HttpExtRes.Item("data").ToString)
+            jsonArray = Newtonsoft.Json.JsonConvert.DeserializeObject(seriesListReply.Item("data").ToString)
             currentValueForSingleSeriesHashMap = New Hashtable(New Dictionary(Of String, structVoucherSeries))
             For Each objToken As Newtonsoft.Json.Linq.JObject In jsonArray
                 'read every property and assign to respective object
