@@ -78,8 +78,7 @@ Public Class frmAboutNew
 
 
         lblExpiryDate.Text = convertToSecondryLanguage("trial_subscription_expiry_date") + ": " + VisibleExpiryDate.ToString(frmNewMainMenu.cmbDateFormat.Text)
-        Dim crl As Control = Me
-        loadControlsLanguage(crl)
+        loadControlsLanguage(Me)
     End Sub
 
     Private Sub frmAboutNew_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
