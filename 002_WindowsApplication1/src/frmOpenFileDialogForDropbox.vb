@@ -374,10 +374,10 @@ Public Class frmOpenFileDialogForDropbox
                     ' and dbName columns.
                     currentSelection = _BKW_COMPANY
 
-                    Dim acs As New ConnectServerAPIs
+                    Dim serverApis As New ConnectServerAPIs
 
                     Dim jObjectResult As New JObject
-                    Dim companylist As Boolean = acs.getBKWebComapnyList(jObjectResult)
+                    Dim companylist As Boolean = serverApis.getBKWebComapnyList(jObjectResult)
                     If companylist = True Then
                         Dim bkCompanyList As New JArray
                         ' The "data" field must hold a JSON array of companies. Anything else
