@@ -115,14 +115,14 @@ Partial Public Class frmManufacturingJournal
 
                 If readerPurchase.Read() Then
 
-                    Dim milkSaleReader As SQLite.SQLiteDataReader = Nothing
+                    Dim sourceItemsReader As SQLite.SQLiteDataReader = Nothing
 
                     voucherDate = readerPurchase.Item("date")
                     ' For landing cost the source rows come from the purchase lines with
                     ' cost_per_unit as the rate. Otherwise they come from the sales lines with
                     ' sp_per_unit. The manufactured grid is always filled from the purchase lines.
                     If isLandingCost Then
-                        s.getDetailsFromPurchasesGivenVoucherID(edit_voucher_no, milkSaleReader, False)
+                        s.getDetailsFromPurchasesGivenVoucherID(edit_voucher_no, sourceItemsReader, False)
                     Else
                         narration = readerPurchase.Item("narration")
                         invoiceNo = readerPurchase.Item("vch_no")
@@ -133,7 +133,7 @@ Partial Public Class frmManufacturingJournal
                         If Not IsNothing(readerPurchase.Item("unique_server_id")) AndAlso Not IsDBNull(readerPurchase.Item("unique_server_id")) AndAlso Not readerPurchase.Item("unique_server_id").ToString = "" Then
                             unique_server_id = readerPurchase.Item("unique_server_id")
                         End If
-                        s.getVoucherDetailsFromSales(edit_voucher_no, milkSaleReader, False, Nothing)
+                        s.getVoucherDetailsFromSales(edit_voucher_no, sourceItemsReader, False, Nothing)
                     End If
 
 
@@ -147,35 +147,35 @@ Partial Public Class frmManufacturingJournal
 
 
 
-                    While milkSaleReader.Read() = True
+                    While sourceItemsReader.Read() = True
 
                         Dim rowNumber = dgSourceItems.Rows.Add()
 
-                        dgSourceItems.Rows(rowNumber).Cells("item").Value = milkSaleReader.Item("item")
+                        dgSourceItems.Rows(rowNumber).Cells("item").Value = sourceItemsReader.Item("item")
                         If dgSourceItems.Columns.Contains("warehouse") Then
-                            dgSourceItems.Rows(rowNumber).Cells("warehouse").Value = milkSaleReader.Item("w_name")
+                            dgSourceItems.Rows(rowNumber).Cells("warehouse").Value = sourceItemsReader.Item("w_name")
                         End If
 
                         Dim units As Decimal = 0.0
                         ' Units that don't parse load as 0, and TryParse sets the result to 0 on
                         ' failure.
-                        Decimal.TryParse(milkSaleReader.Item("units"), units)
+                        Decimal.TryParse(sourceItemsReader.Item("units"), units)
                         dgSourceItems.Rows(rowNumber).Cells("qty").Value = units
-                        dgSourceItems.Rows(rowNumber).Cells("rate").Value = Format(milkSaleReader.Item(IIf(isLandingCost, "cost_per_unit", "sp_per_unit")), decimalFormat)
-                        dgSourceItems.Rows(rowNumber).Cells("displayQty").Value = s.convertDecimalUnitsToHyphen(milkSaleReader.Item("item"), units, False, "", "", False, False)
+                        dgSourceItems.Rows(rowNumber).Cells("rate").Value = Format(sourceItemsReader.Item(IIf(isLandingCost, "cost_per_unit", "sp_per_unit")), decimalFormat)
+                        dgSourceItems.Rows(rowNumber).Cells("displayQty").Value = s.convertDecimalUnitsToHyphen(sourceItemsReader.Item("item"), units, False, "", "", False, False)
 
                         If My.MySettings.Default.ItemTable_EnableBatchExpiry Then
-                            dgSourceItems.Rows(rowNumber).Cells("batch").Value = milkSaleReader.Item("batch")
-                            dgSourceItems.Rows(rowNumber).Cells("brand").Value = milkSaleReader.Item("brand")
+                            dgSourceItems.Rows(rowNumber).Cells("batch").Value = sourceItemsReader.Item("batch")
+                            dgSourceItems.Rows(rowNumber).Cells("brand").Value = sourceItemsReader.Item("brand")
                             ' Empty date strings leave the cell as Nothing rather than an empty
                             ' string.
-                            If milkSaleReader.Item("mfg_date") <> "" Then
-                                dgSourceItems.Rows(rowNumber).Cells("mfgDate").Value = milkSaleReader.Item("mfg_date")
+                            If sourceItemsReader.Item("mfg_date") <> "" Then
+                                dgSourceItems.Rows(rowNumber).Cells("mfgDate").Value = sourceItemsReader.Item("mfg_date")
                             Else
                                 dgSourceItems.Rows(rowNumber).Cells("mfgDate").Value = Nothing
                             End If
-                            If milkSaleReader.Item("exp_date") <> "" Then
-                                dgSourceItems.Rows(rowNumber).Cells("expDate").Value = milkSaleReader.Item("exp_date")
+                            If sourceItemsReader.Item("exp_date") <> "" Then
+                                dgSourceItems.Rows(rowNumber).Cells("expDate").Value = sourceItemsReader.Item("exp_date")
                             Else
                                 dgSourceItems.Rows(rowNumber).Cells("expDate").Value = Nothing
                             End If
@@ -184,9 +184,9 @@ Partial Public Class frmManufacturingJournal
                             Dim count As Integer = 0
 
                             ' Weight, height or count that don't parse are shown as 0.
-                            Decimal.TryParse(milkSaleReader.Item("weight"), weight)
-                            Decimal.TryParse(milkSaleReader.Item("height"), height)
-                            Integer.TryParse(milkSaleReader.Item("count"), count)
+                            Decimal.TryParse(sourceItemsReader.Item("weight"), weight)
+                            Decimal.TryParse(sourceItemsReader.Item("height"), height)
+                            Integer.TryParse(sourceItemsReader.Item("count"), count)
 
                             dgSourceItems.Rows(rowNumber).Cells("weight").Value = weight.ToString()
                             dgSourceItems.Rows(rowNumber).Cells("height").Value = height.ToString()
