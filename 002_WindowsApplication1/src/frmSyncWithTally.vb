@@ -291,8 +291,8 @@ Public Class frmSyncWithTally
                                         ' balance at 0.
                                         Decimal.TryParse(tempOpbal, opbal)
                                     ElseIf ledgerChildNode.Name = "RATEOFTAXCALCULATION" Then
-                                        Dim tempROT As String = Trim(ledgerChildNode.InnerText)
-                                        Decimal.TryParse(tempROT, rateOfTax)
+                                        Dim rateOfTaxText As String = Trim(ledgerChildNode.InnerText)
+                                        Decimal.TryParse(rateOfTaxText, rateOfTax)
                                     End If
                                 Next
                                 If a_type <> "" Then ' account type not defined, so don't save it.

@@ -966,9 +966,9 @@ Public Class frmSyncWithTallyExport
                         Dim itemAmt As Double = 0
                         Dim discount As Double = 0
                         Dim percentage As Double = 0
-                        Dim vteinc_ex As String = ""
+                        Dim itemMode As String = ""
                         Dim discountLedger As String = "No"
-                        vteinc_ex = itmReader("item_mode").ToString
+                        itemMode = itmReader("item_mode").ToString
                         Dim Rate1 As String = itmReader("rate").ToString
                         Decimal.TryParse(Rate1, rate)
                         Dim Qty1 As String = itmReader("units").ToString

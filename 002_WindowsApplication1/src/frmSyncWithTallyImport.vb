@@ -440,14 +440,14 @@ Public Class frmSyncWithTallyImport
 
         Dim s As Integer = 0
         txtLog.Text = ""
-        Dim apd As New AppDataHelper
+        Dim dbHelper As New AppDataHelper
 
         Try
-            apd.openDatabase("")
-            Dim _finyr As String = apd.getFinYr()
+            dbHelper.openDatabase("")
+            Dim _finyr As String = dbHelper.getFinYr()
             ' Opening stock for items is recorded as a purchase dated by substractADay on the
             ' financial year value.
-            Dim _finStartDt As String = apd.substractADay(_finyr)
+            Dim _finStartDt As String = dbHelper.substractADay(_finyr)
 
             For Each key In db.Keys
                 ' Work runs on the UI thread, so this lets the label and progress bar repaint
@@ -458,7 +458,7 @@ Public Class frmSyncWithTallyImport
 
                 ' Names and symbols are stored lowercased and trimmed. The item lookup below also
                 ' lowercases, so units must be imported before items.
-                If apd.insertUnitsOfMeasure(LCase(Trim(_unititem.unitName)), LCase(Trim(_unititem.symbol)), True, _unititem.uqc, 0, "", 0, "") = False Then
+                If dbHelper.insertUnitsOfMeasure(LCase(Trim(_unititem.unitName)), LCase(Trim(_unititem.symbol)), True, _unititem.uqc, 0, "", 0, "") = False Then
                     txtLog.Text &= _unititem.unitName & " not created" + vbNewLine
                 End If
 
@@ -474,10 +474,10 @@ Public Class frmSyncWithTallyImport
                 lblStatus.Text = "Importing Item: " & _item.itemName
 
                 ' The item's unit is resolved from its symbol among the units created above.
-                If apd.insertItemIntoItemMeasure(Trim(_item.itemName), apd.getUnitNameGivenSymbol(LCase(Trim(_item.unit))), 1, _item.description, True, "", "", _item.hsn, 0, 0, 0, _item.scheme_name,
+                If dbHelper.insertItemIntoItemMeasure(Trim(_item.itemName), dbHelper.getUnitNameGivenSymbol(LCase(Trim(_item.unit))), 1, _item.description, True, "", "", _item.hsn, 0, 0, 0, _item.scheme_name,
                                                   0, _item.additional_cess, 50, 0, 0, 0, 0, 1, "") Then
                     ' Opening stock is added only when the item itself was created.
-                    apd.insertItemIntoPurchases(_finStartDt, Trim(_item.itemName), _item.rate, _item.openingQty, False)
+                    dbHelper.insertItemIntoPurchases(_finStartDt, Trim(_item.itemName), _item.rate, _item.openingQty, False)
 
                 Else
                     txtLog.Text &= _item.itemName + " not created" + vbNewLine
@@ -572,20 +572,20 @@ Public Class frmSyncWithTallyImport
                 If targetAccountType.Contains("Duties") Then
                     targetAccountType = "Duties & Taxes"
                     Dim rateOfTax As Decimal = CType(_account.rateOfTax, Decimal)
-                    If apd.createTaxAccount(Trim(_account.aname), rateOfTax, _account.opbal, _finyr, True, "") = False Then
+                    If dbHelper.createTaxAccount(Trim(_account.aname), rateOfTax, _account.opbal, _finyr, True, "") = False Then
                         txtLog.Text &= _account.aname & " not created" & vbNewLine
                     End If
 
                 Else
                     Dim openingBalance As Decimal = _account.opbal
-                    Dim isDebitBalance As String = apd.isAccountDebitOrCredit(targetAccountType)
+                    Dim isDebitBalance As String = dbHelper.isAccountDebitOrCredit(targetAccountType)
                     ' When the account type is reported as "d", the stored opening balance is
                     ' negated, so 500 is saved as -500.
                     If isDebitBalance = "d" Then
                         openingBalance = -1 * openingBalance
                     End If
 
-                    If apd.insertAccountDetail(Trim(_account.aname), _account.address, _account.phone, targetAccountType, _finyr, _account.address2, _account.email, _account.gstin,
+                    If dbHelper.insertAccountDetail(Trim(_account.aname), _account.address, _account.phone, targetAccountType, _finyr, _account.address2, _account.email, _account.gstin,
                                "", openingBalance, isDebitBalance, 0, "", "", "", "", "", "", "", _account.country, _account.state,
                                _account.pincode, "", "", 0, "", "", "") = False Then
                         txtLog.Text &= _account.aname & " not created" + vbNewLine
@@ -606,7 +606,7 @@ Public Class frmSyncWithTallyImport
         Finally
             ' This always runs, so the database is closed and the progress UI is reset even after
             ' a failure.
-            apd.closeDatabase()
+            dbHelper.closeDatabase()
             ProgressBar1.Visible = False
             lblStatus.Text = ""
         End Try
