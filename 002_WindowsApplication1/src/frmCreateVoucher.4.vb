@@ -25,14 +25,14 @@ Partial Public Class frmCreateVoucher
         Dim jsonResponse As String = ""
         Dim jsonResponse_error As String = ""
         Dim json As New AppDataHelper
-        Dim dio As New AppCallLocalAPI
+        Dim localApi As New AppCallLocalAPI
         Dim logText As New LogFile
         Try
             Dim objJson As New JObject(New JProperty("col_sr", "invoiceSr"), New JProperty("company_key", My.Settings.SingleSeries_Company_Key))
             jsonResponse = AppAPIs.CommunicateWithAPIs(GlobalDefines.urlAPIforSigleSeriesInvoice, "POST", logText, Nothing, objJson.ToString(), False, False, "", "", "application/json", Nothing)
             logText.writetolog("CommunicateWithAPIs response:- " & jsonResponse, False, False)
             If jsonResponse <> "" Then
-                Dim resp As JObject = dio.readJsonFromServer(jsonResponse)
+                Dim resp As JObject = localApi.readJsonFromServer(jsonResponse)
                 If resp("error") IsNot Nothing Then
                     ' Comparing the lowercased text accepts both a JSON boolean false and the
                     ' string "False".
