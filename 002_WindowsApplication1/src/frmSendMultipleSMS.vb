@@ -141,15 +141,15 @@ Public Class frmSendMultipleSMS
                         If dgContactDetails.Rows(clientCount).Cells("contactNumber").Value <> "" Then
                             Dim messageTemplateX As String = fillTemplate(IIf(rdoSendOutstandingMessage.Checked = True, defaultMessageTemplate, customMessageTemplate), dgContactDetails.Rows(clientCount))
 
-                            Dim successX As Boolean = False
-                            ' Any exception here leaves successX False, so the row is counted as
+                            Dim sent As Boolean = False
+                            ' Any exception here leaves sent False, so the row is counted as
                             ' failed rather than stopping the loop.
                             Try
-                                Call sendSMS(dgContactDetails.Rows(clientCount).Cells("contactNumber").Value, messageTemplateX, successX)
+                                Call sendSMS(dgContactDetails.Rows(clientCount).Cells("contactNumber").Value, messageTemplateX, sent)
                             Catch ex As Exception
 
                             End Try
-                            Call updateStatus(dgContactDetails.Rows(clientCount).Cells("accName").Value, "", clientCount, successX, False)
+                            Call updateStatus(dgContactDetails.Rows(clientCount).Cells("accName").Value, "", clientCount, sent, False)
 
                         Else
                             ' A blank number still counts as a failure, so the processing count
@@ -175,17 +175,17 @@ Public Class frmSendMultipleSMS
         Else
             For clientCount = 0 To dgContactDetails.Rows.Count - 1
                 Dim row As DataGridViewRow = dgContactDetails.Rows(clientCount)
-                Dim successX As Boolean = False
+                Dim sent As Boolean = False
                 Try
                     If row.Cells("email").Value <> "" Then
                         sendEmail(row.Cells("email").Value, compEmail, fillTemplate(IIf(rdoSendOutstandingMessage.Checked, defaultSubjectTemplate, customSubjectTemplate), row),
                                   fillTemplate(IIf(rdoSendOutstandingMessage.Checked, defaultMessageTemplate, customMessageTemplate), row), row.Cells("emailAttachement").Value)
-                        successX = True
+                        sent = True
                     End If
                 Catch ex As Exception
 
                 End Try
-                Call updateStatus(row.Cells("accName").Value, "", clientCount, successX, False)
+                Call updateStatus(row.Cells("accName").Value, "", clientCount, sent, False)
             Next
         End If
 
