@@ -13,7 +13,6 @@ Partial Public Class frmCreateVoucher
     ''' "save".
     ''' </summary>
     Private Sub saveButtonCode(ByVal buttonName As String)
-        Dim abf As Boolean = True
         ' If the company file is missing, the form closes with Cancel and nothing is saved.
         If checkCompanyFileExists() = False Then
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -75,8 +74,7 @@ Partial Public Class frmCreateVoucher
         ' Any run of 17 digits anywhere in the number rejects it. For example,
         ' "INV-12345678901234567" fails, while a 16-digit number passes.
         Dim rg As New Regex("([0-9]{17})")
-        Dim ppm As Match = rg.Match(txtInvoiceNo.Text)
-        If ppm.Success Then
+        If rg.Match(txtInvoiceNo.Text).Success Then
             MsgBox(convertToSecondryLanguage("1014") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1014", CreateVoucher_FormCode), MsgBoxStyle.Exclamation, _msgBoxOperationFailed)
             txtInvoiceNo.Focus()
             Me.Cursor = Cursors.Default
@@ -1387,7 +1385,6 @@ Partial Public Class frmCreateVoucher
                                         cmd1_success = False
                                     End Try
                                 End If
-                                cmd1_success = cmd1_success And abf
 
                             Else
                                 cmd1_success = False
