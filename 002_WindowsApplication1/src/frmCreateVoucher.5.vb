@@ -430,10 +430,9 @@ Partial Public Class frmCreateVoucher
                             tmpPartyState = returnStateCode(cmbPlaceOfSupply.Text)
                         End If
 
-                        'code for #24598
                         Select Case AppNatureOfTransaction.returnNatureOfTransactionInteger(cmbNatureOfTransaction.Text)
-                            ' These natures expect interstate GST. If local (CGST and SGST, see
-                            ' 656) is chosen, the user is asked, and No blocks the save.
+                            ' These natures expect interstate GST. If local (CGST and SGST) is
+                            ' chosen, the user is asked, and No blocks the save.
                             Case NatureOfTransaction.DeemedExports, NatureOfTransaction.Exports, NatureOfTransaction.SEZExport, NatureOfTransaction.SEZSupplies, NatureOfTransaction.InterStateCompositionDealerSupply, NatureOfTransaction.InterStateSupplies
 
                                 If optGSTTaxTypeLocal.Checked = True Then
