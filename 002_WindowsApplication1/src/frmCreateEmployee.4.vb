@@ -417,10 +417,10 @@ Partial Public Class frmCreateEmployee
         If e.Modifiers = Keys.Shift AndAlso e.KeyCode = Keys.Enter Then
             SelectNextControl(CType(sender, Control), False, True, True, True)
         ElseIf e.KeyCode = Keys.Enter Then
-            Dim _isValidDate As Boolean = False
+            Dim dateIsInvalid As Boolean = False
             Dim nepaliDateConvertor As New AppNepaliDateConvertor
             Dim adDate As Date = Date.Now
-            adDate = nepaliDateConvertor.ToAD(txtNepaliDOJ.Text, _isValidDate)
+            adDate = nepaliDateConvertor.ToAD(txtNepaliDOJ.Text, dateIsInvalid)
             ' A converted date later than the picker's MaxDate is clamped to MaxDate, and the
             ' Nepali text is rewritten from the clamped date so both boxes agree.
             If calDOJ.MaxDate >= adDate Then
@@ -429,7 +429,7 @@ Partial Public Class frmCreateEmployee
                 calDOJ.Value = calDOJ.MaxDate
                 txtNepaliDOJ.Text = nepaliDateConvertor.ToBS(Me.calDOJ.Value)
             End If
-            If _isValidDate = True Then
+            If dateIsInvalid = True Then
                 txtNepaliDOJ.Focus()
                 Exit Sub
             End If
@@ -442,10 +442,10 @@ Partial Public Class frmCreateEmployee
         If e.Modifiers = Keys.Shift AndAlso e.KeyCode = Keys.Enter Then
             SelectNextControl(CType(sender, Control), False, True, True, True)
         ElseIf e.KeyCode = Keys.Enter Then
-            Dim _isValidDate As Boolean = False
+            Dim dateIsInvalid As Boolean = False
             Dim nepaliDateConvertor As New AppNepaliDateConvertor
             Dim adDate As Date = Date.Now
-            adDate = nepaliDateConvertor.ToAD(txtNepaliDOB.Text, _isValidDate)
+            adDate = nepaliDateConvertor.ToAD(txtNepaliDOB.Text, dateIsInvalid)
             ' A converted date later than the picker's MaxDate is clamped to MaxDate, and the
             ' Nepali text is rewritten from the clamped date so both boxes agree.
             If calDOB.MaxDate >= adDate Then
@@ -454,7 +454,7 @@ Partial Public Class frmCreateEmployee
                 calDOB.Value = calDOB.MaxDate
                 txtNepaliDOB.Text = nepaliDateConvertor.ToBS(Me.calDOB.Value)
             End If
-            If _isValidDate = True Then
+            If dateIsInvalid = True Then
                 txtNepaliDOB.Focus()
                 Exit Sub
             End If

@@ -77,12 +77,12 @@ Partial Public Class frmCreateVoucher
         If e.Modifiers = Keys.Shift And e.KeyCode = Keys.Enter Then
             calVoucherDate.Focus()
         ElseIf e.KeyCode = Keys.Enter Then
-            Dim flag As Boolean = False
+            Dim dateIsInvalid As Boolean = False
             Dim converter As New AppNepaliDateConvertor
-            ' The calendar is set from the converted text. When flag comes back True, focus stays
-            ' here so the date can be re-entered.
-            calVoucherDate.Value = converter.ToAD(txtNepaliDate.Text, flag)
-            If flag Then
+            ' The calendar is set from the converted text. When dateIsInvalid comes back True, focus
+            ' stays here so the date can be re-entered.
+            calVoucherDate.Value = converter.ToAD(txtNepaliDate.Text, dateIsInvalid)
+            If dateIsInvalid Then
                 txtNepaliDate.Focus()
             Else
                 ' The due date is next only when it is shown; otherwise entry goes straight to the
@@ -104,11 +104,12 @@ Partial Public Class frmCreateVoucher
         If e.Modifiers = Keys.Shift And e.KeyCode = Keys.Enter Then
             calVoucherDueDate.Focus()
         ElseIf e.KeyCode = Keys.Enter Then
-            Dim flag As Boolean = False
+            Dim dateIsInvalid As Boolean = False
             Dim converter As New AppNepaliDateConvertor
-            ' When flag comes back True, focus stays here so the due date can be re-entered.
-            calVoucherDueDate.Value = converter.ToAD(txtNepaliDueDate.Text, flag)
-            If flag = True Then
+            ' When dateIsInvalid comes back True, focus stays here so the due date can be
+            ' re-entered.
+            calVoucherDueDate.Value = converter.ToAD(txtNepaliDueDate.Text, dateIsInvalid)
+            If dateIsInvalid = True Then
                 txtNepaliDueDate.Focus()
             Else
                 txtRefNo.Focus()

@@ -471,12 +471,12 @@ Public Class frmDayBook
             If e.KeyCode = Keys.Enter Then calStartVoucherDate.Focus()
         Else
             If e.KeyCode = Keys.Enter Then
-                Dim achieveError As Boolean = False
+                Dim dateIsInvalid As Boolean = False
                 Dim obj As New AppNepaliDateConvertor
-                ' ToAD sets achieveError when the BS date cannot be converted. Focus then stays on
+                ' ToAD sets dateIsInvalid when the BS date cannot be converted. Focus then stays on
                 ' the text box.
-                calStartVoucherDate.Value = obj.ToAD(txtNepaliStartDate.Text, achieveError)
-                If achieveError Then
+                calStartVoucherDate.Value = obj.ToAD(txtNepaliStartDate.Text, dateIsInvalid)
+                If dateIsInvalid Then
                     txtNepaliStartDate.Focus()
                 Else
                     calEndVoucherDate.Focus()
@@ -492,12 +492,12 @@ Public Class frmDayBook
             If e.KeyCode = Keys.Enter Then calEndVoucherDate.Focus()
         Else
             If e.KeyCode = Keys.Enter Then
-                Dim achieveError As Boolean = False
+                Dim dateIsInvalid As Boolean = False
                 Dim obj As New AppNepaliDateConvertor
                 ' Same conversion for the end date. On success, focus moves on to the account
                 ' filter.
-                calEndVoucherDate.Value = obj.ToAD(txtNepaliEndDate.Text, achieveError)
-                If achieveError Then
+                calEndVoucherDate.Value = obj.ToAD(txtNepaliEndDate.Text, dateIsInvalid)
+                If dateIsInvalid Then
                     txtNepaliEndDate.Focus()
                 Else
                     cmbAccountsName1.Focus()

@@ -657,13 +657,13 @@ Partial Public Class frmManufacturingJournal
         If e.Modifiers = Keys.Shift AndAlso e.KeyCode = Keys.Enter Then
             calVoucherDate.Focus()
         ElseIf e.KeyCode = Keys.Enter Then
-            Dim dateWasSetSuccessfully As Boolean
-            dateWasSetSuccessfully = False
+            Dim dateIsInvalid As Boolean
+            dateIsInvalid = False
             Dim obj As New AppNepaliDateConvertor
             ' Setting the date fires ValueChanged, which rewrites the Nepali box from the
             ' converted date.
-            calVoucherDate.Value = obj.ToAD(txtNepaliDate.Text, dateWasSetSuccessfully)
-            If dateWasSetSuccessfully = True Then
+            calVoucherDate.Value = obj.ToAD(txtNepaliDate.Text, dateIsInvalid)
+            If dateIsInvalid = True Then
                 txtNepaliDate.Focus()
             Else
                 cmbSourceItems1.Focus()
