@@ -3,11 +3,11 @@ Partial Public Class frmCreateCompany
 
 #Region "Keydown event For Nepali Date Our date Conversion "
     Private Sub txtNepaliStartDate_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNepaliStartDate.KeyDown
-        Dim ifValid As Boolean = False
+        Dim dateIsInvalid As Boolean = False
         Dim NepDate As New AppNepaliDateConvertor()
         ' The conversion runs on every key press, before the Enter checks, so the picker is
         ' updated from the text whatever key was pressed, including Shift+Enter.
-        DateTimePicker1.Value = NepDate.ToAD(txtNepaliStartDate.Text, ifValid)
+        DateTimePicker1.Value = NepDate.ToAD(txtNepaliStartDate.Text, dateIsInvalid)
         ' Shift+Enter must be tested first, because its KeyCode is also Enter and the plain Enter
         ' branch below would otherwise move focus forward instead of back.
         If e.Modifiers = Keys.Shift AndAlso e.KeyCode = Keys.Enter Then
@@ -15,7 +15,7 @@ Partial Public Class frmCreateCompany
             Return
         End If
         If e.KeyCode = Keys.Enter Then
-            If ifValid = True Then
+            If dateIsInvalid = True Then
                 txtNepaliStartDate.Focus()
                 Return
             Else

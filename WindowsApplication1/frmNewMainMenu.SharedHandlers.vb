@@ -437,9 +437,9 @@ Partial Public Class frmNewMainMenu
         ElseIf sender Is txtSubscriptionPassword Then
             cmdLoginPanelSubscriptionButton.PerformClick()
         ElseIf sender Is txtNepaliFromDate OrElse sender Is txtNepaliToDate Then
-            Dim valid As Boolean = False
+            Dim dateIsInvalid As Boolean = False
             Dim converter As New AppNepaliDateConvertor
-            Dim adDate As Date = converter.ToAD(CType(sender, TextBox).Text, valid)
+            Dim adDate As Date = converter.ToAD(CType(sender, TextBox).Text, dateIsInvalid)
             If sender Is txtNepaliFromDate Then calFromDate.Value = adDate Else calToDate.Value = adDate
             SelectNextControl(CType(sender, Control), True, True, True, True)
         Else
