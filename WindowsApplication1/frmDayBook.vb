@@ -597,7 +597,8 @@ Public Class frmDayBook
     End Sub
 
     ''' <summary>
-    ''' One entry per sales voucher. creditAcc maps each bucketed credit ledger name to its amount.
+    ''' One entry per sales voucher. creditAcc maps each bucketed credit ledger name to its amount, in
+    ''' the order the query gives the lines.
     ''' Lines where the voucher's party is not the debit side carry a negated amount.
     ''' </summary>
     Public Structure structSalesDayBook
@@ -618,7 +619,7 @@ Public Class frmDayBook
 
         Dim narration As String
 
-        Dim creditAcc As Hashtable
+        Dim creditAcc As Collections.Specialized.OrderedDictionary
     End Structure
 
 
@@ -706,7 +707,7 @@ Public Class frmDayBook
                     ' stores the updated copy back under the same v_id.
                     If vchList.Contains(v_id) Then
                         Dim voucher As structSalesDayBook = vchList.Item(v_id)
-                        Dim creditACs As Hashtable = voucher.creditAcc
+                        Dim creditACs As Collections.Specialized.OrderedDictionary = voucher.creditAcc
                         Dim creditAmt As Decimal = 0.0
                         Decimal.TryParse(dataset("crAmount"), creditAmt)
                         ' The key is the bucketed credit name, so lines of a voucher that fall
@@ -733,7 +734,7 @@ Public Class frmDayBook
 
                         voucher.narration = dataset("narration")
 
-                        Dim creditACs As New Hashtable(New Dictionary(Of String, Decimal))
+                        Dim creditACs As New Collections.Specialized.OrderedDictionary
                         Dim creditAmt As Decimal = 0.0
                         Decimal.TryParse(dataset("crAmount"), creditAmt)
                         creditACs.Add(dataset("credit"), creditAmt)
@@ -818,11 +819,11 @@ Public Class frmDayBook
                 xlsSheet.Cells(rowIndex, 15).Value = ""
                 xlsSheet.Cells(rowIndex, 16).Value = vch.gstin.ToString
                 xlsSheet.Cells(rowIndex, 17).Value = vch.gstType.ToString
-                Dim crAcs As Hashtable = vch.creditAcc
+                Dim crAcs As Collections.Specialized.OrderedDictionary = vch.creditAcc
                 Dim colIndex As Integer = 18
                 ' Each credit entry takes two cells, the name and then the amount, so colIndex
                 ' moves by 2 for each ledger.
-                For Each creditACName In crAcs.Keys.Cast(Of Object)().OrderBy(Function(k) creditOrder(k.ToString))
+                For Each creditACName In crAcs.Keys
                     xlsSheet.Cells(rowIndex, colIndex).Value = creditACName.ToString
                     colIndex += 1
                     ' Formatting with decimalFormat and converting back rounds the amount to the
@@ -874,15 +875,6 @@ Public Class frmDayBook
 
     End Sub
 
-
-    Private Function creditOrder(creditName As String) As Integer
-        Dim name As String = creditName.ToUpperInvariant
-        If name.Contains("SALE") AndAlso Not name.Contains("DISCOUNT") Then Return 0
-        If name.Contains("IGST") OrElse name.Contains("CGST") Then Return 1
-        If name.Contains("SGST") Then Return 2
-        If name.Contains("CESS") Then Return 3
-        Return 4
-    End Function
 
     Private Sub InternalReportForBookkeeperOnlyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InternalReportForBookkeeperOnlyToolStripMenuItem.Click
         generateExcelForInternalUseOnly()
