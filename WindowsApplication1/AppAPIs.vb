@@ -80,6 +80,16 @@ Module AppAPIs
         Return responseText
     End Function
 
+    ' Versions are compared part by part as numbers; text that is no version is compared as text.
+    Public Function compareVersionStrings(ByVal a As String, ByVal b As String) As Integer
+        Dim va As Version = Nothing
+        Dim vb As Version = Nothing
+        If Version.TryParse(a, va) AndAlso Version.TryParse(b, vb) Then
+            Return va.CompareTo(vb)
+        End If
+        Return String.Compare(a, b)
+    End Function
+
 #Region "Structures Used by the APIs"
     Structure structHeader
         Public header_key As String
@@ -641,7 +651,7 @@ Module AppAPIs
                     If CStr(userJsonResponse.Property("os_type").Value) = CStr(WindowsDeviceType) Then
                         latest_version = userJsonResponse.Property("latest_version").Value.ToString
 
-                        If compareVersions(latest_version, currentVersion) > 0 Then
+                        If compareVersionStrings(latest_version, currentVersion) > 0 Then
                             Dim whats_new = userJsonResponse.Property("whats_new").Value.ToString
                             Dim agree As DialogResult
                             If whats_new.ToLower.Contains("auto update") Then
@@ -679,22 +689,6 @@ Module AppAPIs
             Finally
             End Try
         End Sub
-        Private Function compareVersions(a As String, b As String) As Integer
-            Dim pa As String() = a.Split("."c)
-            Dim pb As String() = b.Split("."c)
-            For i As Integer = 0 To Math.Max(pa.Length, pb.Length) - 1
-                Dim sa As String = If(i < pa.Length, pa(i), "0")
-                Dim sb As String = If(i < pb.Length, pb(i), "0")
-                Dim na As Long = 0
-                Dim nb As Long = 0
-                If Long.TryParse(sa, na) AndAlso Long.TryParse(sb, nb) Then
-                    If na <> nb Then Return na.CompareTo(nb)
-                ElseIf sa <> sb Then
-                    Return String.Compare(sa, sb)
-                End If
-            Next
-            Return 0
-        End Function
         Private Function GetLastFunction(deep As Integer) As Reflection.MethodInfo
             Dim trace As New StackTrace()
             Dim frame As StackFrame = trace.GetFrame(deep)

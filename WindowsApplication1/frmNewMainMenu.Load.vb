@@ -382,15 +382,6 @@ Partial Public Class frmNewMainMenu
     End Sub
 
 #Region "ALL METHODES"
-    Private Function compareVersionStrings(ByVal a As String, ByVal b As String) As Integer
-        Dim va As Version = Nothing
-        Dim vb As Version = Nothing
-        If Version.TryParse(a, va) AndAlso Version.TryParse(b, vb) Then
-            Return va.CompareTo(vb)
-        End If
-        Return String.Compare(a, b)
-    End Function
-
     Private Sub processCreateNewCompany()
         If LicenseVerified Then
             Dim objLog As New LogFile
