@@ -45,41 +45,12 @@ Public Class EntryJobTests
         Assert.Equal("Fresh fruit", Program.Query("SELECT s.subcategory_name FROM item_subcategory s JOIN item_category c ON c.category_id = s.category_id WHERE c.category_name = 'Food'"))
     End Sub
 
-    <Fact>
-    Public Sub TaxGroupFromTheAccountsList()
-        p.NewCompany("Tax Group List Co")
-        For Each tax In {"CGST", "SGST"}
-            p.InDialog(Of frmCreateTaxAccount)(Sub(f)
-                                                   f.txtSchemeName.Text = tax
-                                                   f.txtPercentage.Text = "6"
-                                                   f.cmdSaveTaxAccount.PerformClick()
-                                               End Sub)
-            p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateNewTaxAccountToolStripMenuItem.PerformClick())
-        Next
-        p.InDialog(Of frmDGAllAccountsNew)(Sub(f)
-                                               f.toolbarTaxGroup.PerformClick()
-                                               f.quitToolbarButton.PerformClick()
-                                           End Sub)
-        p.InDialog(Of frmTaxGroup)(Sub(f)
-                                       f.txtGroupName.Text = "GST 12"
-                                       For Each tax In {"CGST", "SGST"}
-                                           f.cmbSelectTaxAccount.Text = f.cmbSelectTaxAccount.Items.Cast(Of Object).Select(Function(i) CStr(i)).First(Function(i) i.StartsWith(tax & " "))
-                                           GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.cmbSelectTaxAccount, {New KeyEventArgs(Keys.Enter)})
-                                       Next
-                                       Assert.Equal(12D, CDec(f.txtTotalAmount.Text.TrimEnd("%"c)))
-                                       f.cmdAddTaxGroup.PerformClick()
-                                       f.quitToolbarButton.PerformClick()
-                                   End Sub)
-        p.Run(Sub() main().ViewAllAccountsToolStripMenuItem.PerformClick())
-        p.WaitForDialogs()
-        p.NoFailures()
-        Assert.Equal({"CGST", "SGST"}, Program.Table("SELECT scheme_name FROM tax_group WHERE group_name = 'GST 12' ORDER BY scheme_name").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
-        Assert.Equal(12.0, CDbl(Program.Query("SELECT percentage FROM tax WHERE scheme_name = 'GST 12'")))
-    End Sub
-
-    <Fact>
-    Public Sub TaxGroupIsNotRenamedToATaxAccount()
-        p.NewCompany("Tax Group Rename Co")
+    ''' <summary>
+    ''' A new company with the tax accounts CGST and SGST at 6%, and the tax group window opened from the accounts list
+    ''' with "GST 12" named and both accounts picked; inGroupWindow goes on there before the window is quit.
+    ''' </summary>
+    Private Sub taxGroupOfCgstAndSgst(company As String, inGroupWindow As Action(Of frmTaxGroup))
+        p.NewCompany(company)
         For Each tax In {"CGST", "SGST"}
             p.InDialog(Of frmCreateTaxAccount)(Sub(f)
                                                    f.txtSchemeName.Text = tax
@@ -98,15 +69,33 @@ Public Class EntryJobTests
                                            f.cmbSelectTaxAccount.Text = f.cmbSelectTaxAccount.Items.Cast(Of Object).Select(Function(i) CStr(i)).First(Function(i) i.StartsWith(tax & " "))
                                            Program.Press(f.cmbSelectTaxAccount, Keys.Enter)
                                        Next
-                                       f.cmdAddTaxGroup.PerformClick()
-                                       ' The group's name is edited in the list to the name of the tax account.
-                                       f.dgTaxGroups.CurrentCell = f.dgTaxGroups.Rows(0).Cells(0)
-                                       f.dgTaxGroups.Rows(0).Cells(0).Value = "CGST"
-                                       GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgTaxGroups, {New DataGridViewCellEventArgs(0, 0)})
+                                       inGroupWindow(f)
                                        f.quitToolbarButton.PerformClick()
                                    End Sub)
         p.Run(Sub() main().ViewAllAccountsToolStripMenuItem.PerformClick())
         p.WaitForDialogs()
+    End Sub
+
+    <Fact>
+    Public Sub TaxGroupFromTheAccountsList()
+        taxGroupOfCgstAndSgst("Tax Group List Co", Sub(f)
+                                                       Assert.Equal(12D, CDec(f.txtTotalAmount.Text.TrimEnd("%"c)))
+                                                       f.cmdAddTaxGroup.PerformClick()
+                                                   End Sub)
+        p.NoFailures()
+        Assert.Equal({"CGST", "SGST"}, Program.Table("SELECT scheme_name FROM tax_group WHERE group_name = 'GST 12' ORDER BY scheme_name").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal(12.0, CDbl(Program.Query("SELECT percentage FROM tax WHERE scheme_name = 'GST 12'")))
+    End Sub
+
+    <Fact>
+    Public Sub TaxGroupIsNotRenamedToATaxAccount()
+        taxGroupOfCgstAndSgst("Tax Group Rename Co", Sub(f)
+                                                         f.cmdAddTaxGroup.PerformClick()
+                                                         ' The group's name is edited in the list to the name of the tax account.
+                                                         f.dgTaxGroups.CurrentCell = f.dgTaxGroups.Rows(0).Cells(0)
+                                                         f.dgTaxGroups.Rows(0).Cells(0).Value = "CGST"
+                                                         GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.dgTaxGroups, {New DataGridViewCellEventArgs(0, 0)})
+                                                     End Sub)
         Assert.Contains(p.TakeMessages(), Function(m) m.Contains("1383"))
         Assert.Equal(1L, CLng(Program.Query("SELECT COUNT(*) FROM tax WHERE scheme_name = 'CGST'")))
         Assert.Equal(2L, CLng(Program.Query("SELECT COUNT(*) FROM tax_group WHERE group_name = 'GST 12'")))
