@@ -75,20 +75,8 @@ Public Class ImportExportJobTests
         Assert.Equal({"Sundry Creditors", "1500", "4 Mill Lane", "30", "5550133"}, account.ItemArray.Select(Function(v) CStr(v)).ToArray())
     End Sub
 
-    <Fact>
-    Public Sub DayBookSalesToExcel()
-        p.NewCompany("Day Book Co")
-        p.InDialog(Of frmCreateVoucher)(Sub(f)
-                                            f.cmbSearchByDebit1.Text = "Customer A"
-                                            f.cmbSearchToCredit1.Text = "Sales"
-                                            f.txtAmount.Text = "640"
-                                            f.txtNarration.Text = "counter sale"
-                                            f.cmdSaveCreateVoucher.PerformClick()
-                                        End Sub)
-        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick())
-        p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
-        p.WaitForDialogs()
-        Dim vchNo = CStr(Program.Query("SELECT vch_no FROM vouchers WHERE v_type = 'Sales'"))
+    ''' <summary>The sales of the Day Book's internal report for the bookkeeper, exported to Excel; returns its sheet.</summary>
+    Private Function salesDayBookSheet() As ISheet
         For Each old In Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")
             IO.File.Delete(old)
         Next
@@ -104,13 +92,30 @@ Public Class ImportExportJobTests
               End Sub)
         p.NoFailures()
         Using s = IO.File.OpenRead(Assert.Single(Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")))
-            Dim row = WorkbookFactory.Create(s).GetSheet("Sheet1").GetRow(1)
-            Dim text = Function(c As Integer) row.GetCell(c).ToString()
-            Assert.Equal({vchNo, "Sales", "Customer A", "", "SALES & SERVICE-CENTRAL", "counter sale"}, {text(1), text(2), text(4), text(5).Trim(), text(17), text(79)})
-            Assert.Equal(640.0, row.GetCell(18).NumericCellValue)
-            Assert.True(DateUtil.IsCellDateFormatted(row.GetCell(0)))
-            Assert.Equal(Date.Today, CDate(row.GetCell(0).DateCellValue))
+            Return WorkbookFactory.Create(s).GetSheet("Sheet1")
         End Using
+    End Function
+
+    <Fact>
+    Public Sub DayBookSalesToExcel()
+        p.NewCompany("Day Book Co")
+        p.InDialog(Of frmCreateVoucher)(Sub(f)
+                                            f.cmbSearchByDebit1.Text = "Customer A"
+                                            f.cmbSearchToCredit1.Text = "Sales"
+                                            f.txtAmount.Text = "640"
+                                            f.txtNarration.Text = "counter sale"
+                                            f.cmdSaveCreateVoucher.PerformClick()
+                                        End Sub)
+        p.InDialog(Of frmCreateVoucher)(Sub(f) f.cmdCancel.PerformClick())
+        p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
+        p.WaitForDialogs()
+        Dim vchNo = CStr(Program.Query("SELECT vch_no FROM vouchers WHERE v_type = 'Sales'"))
+        Dim row = salesDayBookSheet().GetRow(1)
+        Dim text = Function(c As Integer) row.GetCell(c).ToString()
+        Assert.Equal({vchNo, "Sales", "Customer A", "", "SALES & SERVICE-CENTRAL", "counter sale"}, {text(1), text(2), text(4), text(5).Trim(), text(17), text(79)})
+        Assert.Equal(640.0, row.GetCell(18).NumericCellValue)
+        Assert.True(DateUtil.IsCellDateFormatted(row.GetCell(0)))
+        Assert.Equal(Date.Today, CDate(row.GetCell(0).DateCellValue))
     End Sub
 
     <Fact>
@@ -135,28 +140,12 @@ Public Class ImportExportJobTests
                            f.cmbSelectTaxAccount.Text = "Sales Tax 5%"
                        End Sub)
         vouchers.enter(Sub(m) m.recordGoodsInvoice_Invoice(Nothing, Nothing), "Customer B", "Sales", "640")
-        For Each old In Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")
-            IO.File.Delete(old)
-        Next
-        p.InDialog(Of frmDayBook)(Sub(f)
-                                      f.InternalReportForBookkeeperOnlyToolStripMenuItem.PerformClick()
-                                      f.Close()
-                                  End Sub)
-        p.Answer("No") ' to opening it in Excel
-        p.Run(Sub()
-                  Dim main = Program.Forms.frmNewMainMenu
-                  main.DayBookToolStripMenuItem.PerformClick()
-                  main.cmdDisplayReport.PerformClick()
-              End Sub)
-        p.NoFailures()
-        Using s = IO.File.OpenRead(Assert.Single(Directory.GetFiles(p.Desktop, "SalesReportFrom_*.xlsx")))
-            Dim sheet = WorkbookFactory.Create(s).GetSheet("Sheet1")
-            Dim text = Function(r As Integer, c As Integer) sheet.GetRow(r).GetCell(c).ToString()
-            Assert.Equal({"Customer A", "SALES & SERVICE-CENTRAL"}, {text(1, 4), text(1, 17)})
-            Assert.Equal(105.0, sheet.GetRow(1).GetCell(18).NumericCellValue)
-            Assert.Equal({"Customer B", "SALES & SERVICE-CENTRAL"}, {text(2, 4), text(2, 17)})
-            Assert.Equal(640.0, sheet.GetRow(2).GetCell(18).NumericCellValue)
-        End Using
+        Dim sheet = salesDayBookSheet()
+        Dim text = Function(r As Integer, c As Integer) sheet.GetRow(r).GetCell(c).ToString()
+        Assert.Equal({"Customer A", "SALES & SERVICE-CENTRAL"}, {text(1, 4), text(1, 17)})
+        Assert.Equal(105.0, sheet.GetRow(1).GetCell(18).NumericCellValue)
+        Assert.Equal({"Customer B", "SALES & SERVICE-CENTRAL"}, {text(2, 4), text(2, 17)})
+        Assert.Equal(640.0, sheet.GetRow(2).GetCell(18).NumericCellValue)
     End Sub
 
     ''' <summary>
