@@ -13,17 +13,13 @@ Public Class ToolJobTests
         p = program
     End Sub
 
-    <Fact>
-    Public Sub ImportMastersFromTallyXml()
-        p.NewCompany("Tally Masters Co")
+    ''' <summary>
+    ''' Tally's masters export holding these messages, picked on the Tally import screen and imported; returns the
+    ''' screen's log.
+    ''' </summary>
+    Private Function importFromTally(messages As String) As String
         Dim file = Path.Combine(p.Desktop, "Master.xml")
-        IO.File.WriteAllText(file,
-            "<ENVELOPE><BODY><IMPORTDATA><REQUESTDATA>" &
-            "<TALLYMESSAGE><UNIT NAME=""Box""><NAME>Box</NAME><ORIGINALNAME>Boxes</ORIGINALNAME><GSTREPUOM>BOX-BOX</GSTREPUOM></UNIT></TALLYMESSAGE>" &
-            "<TALLYMESSAGE><STOCKITEM NAME=""Chalk""><BASEUNITS>Box</BASEUNITS><OPENINGBALANCE>12 Box</OPENINGBALANCE><OPENINGRATE>30.00/Box</OPENINGRATE><DESCRIPTION>White chalk</DESCRIPTION></STOCKITEM></TALLYMESSAGE>" &
-            "<TALLYMESSAGE><GROUP NAME=""North Debtors""><PARENT>Sundry Debtors</PARENT></GROUP></TALLYMESSAGE>" &
-            "<TALLYMESSAGE><LEDGER NAME=""Ravi Stores""><PARENT>North Debtors</PARENT><ADDRESS.LIST><ADDRESS>5 Hill Road</ADDRESS></ADDRESS.LIST><LEDGERPHONE>5550177</LEDGERPHONE><OPENINGBALANCE>-750</OPENINGBALANCE></LEDGER></TALLYMESSAGE>" &
-            "</REQUESTDATA></IMPORTDATA></BODY></ENVELOPE>")
+        IO.File.WriteAllText(file, "<ENVELOPE><BODY><IMPORTDATA><REQUESTDATA>" & messages & "</REQUESTDATA></IMPORTDATA></BODY></ENVELOPE>")
         Dim log = ""
         p.InDialog(Of frmSyncWithTallyImport)(Sub(f)
                                                   Program.ChooseFile(file)
@@ -35,6 +31,17 @@ Public Class ToolJobTests
         p.Run(Sub() Program.Forms.frmNewMainMenu.SyncWithTallyToolStripMenuItem.PerformClick())
         p.WaitForDialogs()
         p.NoFailures()
+        Return log
+    End Function
+
+    <Fact>
+    Public Sub ImportMastersFromTallyXml()
+        p.NewCompany("Tally Masters Co")
+        Dim log = importFromTally(
+            "<TALLYMESSAGE><UNIT NAME=""Box""><NAME>Box</NAME><ORIGINALNAME>Boxes</ORIGINALNAME><GSTREPUOM>BOX-BOX</GSTREPUOM></UNIT></TALLYMESSAGE>" &
+            "<TALLYMESSAGE><STOCKITEM NAME=""Chalk""><BASEUNITS>Box</BASEUNITS><OPENINGBALANCE>12 Box</OPENINGBALANCE><OPENINGRATE>30.00/Box</OPENINGRATE><DESCRIPTION>White chalk</DESCRIPTION></STOCKITEM></TALLYMESSAGE>" &
+            "<TALLYMESSAGE><GROUP NAME=""North Debtors""><PARENT>Sundry Debtors</PARENT></GROUP></TALLYMESSAGE>" &
+            "<TALLYMESSAGE><LEDGER NAME=""Ravi Stores""><PARENT>North Debtors</PARENT><ADDRESS.LIST><ADDRESS>5 Hill Road</ADDRESS></ADDRESS.LIST><LEDGERPHONE>5550177</LEDGERPHONE><OPENINGBALANCE>-750</OPENINGBALANCE></LEDGER></TALLYMESSAGE>")
         Assert.Equal("IMPORT COMPLETE." & vbNewLine & "KINDLY VERIFY YOUR DATA.", log)
         Assert.Equal({"box", "BOX-BOX"}, Program.Table("SELECT symbol, uqc FROM units_measure WHERE units_name = 'boxes'").Rows(0).ItemArray.Select(Function(v) CStr(v)))
         Assert.Equal({"boxes", "White chalk"}, Program.Table("SELECT units_name, item_desc FROM item_measure WHERE item = 'Chalk'").Rows(0).ItemArray.Select(Function(v) CStr(v)))
@@ -46,26 +53,12 @@ Public Class ToolJobTests
     <Fact>
     Public Sub TallyItemWithAnEmptyRateDetailsListKeepsTheRecordsAfterIt()
         p.NewCompany("Tally Rates Co")
-        Dim file = Path.Combine(p.Desktop, "Master.xml")
-        IO.File.WriteAllText(file,
-            "<ENVELOPE><BODY><IMPORTDATA><REQUESTDATA>" &
+        Dim log = importFromTally(
             "<TALLYMESSAGE><UNIT NAME=""Box""><NAME>Box</NAME><ORIGINALNAME>Boxes</ORIGINALNAME><GSTREPUOM>BOX-BOX</GSTREPUOM></UNIT></TALLYMESSAGE>" &
             "<TALLYMESSAGE><STOCKITEM NAME=""Chalk""><BASEUNITS>Box</BASEUNITS><GSTDETAILS.LIST><HSNCODE>9609</HSNCODE><TAXABILITY>Taxable</TAXABILITY>" &
             "<STATEWISEDETAILS.LIST><STATENAME>Any</STATENAME><RATEDETAILS.LIST></RATEDETAILS.LIST>" &
             "<RATEDETAILS.LIST><GSTRATEDUTYHEAD>Integrated Tax</GSTRATEDUTYHEAD><GSTRATE>12</GSTRATE></RATEDETAILS.LIST></STATEWISEDETAILS.LIST></GSTDETAILS.LIST></STOCKITEM></TALLYMESSAGE>" &
-            "<TALLYMESSAGE><LEDGER NAME=""Ravi Stores""><PARENT>Sundry Debtors</PARENT><OPENINGBALANCE>-750</OPENINGBALANCE></LEDGER></TALLYMESSAGE>" &
-            "</REQUESTDATA></IMPORTDATA></BODY></ENVELOPE>")
-        Dim log = ""
-        p.InDialog(Of frmSyncWithTallyImport)(Sub(f)
-                                                  Program.ChooseFile(file)
-                                                  f.cmdBrowse.PerformClick()
-                                                  f.cmdStartImport.PerformClick()
-                                                  log = f.txtLog.Text
-                                                  f.quitToolbarButton.PerformClick()
-                                              End Sub)
-        p.Run(Sub() Program.Forms.frmNewMainMenu.SyncWithTallyToolStripMenuItem.PerformClick())
-        p.WaitForDialogs()
-        p.NoFailures()
+            "<TALLYMESSAGE><LEDGER NAME=""Ravi Stores""><PARENT>Sundry Debtors</PARENT><OPENINGBALANCE>-750</OPENINGBALANCE></LEDGER></TALLYMESSAGE>")
         Assert.Equal("IMPORT COMPLETE." & vbNewLine & "KINDLY VERIFY YOUR DATA.", log)
         Assert.Equal({"9609", "GST@12%"}, Program.Table("SELECT sku, scheme_name FROM item_measure WHERE item = 'Chalk'").Rows(0).ItemArray.Select(Function(v) CStr(v)))
         Assert.Equal("Sundry Debtors", Program.Query("SELECT a_type FROM account_detail WHERE aname = 'Ravi Stores'"))
