@@ -79,24 +79,26 @@ Public Class ServerJobTests
         Assert.Equal(403, s.Send("POST", API & "FetchOperations/", "").Item1)
     End Sub
 
+    ''' <summary>One master sync of the company from the web under its key, as ZalreMex runs it; returns the last state in its log.</summary>
+    Private Function masterSync(company As String, key As String) As String
+        Dim logPath = Path.Combine(s.Home, key & ".log")
+        File.Delete(logPath)
+        Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", key, "db_file", company, "logPath", logPath)))
+        Return Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again"))
+    End Function
+
     <Fact>
     Public Sub MasterSyncInsertsUpdatesDeletesAndRollsBack()
         Dim company = s.NewCompany("sync")
-        Dim logPath = Path.Combine(s.Home, "sync.log")
-        Dim sync = Function() As String
-                       File.Delete(logPath)
-                       Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", "K2", "db_file", company, "logPath", logPath)))
-                       Return Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again"))
-                   End Function
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""1"",""aname"":""Ravi Traders"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a1""},{""action_status"":""1"",""aname"":""Old Bank"",""a_type"":""Bank A/Cs"",""unique_server_id"":""a2""}]")
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/warehouse?company_key=K2", "[{""action_status"":""1"",""w_name"":""Main"",""unique_server_id"":""w1""}]")
-        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal("Completed... 100%", masterSync(company, "K2"))
         Assert.Equal(2L, Servers.Query(company, "select count(*) from account_detail where unique_server_id in ('a1','a2')"))
         Assert.NotNull(Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'"))
 
         ' Only what changed since the stored timestamp comes back: an update and a delete.
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""2"",""aname"":""Ravi Traders Ltd"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a1""},{""action_status"":""0"",""unique_server_id"":""a2""}]")
-        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal("Completed... 100%", masterSync(company, "K2"))
         Assert.Equal("Ravi Traders Ltd", Servers.Query(company, "select aname from account_detail where unique_server_id='a1'"))
         Assert.Equal(0L, Servers.Query(company, "select count(*) from account_detail where unique_server_id='a2'"))
         Dim stamp = Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'")
@@ -104,7 +106,7 @@ Public Class ServerJobTests
         ' A row the sync cannot read fails the run, and what the run had written is rolled back.
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/account_detail?company_key=K2", "[{""action_status"":""1"",""aname"":""New Party"",""a_type"":""Sundry Debtors"",""unique_server_id"":""a3""}]")
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/service?company_key=K2", "[{""s_name"":""no action""}]")
-        Assert.Equal("try again", sync())
+        Assert.Equal("try again", masterSync(company, "K2"))
         Assert.Equal(0L, Servers.Query(company, "select count(*) from account_detail where unique_server_id='a3'"))
         Assert.Equal(stamp, Servers.Query(company, "select label from settings2 where name='BKW_Windows_timestamp'"))
     End Sub
@@ -112,29 +114,21 @@ Public Class ServerJobTests
     <Fact>
     Public Sub MasterSyncDeletesOnlyTheBillReceiptPairsAsked()
         Dim company = s.NewCompany("pairs")
-        Dim logPath = Path.Combine(s.Home, "pairs.log")
-        Dim sync = Function() As String
-                       File.Delete(logPath)
-                       Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", "K3", "db_file", company, "logPath", logPath)))
-                       Return Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again"))
-                   End Function
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/bill_receipt_payment?company_key=K3", "[{""action_status"":""1"",""voucher_id"":""1"",""b_v_id"":""10"",""amount"":""100""},{""action_status"":""1"",""voucher_id"":""1"",""b_v_id"":""20"",""amount"":""200""},{""action_status"":""1"",""voucher_id"":""2"",""b_v_id"":""10"",""amount"":""300""},{""action_status"":""1"",""voucher_id"":""2"",""b_v_id"":""20"",""amount"":""400""}]")
-        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal("Completed... 100%", masterSync(company, "K3"))
         Assert.Equal(4L, Servers.Query(company, "select count(*) from bill_receipt_payment"))
 
         ' Receipt 1 against bill 10 and receipt 2 against bill 20 are removed; receipt 1 against bill 20 and receipt 2 against bill 10 stay.
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/bill_receipt_payment?company_key=K3", "[{""action_status"":""0"",""voucher_id"":""1"",""b_v_id"":""10""},{""action_status"":""0"",""voucher_id"":""2"",""b_v_id"":""20""}]")
-        Assert.Equal("Completed... 100%", sync())
+        Assert.Equal("Completed... 100%", masterSync(company, "K3"))
         Assert.Equal("1-20,2-10", Convert.ToString(Servers.Query(company, "select group_concat(r_p_v_id || '-' || b_v_id) from (select * from bill_receipt_payment order by r_p_v_id, b_v_id)")))
     End Sub
 
     <Fact>
     Public Sub MasterSyncTakesAUnitWithoutIsSimpleUnit()
         Dim company = s.NewCompany("units")
-        Dim logPath = Path.Combine(s.Home, "units.log")
         s.Send("POST", "http://127.0.0.1:3046/v1/mastersync/units_measure?company_key=K4", "[{""action_status"":""1"",""units_name"":""Box"",""symbol"":""bx"",""unique_server_id"":""u1""},{""action_status"":""1"",""units_name"":""Dozen"",""symbol"":""dz"",""isSimpleUnit"":""0"",""unique_server_id"":""u2""}]")
-        Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", "K4", "db_file", company, "logPath", logPath)))
-        Assert.Equal("Completed... 100%", Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again")))
+        Assert.Equal("Completed... 100%", masterSync(company, "K4"))
         Assert.Equal("Box,Dozen", Convert.ToString(Servers.Query(company, "select group_concat(units_name) from (select units_name from units_measure where unique_server_id in ('u1','u2') order by units_name)")))
     End Sub
 
