@@ -143,7 +143,7 @@ Public Class VoucherJobTests
                                                                                                    End Sub)
         Next
         itemAndTax()
-        Dim quickReceipt = Program.Settings.TransactionSettings_enableQuickReceipt
+        Dim putBack = Program.KeptSettings()
         Program.Settings.TransactionSettings_enableQuickReceipt = True
         Try
             ' The invoice is saved with its receipt: 100 in cash, going on past the taken number.
@@ -164,7 +164,7 @@ Public Class VoucherJobTests
             p.Run(Sub() Program.Forms.frmTransactionTypeMenu.recordGoodsInvoice_Invoice(Nothing, Nothing))
             p.WaitForDialogs()
         Finally
-            Program.Settings.TransactionSettings_enableQuickReceipt = quickReceipt
+            putBack()
         End Try
         p.NoFailures()
         Dim receipt = Program.Table("SELECT vch_no, debit, credit, amount FROM vouchers WHERE v_type = 'Receipt' ORDER BY v_id DESC").Rows
