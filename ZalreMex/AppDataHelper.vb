@@ -2154,7 +2154,7 @@ units_name=@newUnitsName, item_subcategory_id=@itemSubcategoryId, status=@active
         End With
 
         selectFromDatabase("", rs, cmd)
-        While rs.Read
+        While rs IsNot Nothing AndAlso rs.Read
             retList.Add(rs("unique_server_id").ToString())
         End While
 
@@ -2171,7 +2171,7 @@ units_name=@newUnitsName, item_subcategory_id=@itemSubcategoryId, status=@active
         Dim retList As New ArrayList
         Dim rs As SQLiteDataReader = Nothing
         selectFromDatabase("SELECT * FROM passwords;", rs, Nothing)
-        While rs.Read
+        While rs IsNot Nothing AndAlso rs.Read
             retList.Add(rs("unique_server_id").ToString())
         End While
         logFileObj.writetolog("exiting - getUsersList()")

@@ -39,4 +39,29 @@ Public Class RuleTests
         Assert.Equal("2024-07-05", db.convertDateFromDisplayToSqliteFormat(New Date(2024, 7, 5)))
         Assert.Equal("2024-02-29", db.substractADay("2024-03-01"))
     End Sub
+
+    ''' <summary>Opens, as ZalreMex does, a company file made from the desktop program's schema without the tables named.</summary>
+    Private Function olderCompany(name As String, ParamArray missing() As String) As AppDataHelper
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not IO.File.Exists(IO.Path.Combine(dir, "WindowsApplication1", "schema.sql"))
+            dir = IO.Path.GetDirectoryName(dir)
+        End While
+        GlobalDefines.dbFile = IO.Path.Combine(IO.Path.GetTempPath(), name & "-" & Guid.NewGuid().ToString("N") & ".bk")
+        Using con As New Data.SQLite.SQLiteConnection("Data Source=" & GlobalDefines.dbFile & ";"),
+              cmd As New Data.SQLite.SQLiteCommand(IO.File.ReadAllText(IO.Path.Combine(dir, "WindowsApplication1", "schema.sql")) & String.Concat(missing.Select(Function(t) "DROP TABLE " & t & ";")), con)
+            con.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim db As New AppDataHelper
+        Assert.True(db.openDatabase())
+        Return db
+    End Function
+
+    <Fact>
+    Public Sub EmptySectionsSyncIntoAnOlderCompanyFileWithoutTheirTables()
+        ' Older company files may lack the tax_group and passwords tables.
+        Dim db = olderCompany("older-synced", "tax_group", "passwords"), empty = "{""status"":200,""response"":{""data"":[]}}"
+        Assert.Equal({True, True}, {New AppServerAPIs().fetchTaxGroupAndUpdateDB(empty, db), New AppServerAPIs().fetchPasswordsAndUpdateDB(empty, db)})
+        db.closeDatabase()
+    End Sub
 End Class
