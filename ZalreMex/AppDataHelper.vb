@@ -2521,7 +2521,8 @@ w_address=@w_address WHERE unique_server_id=@uniqueServerID;"
     End Sub
 
     ''' <summary>
-    ''' Runs DELETE FROM with no WHERE, in its own transaction through the raw-query path. The name
+    ''' Runs DELETE FROM with no WHERE through the command path, inside whatever transaction is open
+    ''' on con, so a table missing from an older company file fails only its own statement. The name
     ''' is joined into the SQL, so only fixed table names belong here.
     ''' </summary>
     Public Function deleteTableData(tableName As String) As Boolean
@@ -2529,7 +2530,7 @@ w_address=@w_address WHERE unique_server_id=@uniqueServerID;"
         logFileObj.writetolog("Deleting : " & tableName)
         Dim stat As Boolean = False
         Dim querystring As String = "DELETE FROM " & tableName & ";"
-        stat = nativeInsertUpdateDelete(querystring)
+        stat = nativeInsertUpdateDelete("", cmdQuery:=New SQLiteCommand(querystring))
         Return stat
     End Function
 End Class

@@ -64,4 +64,15 @@ Public Class RuleTests
         Assert.Equal({True, True}, {New AppServerAPIs().fetchTaxGroupAndUpdateDB(empty, db), New AppServerAPIs().fetchPasswordsAndUpdateDB(empty, db)})
         db.closeDatabase()
     End Sub
+
+    <Fact>
+    Public Sub FirstSyncWipesAnOlderCompanyFileInsideTheSyncTransaction()
+        Dim db = olderCompany("older-first", "tax_group")
+        Using t = db.con.BeginTransaction()
+            db.deleteDataFromAllTables()
+            t.Commit()
+        End Using
+        Assert.Equal(0L, New Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM groups", db.con).ExecuteScalar())
+        db.closeDatabase()
+    End Sub
 End Class
