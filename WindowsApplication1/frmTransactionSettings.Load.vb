@@ -64,7 +64,12 @@ Partial Public Class frmTransactionSettings
         chkDisplayWarningForSalesPriceLessThanPurchasePrice.Checked = My.MySettings.Default.TransactionSettings_DisplayLowSalePriceWarning
 
         chkDeleteTransactionPassword.Checked = My.MySettings.Default.TrasactionSettings_UsePasswordForDeleting
-        txtDeleteTransationPassword.Text = My.MySettings.Default.TransactionSettings_PasswordForDeletingTransaction
+        ' The password is kept encrypted; one saved as typed, before it was, shows as it is.
+        Try
+            txtDeleteTransationPassword.Text = New Simple3Des(SIMPLE_3DES_PASSWORD_FOR_SETTINGS_FILE).DecryptData(My.MySettings.Default.TransactionSettings_PasswordForDeletingTransaction)
+        Catch
+            txtDeleteTransationPassword.Text = My.MySettings.Default.TransactionSettings_PasswordForDeletingTransaction
+        End Try
 
         ' The batch column can act as a barcode only when batch and expiry tracking is on.
         ' Otherwise the box is forced unchecked whatever was stored.

@@ -53,7 +53,7 @@ Partial Public Class frmTransactionSettings
         My.Settings.TransactionSettings_DisplayLowSalePriceWarning = chkDisplayWarningForSalesPriceLessThanPurchasePrice.Checked
         My.Settings.TransactionSettings_DefaultSalesAccount = cmbDefaultSalesAccount.Text
 
-        My.Settings.TransactionSettings_PasswordForDeletingTransaction = IIf(chkDeleteTransactionPassword.Checked, txtDeleteTransationPassword.Text, "")
+        My.Settings.TransactionSettings_PasswordForDeletingTransaction = IIf(chkDeleteTransactionPassword.Checked, New Simple3Des(SIMPLE_3DES_PASSWORD_FOR_SETTINGS_FILE).EncryptData(txtDeleteTransationPassword.Text), "")
         My.Settings.TrasactionSettings_UsePasswordForDeleting = chkDeleteTransactionPassword.Checked
 
         My.Settings.UseBatchColumnAsBarcode = chkUseBatchASBarcode.Checked

@@ -61,4 +61,32 @@ Public Class SettingJobTests
             putBack()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DeleteTransactionPasswordIsNotKeptAsTypedAndShowsAgain()
+        p.NewCompany("Delete Password Co")
+        Dim putBack = Program.KeptSettings()
+        Dim shown As String = Nothing
+        Try
+            p.InDialog(Of frmTransactionSettings)(Sub(f)
+                                                      f.chkDeleteTransactionPassword.Checked = True
+                                                      f.txtDeleteTransationPassword.Text = "delete123"
+                                                      f.cmdSaveCreateVoucher.PerformClick()
+                                                  End Sub)
+            p.Run(Sub() Program.Forms.frmNewMainMenu.TransactionsSettingsToolStripMenuItem.PerformClick())
+            p.WaitForDialogs()
+            p.NoFailures()
+            Program.Settings.Reload()
+            Assert.NotEqual("delete123", Program.Settings.TransactionSettings_PasswordForDeletingTransaction)
+            p.InDialog(Of frmTransactionSettings)(Sub(f)
+                                                      shown = f.txtDeleteTransationPassword.Text
+                                                      f.cmdCancel.PerformClick()
+                                                  End Sub)
+            p.Run(Sub() Program.Forms.frmNewMainMenu.TransactionsSettingsToolStripMenuItem.PerformClick())
+            p.WaitForDialogs()
+            Assert.Equal("delete123", shown)
+        Finally
+            putBack()
+        End Try
+    End Sub
 End Class
