@@ -256,11 +256,11 @@ Public Class appPaymentLink
         transId = ""
         If ConnectServerAPIs.CheckForInternetConnection() Then
             ' The amount goes unconverted, so callers must pass it in the smallest currency unit
-            ' (paise for INR). The target account is the user's stored id.
+            ' (paise for INR). The target account is the one the caller names.
             Dim payload As JObject = New JObject(
                 New JProperty("transfers", New JArray(
                                            New JObject(
-                                                New JProperty("account", My.MySettings.Default.onlinePaymentUserId),
+                                                New JProperty("account", accountId),
                                                 New JProperty("amount", amount),
                                                 New JProperty("currency", currency),
                                                 New JProperty("on_hold", 0)
