@@ -185,14 +185,16 @@ Public Class frmProgressBar
 
     'A lot of users are complaining of registration not completed
     'This usually happens when their device connect to internet through proxy and therefore they don't get the response.
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+    Private Async Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         Dim appAPIs As New AppServerAPIs()
         ' The first tick comes at the default interval, and later ticks are slowed down.
         Timer1.Interval = 100000
 
-        ' runCount starts at 1, so the registration request is sent only on the first tick.
+        ' runCount starts at 1, so the registration request is sent only on the first tick. It runs
+        ' off the UI thread, with the timer stopped, so the form keeps drawing and no tick sends it again.
         If (runCount < 2) Then
-            responseFromRegisterEmail = appAPIs.sendCallToCreateUpdateAndDeleteOperations(jsonToRegisterEmail, urlAPIToRegisterEmailId, "POST", "", "", False, "", Nothing, Nothing)
+            Timer1.Stop()
+            responseFromRegisterEmail = Await Task.Run(Function() appAPIs.sendCallToCreateUpdateAndDeleteOperations(jsonToRegisterEmail, urlAPIToRegisterEmailId, "POST", "", "", False, "", Nothing, Nothing))
         End If
 
         runCount += 1
