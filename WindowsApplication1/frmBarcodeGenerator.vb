@@ -747,8 +747,9 @@ Public Class frmBarcodeGenerator
                         barcode = CStr(CInt(Math.Ceiling(Rnd() * 100)) + 1) & CStr(CInt(Math.Ceiling(Rnd() * 100)) + 1) & CStr(check)
                     End If
                     ' On a clash, the retry uses the grid row number (i + 1) instead of the row
-                    ' id, with two fresh prefixes, until the value is unused.
-                    While adh.barcodeExists(barcode)
+                    ' id, with two fresh prefixes, until neither a saved item nor an earlier one
+                    ' of this save has the value.
+                    While adh.barcodeExists(barcode) OrElse barcodeItems.Exists(Function(b) b.Barcode = barcode)
                         barcode = CStr(CInt(Math.Ceiling(Rnd() * 100)) + 1) & CStr(CInt(Math.Ceiling(Rnd() * 100)) + 1) & (i + 1)
                     End While
                     dgInventoryItems.Rows(i).Cells("barcode").Value = barcode

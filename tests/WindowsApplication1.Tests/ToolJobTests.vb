@@ -129,6 +129,27 @@ Public Class ToolJobTests
     End Sub
 
     <Fact>
+    Public Sub BarcodesMadeInOneSaveDifferFromEachOther()
+        p.NewCompany("Bead Barcodes Co")
+        paste(Sub(f) Return, String.Concat(Enumerable.Range(1, 11).Select(Function(n) "Bead " & n & vbTab & "Pcs" & vbCr)))
+        ' Items 1 and 11 checked; from this seed the medium barcodes draw the prefixes 61 and 6, both making 611.
+        p.InDialog(Of frmBarcodeGenerator)(Sub(f)
+                                               For Each row In f.dgInventoryItems.Rows.Cast(Of DataGridViewRow).Where(Function(r) {"Bead 1", "Bead 11"}.Contains(CStr(r.Cells("itemName").Value)))
+                                                   row.Cells("checkbox").Value = True
+                                               Next
+                                               Rnd(-1)
+                                               Randomize(2090)
+                                               f.SaveToolStripButton.PerformClick()
+                                               f.CloseToolStripMenuItem.PerformClick()
+                                           End Sub)
+        p.Answer("Yes") ' to give the checked items barcodes
+        p.Run(Sub() Program.Forms.frmNewMainMenu.ItemBarcodePrintingBetaToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        p.NoFailures()
+        Assert.Equal(2, CInt(Program.Query("SELECT COUNT(DISTINCT barcode) FROM item_measure WHERE item IN ('Bead 1', 'Bead 11') AND barcode <> ''")))
+    End Sub
+
+    <Fact>
     Public Sub UsersRecordFilesImportedNowAndEveryFiveMinutes()
         p.NewCompany("Shared Records Co")
         Dim userFolder = Path.Combine(Path.GetDirectoryName(frmNewMainMenu.fname), Path.GetFileNameWithoutExtension(frmNewMainMenu.fname), "ravi")
