@@ -345,7 +345,7 @@ span[contenteditable] { display: inline-block; }
            }
 
            function searchTable(){
-                var searchText = document.getElementById('searchText').value;
+                var searchText = document.getElementById('searchText').value.toLowerCase();
                 var targetTable = document.getElementById('itemBody');
                 var table = document.getElementById('itemTable');
                 var targetTableColCount;
