@@ -31,9 +31,9 @@ Partial Public Class frmNewMainMenu
                 isInternetWorking = isInternetConnected
             Else
                 Try
-                    ' The timeout is 5 milliseconds. Any exception, such as a name lookup failure,
-                    ' counts as offline.
-                    isInternetConnected = My.Computer.Network.Ping("www.google.com", 5)
+                    ' The timeout is the framework's default of 500 milliseconds. Any exception,
+                    ' such as a name lookup failure, counts as offline.
+                    isInternetConnected = My.Computer.Network.Ping("www.google.com")
                 Catch ex As Exception
                     isInternetConnected = False
                 End Try
