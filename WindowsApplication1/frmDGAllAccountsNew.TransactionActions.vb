@@ -240,6 +240,8 @@ Partial Public Class frmDGAllAccountsNew
             Me.Cursor = Cursors.WaitCursor
             Dim deletedRows As New ArrayList()
             Dim failedVouchers As New ArrayList()
+            ' In web mode this takes the server's answer to the bulk delete below.
+            Dim serverResult As String = "sucess"
             Dim dbHelper As New AppDataHelper()
             Try
                 dbHelper.openDatabase("")
@@ -335,7 +337,7 @@ Partial Public Class frmDGAllAccountsNew
                     Dim statusCode As String = ""
                     Dim responseData As Hashtable = Nothing
                     Dim responseHeaders As Hashtable = Nothing
-                    serverApi.sendCallToCreateUpdateAndDeleteOperations(json, GlobalDefines.urlAPIforBulkDeleteVoucher, "DELETE", response, errorMessage, False, statusCode, responseData, responseHeaders)
+                    serverResult = serverApi.sendCallToCreateUpdateAndDeleteOperations(json, GlobalDefines.urlAPIforBulkDeleteVoucher, "DELETE", response, errorMessage, False, statusCode, responseData, responseHeaders)
                 End If
             Catch ex As Exception
                 objLog.writeExceptionToLogFile(ex, GlobalDefines.convertToSecondryLanguage("1143") & vbCrLf & ex.Message & vbCrLf & GlobalDefines.convertToSecondryLanguage("1144"), "Operation Failed")
@@ -358,6 +360,10 @@ Partial Public Class frmDGAllAccountsNew
             ' No message is shown when nothing was attempted, for example when every index is -1
             ' or the loop failed on its first row.
             If deletedRows.Count = 0 AndAlso failedVouchers.Count = 0 Then
+            ElseIf deletedRows.Count > 0 AndAlso serverResult <> "sucess" Then
+                ' The vouchers are gone from the company file but the server refused or did not
+                ' answer, so they are still on the web.
+                MsgBox(GlobalDefines.convertToSecondryLanguage("1143") & vbCrLf & serverResult & vbCrLf & GlobalDefines.convertToSecondryLanguage("1144"), MsgBoxStyle.Exclamation, GlobalDefines._msgBoxOperationFailed)
             ElseIf deletedRows.Count = 0 AndAlso failedVouchers.Count > 0 Then
                 MsgBox(String.Format(GlobalDefines.convertToSecondryLanguage("1176"), failedVouchers.Count, failedList) & vbCrLf & vbCrLf & "ERRCODE: " & GlobalDefines.getErrorCode("1176", CStr(DGAllAccountsNew_FormCode)), MsgBoxStyle.Exclamation, GlobalDefines._msgBoxOperationFailed)
             ElseIf deletedRows.Count > 0 AndAlso failedVouchers.Count = 0 Then

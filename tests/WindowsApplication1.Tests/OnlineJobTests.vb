@@ -184,4 +184,50 @@ Public Class OnlineJobTests
         Assert.Equal(GlobalDefines.companyKeyForBKWeb, pairing("company_key").ToString())
         Assert.NotNull(image)
     End Sub
+
+    <Fact>
+    Public Sub DeletingInAWebCompanyWhoseServerIsUnreachableSaysItFailed()
+        p.InDialog(Of frmCreateCompany)(Sub(f)
+                                            f.txtCompanyName.Text = "Web Delete Co"
+                                            f.txtAddress1.Text = "1 Market Road"
+                                            f.txtEmailId.Text = "owner@webdelete.test"
+                                            Program.Click(f.lblValidateEmailID)
+                                            f.chkCreateCompanyOnWeb.Checked = True
+                                            f.txtSubscriptionEmailId.Text = "owner@webdelete.test"
+                                            f.chkEnableCompanyPassword.Checked = True
+                                            f.txtNewPassword.Text = "secret1"
+                                            f.txtRepeatPassword.Text = "secret1"
+                                            f.cmdSaveCreateCompany.PerformClick()
+                                        End Sub)
+        p.Run(Sub() Program.Forms.frmNewMainMenu.NewToolStripMenuItem.PerformClick())
+        p.WaitForDialogs()
+        Dim bulkDelete = GlobalDefines.urlAPIforBulkDeleteVoucher
+        Try
+            p.InDialog(Of frmCreateAccount)(Sub(f)
+                                                f.txtAccountName.Text = "Mehta Stores"
+                                                f.cmdSaveAccount.PerformClick()
+                                            End Sub)
+            p.Run(Sub() Program.Forms.frmDGAllAccountsNew.CreateCustomerToolStripMenuItem.PerformClick())
+            Dim vId = sell("Mehta Stores", "900")
+            p.NoFailures()
+            GlobalDefines.urlAPIforBulkDeleteVoucher = "http://127.0.0.1:9/v1/bulkdeletevoucher" ' nothing answers there
+            p.Answer("Yes") ' to delete it
+            p.InDialog(Of frmDGAllAccountsNew)(Sub(f)
+                                                   f.dgTransactions.CurrentCell = f.dgTransactions.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(5).Value) = vId).Cells(0)
+                                                   f.DeleteToolStripMenuItem.PerformClick()
+                                                   f.quitToolbarButton.PerformClick()
+                                               End Sub)
+            p.InDialog(Of Form)(Sub(f) f.Close()) ' the e-mail address asked for the report of the unread reply
+            p.Run(Sub() Program.Forms.frmNewMainMenu.ViewAllAccountsToolStripMenuItem.PerformClick())
+            p.WaitForDialogs()
+            Dim shown = p.TakeMessages()
+            Assert.DoesNotContain(shown, Function(m) m.StartsWith(GlobalDefines._msgBoxOperationSuccess))
+            Assert.Contains(shown, Function(m) m.StartsWith(GlobalDefines._msgBoxOperationFailed))
+        Finally
+            GlobalDefines.urlAPIforBulkDeleteVoucher = bulkDelete
+            p.CloseCompany()
+            p.TakeMessages()
+            StandIn.StopZalreMex()
+        End Try
+    End Sub
 End Class
