@@ -447,13 +447,13 @@ Partial Module AppExportImport
         Catch ex As Exception
             Dim lg As New LogFile
             lg.writeExceptionToLogFile(ex, convertToSecondryLanguage("1143") & vbNewLine & ex.Message & vbNewLine & convertToSecondryLanguage("1144") & vbNewLine & vbNewLine & "ERRCODE: " & getErrorCode("1143", AppExportImport_FormCode), "Operation Failed")
+            ' A failed read writes no file and leaves jasontoCreatePOSOVoucher as it was.
+            Exit Sub
         Finally
             If Not dbusing Then
                 db.closeDatabase()
             End If
         End Try
-        ' This runs after the Try, so the file is written even after a failure, holding whatever
-        ' fields were added before it.
         Dim jason As String = createJson(hshtable)
         writeToFile(jason, vtype, v_id)
         jasontoCreatePOSOVoucher = jason
