@@ -397,6 +397,8 @@ Module MainModule
         If json("logPath") Is Nothing Then
             Return False
         End If
+        ' The log file is kept inside the program's folder, where the desktop program reads it.
+        json("logPath") = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", IO.Path.GetFileName(json("logPath").ToString()))
 
         If System.IO.File.Exists(json("logPath").ToString()) Then
             System.IO.File.Delete(json("logPath").ToString())
@@ -422,6 +424,8 @@ Module MainModule
         If json("logPath") Is Nothing Then
             Return False
         End If
+        ' The log file is kept inside the program's folder, where the desktop program reads it.
+        json("logPath") = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", IO.Path.GetFileName(json("logPath").ToString()))
 
         If System.IO.File.Exists(json("logPath").ToString()) Then
             System.IO.File.Delete(json("logPath").ToString())
@@ -481,6 +485,8 @@ Module MainModule
         If json("logPath") Is Nothing Then
             Return False
         End If
+        ' The log file is kept inside the program's folder, where the desktop program reads it.
+        json("logPath") = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", IO.Path.GetFileName(json("logPath").ToString()))
 
         Return True
     End Function

@@ -34,7 +34,7 @@ Public Class ServerJobTests
     Public Sub SendMailForwardsFieldsAndInvoice()
         Dim invoice = Path.Combine(s.Home, "invoice.pdf")
         File.WriteAllText(invoice, "%PDF invoice 42")
-        Dim logPath = Path.Combine(s.Home, "mail.log")
+        Dim logPath = Path.Combine(s.Home, "BookKeeperApp", "mail.log")
         Dim r = s.Send("POST", API & "sendMail/", body("apiURL", "http://127.0.0.1:3046/mailinvoice", "customer_emailid", "buyer@shop.test",
             "mail_subject", "Invoice 42", "mail_body", "Please find", "from_alias", "Seller", "reply_to", "seller@shop.test", "company_name", "Seller Co",
             "cc", "", "bcc", "", "fileParameterName", "invoice_file", "filePath", invoice, "logPath", logPath))
@@ -63,11 +63,19 @@ Public Class ServerJobTests
     <Fact>
     Public Sub UploadDBSendsTheCompanyFile()
         Dim company = s.NewCompany("upload")
-        Dim logPath = Path.Combine(s.Home, "upload.log")
+        Dim logPath = Path.Combine(s.Home, "BookKeeperApp", "upload.log")
         Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "UploadDB/", body("apiURL", "http://127.0.0.1:3046/uploaddb", "username", "owner", "logPath", logPath, "db_file", company)))
         Assert.Contains("""error"":false", Servers.WaitForLine(logPath, Function(l) l <> ""))
         Dim stored = JObject.Parse(s.Send("GET", "http://127.0.0.1:3046/uploaddb?username=owner").Item2)("data")(0)
         Assert.Equal(File.ReadAllBytes(company), File.ReadAllBytes(stored.Value(Of String)("db_file")))
+    End Sub
+
+    <Fact>
+    Public Sub UploadDBLeavesAFileOutsideTheProgramsFolder()
+        Dim notes = Path.Combine(s.Home, "notes.txt")
+        File.WriteAllText(notes, "kept")
+        s.Send("POST", API & "UploadDB/", body("apiURL", "http://127.0.0.1:3046/uploaddb", "username", "owner", "logPath", notes))
+        Assert.Equal("kept", File.ReadAllText(notes))
     End Sub
 
     <Fact>
@@ -81,7 +89,7 @@ Public Class ServerJobTests
 
     ''' <summary>One master sync of the company from the web under its key, as ZalreMex runs it; returns the last state in its log.</summary>
     Private Function masterSync(company As String, key As String) As String
-        Dim logPath = Path.Combine(s.Home, key & ".log")
+        Dim logPath = Path.Combine(s.Home, "BookKeeperApp", key & ".log")
         File.Delete(logPath)
         Assert.Equal(Tuple.Create(200, "Done"), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", key, "db_file", company, "logPath", logPath)))
         Return Servers.WaitForLine(logPath, Function(l) l.Contains("100%") OrElse l.Contains("try again"))
