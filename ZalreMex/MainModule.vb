@@ -311,7 +311,7 @@ Module MainModule
 
                     End If
 
-                Catch e As Net.HttpListenerException
+                Catch e As Exception
                     log.writetolog("Exception:- Waiting For Response   " & e.Message)
                 Finally
                     If resp IsNot Nothing Then

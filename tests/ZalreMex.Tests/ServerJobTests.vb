@@ -71,6 +71,16 @@ Public Class ServerJobTests
     End Sub
 
     <Fact>
+    Public Sub UploadDBWithABodyThatIsNotJsonLeavesTheServerRunning()
+        Try
+            s.Send("POST", API & "UploadDB/", "username=owner")
+            Assert.Equal(Tuple.Create(200, "Success"), s.Send("GET", "http://127.0.0.1:3045/Status/"))
+        Finally
+            If s.ZalreMex.WaitForExit(1000) Then s.startZalreMex()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UploadDBLeavesAFileOutsideTheProgramsFolder()
         Dim notes = Path.Combine(s.Home, "notes.txt")
         File.WriteAllText(notes, "kept")
