@@ -125,6 +125,7 @@ Module MainModule
 
                             Dim res As String = ""
                             Dim resStatus As Integer = 403
+                            resp.StatusCode = resStatus
 
                             If str <> "" Then
                                 Dim json = AppExportImport.readJson(str)
@@ -282,6 +283,7 @@ Module MainModule
 
                             Dim res As String = ""
                             Dim resStatus As Integer = 403
+                            resp.StatusCode = resStatus
 
                             Dim bkAuthObj As New AppServerAPIs()
 

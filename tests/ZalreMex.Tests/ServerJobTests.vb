@@ -71,6 +71,13 @@ Public Class ServerJobTests
     End Sub
 
     <Fact>
+    Public Sub UploadRequestsWithoutTheirFieldsAnswer403()
+        Assert.Equal(Tuple.Create(403, ""), s.Send("POST", API & "UploadDB/", body("apiURL", "http://127.0.0.1:3046/uploaddb", "username", "owner")))
+        Assert.Equal(Tuple.Create(403, ""), s.Send("POST", API & "UploadDB/", ""))
+        Assert.Equal(Tuple.Create(403, ""), s.Send("POST", API & "FetchOperationsAndUploadDB/", body("company_key", "K5")))
+    End Sub
+
+    <Fact>
     Public Sub UploadDBWithABodyThatIsNotJsonLeavesTheServerRunning()
         Try
             s.Send("POST", API & "UploadDB/", "username=owner")
