@@ -681,6 +681,9 @@ Module MainModule
                 If jsonResp("error").ToString().ToLower() = "false" Then
                     resStatusCode = 200
                     resString = ResponseString
+                Else
+                    resStatusCode = response.StatusCode
+                    resString = ResponseString
                 End If
             Else
                 resStatusCode = 405

@@ -71,6 +71,29 @@ Public Class ServerJobTests
     End Sub
 
     <Fact>
+    Public Sub SendMailAnswersTheMailHostsRefusal()
+        Dim invoice = Path.Combine(s.Home, "invoice7.pdf")
+        File.WriteAllText(invoice, "%PDF invoice 7")
+        Dim mail = Function(apiURL As String) body("apiURL", apiURL, "customer_emailid", "buyer7@shop.test", "mail_subject", "Invoice 7", "mail_body", "Please find",
+            "from_alias", "Seller", "reply_to", "seller@shop.test", "company_name", "Seller Co", "cc", "", "bcc", "", "fileParameterName", "invoice_file",
+            "filePath", invoice, "logPath", Path.Combine(s.Home, "BookKeeperApp", "mail7.log"))
+        Assert.Equal(200, s.Send("POST", API & "sendMail/", mail("http://127.0.0.1:3046/mailinvoice")).Item1)
+        ' A mail host that refuses the next mail answers with its error flag set.
+        Using host As New Net.HttpListener
+            host.Prefixes.Add("http://127.0.0.1:3048/")
+            host.Start()
+            Threading.Tasks.Task.Run(Sub()
+                                         Dim c = host.GetContext()
+                                         Dim b = Text.Encoding.UTF8.GetBytes("{""error"":true,""message"":""Mailbox full""}")
+                                         c.Response.StatusCode = 400
+                                         c.Response.OutputStream.Write(b, 0, b.Length)
+                                         c.Response.Close()
+                                     End Sub)
+            Assert.Equal(Tuple.Create(400, "{""error"":true,""message"":""Mailbox full""}"), s.Send("POST", API & "sendMail/", mail("http://127.0.0.1:3048/mailinvoice")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UploadRequestsWithoutTheirFieldsAnswer403()
         Assert.Equal(Tuple.Create(403, ""), s.Send("POST", API & "UploadDB/", body("apiURL", "http://127.0.0.1:3046/uploaddb", "username", "owner")))
         Assert.Equal(Tuple.Create(403, ""), s.Send("POST", API & "UploadDB/", ""))
