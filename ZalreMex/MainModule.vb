@@ -387,6 +387,13 @@ Module MainModule
         Return True
     End Function
 
+    ''' <summary>
+    ''' Keeps the request's log file inside the program's folder, where the desktop program reads it.
+    ''' </summary>
+    Private Sub keepLogPathInProgramFolder(json As JObject)
+        json("logPath") = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", IO.Path.GetFileName(json("logPath").ToString()))
+    End Sub
+
     Private Function ValidateAttributesToUploadDB(json As JObject) As Boolean
 
         If json("apiURL") Is Nothing Then
@@ -399,8 +406,7 @@ Module MainModule
         If json("logPath") Is Nothing Then
             Return False
         End If
-        ' The log file is kept inside the program's folder, where the desktop program reads it.
-        json("logPath") = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", IO.Path.GetFileName(json("logPath").ToString()))
+        keepLogPathInProgramFolder(json)
 
         If System.IO.File.Exists(json("logPath").ToString()) Then
             System.IO.File.Delete(json("logPath").ToString())
@@ -426,8 +432,7 @@ Module MainModule
         If json("logPath") Is Nothing Then
             Return False
         End If
-        ' The log file is kept inside the program's folder, where the desktop program reads it.
-        json("logPath") = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", IO.Path.GetFileName(json("logPath").ToString()))
+        keepLogPathInProgramFolder(json)
 
         If System.IO.File.Exists(json("logPath").ToString()) Then
             System.IO.File.Delete(json("logPath").ToString())
@@ -487,8 +492,7 @@ Module MainModule
         If json("logPath") Is Nothing Then
             Return False
         End If
-        ' The log file is kept inside the program's folder, where the desktop program reads it.
-        json("logPath") = IO.Path.Combine(FileIO.SpecialDirectories.MyDocuments & "\BookKeeperApp", IO.Path.GetFileName(json("logPath").ToString()))
+        keepLogPathInProgramFolder(json)
 
         Return True
     End Function
