@@ -42,16 +42,7 @@ Public Class RuleTests
 
     ''' <summary>Opens, as ZalreMex does, a company file made from the desktop program's schema without the tables named.</summary>
     Private Function olderCompany(name As String, ParamArray missing() As String) As AppDataHelper
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        While Not IO.File.Exists(IO.Path.Combine(dir, "WindowsApplication1", "schema.sql"))
-            dir = IO.Path.GetDirectoryName(dir)
-        End While
-        GlobalDefines.dbFile = IO.Path.Combine(IO.Path.GetTempPath(), name & "-" & Guid.NewGuid().ToString("N") & ".bk")
-        Using con As New Data.SQLite.SQLiteConnection("Data Source=" & GlobalDefines.dbFile & ";"),
-              cmd As New Data.SQLite.SQLiteCommand(IO.File.ReadAllText(IO.Path.Combine(dir, "WindowsApplication1", "schema.sql")) & String.Concat(missing.Select(Function(t) "DROP TABLE " & t & ";")), con)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        GlobalDefines.dbFile = Servers.CompanyFile(IO.Path.Combine(IO.Path.GetTempPath(), name & "-" & Guid.NewGuid().ToString("N") & ".bk"), missing)
         Dim db As New AppDataHelper
         Assert.True(db.openDatabase())
         Return db

@@ -67,14 +67,18 @@ Public Class Servers
 
     ''' <summary>A company file made from the schema that the desktop program ships.</summary>
     Public Function NewCompany(name As String) As String
+        Return CompanyFile(Path.Combine(Home, name & ".bk"))
+    End Function
+
+    ''' <summary>The company file made from the desktop program's schema, without the tables named.</summary>
+    Public Shared Function CompanyFile(file As String, ParamArray missing() As String) As String
         Dim dir As String = Folder
         While Not IO.File.Exists(Path.Combine(dir, "WindowsApplication1", "schema.sql"))
             dir = Path.GetDirectoryName(dir)
         End While
-        Dim file As String = Path.Combine(Home, name & ".bk")
         Using con As New Data.SQLite.SQLiteConnection("Data Source=" & file & ";")
             con.Open()
-            Using cmd As New Data.SQLite.SQLiteCommand(IO.File.ReadAllText(Path.Combine(dir, "WindowsApplication1", "schema.sql")), con)
+            Using cmd As New Data.SQLite.SQLiteCommand(IO.File.ReadAllText(Path.Combine(dir, "WindowsApplication1", "schema.sql")) & String.Concat(missing.Select(Function(t) "DROP TABLE " & t & ";")), con)
                 cmd.ExecuteNonQuery()
             End Using
         End Using
