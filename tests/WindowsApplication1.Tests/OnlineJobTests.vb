@@ -187,20 +187,7 @@ Public Class OnlineJobTests
 
     <Fact>
     Public Sub DeletingInAWebCompanyWhoseServerIsUnreachableSaysItFailed()
-        p.InDialog(Of frmCreateCompany)(Sub(f)
-                                            f.txtCompanyName.Text = "Web Delete Co"
-                                            f.txtAddress1.Text = "1 Market Road"
-                                            f.txtEmailId.Text = "owner@webdelete.test"
-                                            Program.Click(f.lblValidateEmailID)
-                                            f.chkCreateCompanyOnWeb.Checked = True
-                                            f.txtSubscriptionEmailId.Text = "owner@webdelete.test"
-                                            f.chkEnableCompanyPassword.Checked = True
-                                            f.txtNewPassword.Text = "secret1"
-                                            f.txtRepeatPassword.Text = "secret1"
-                                            f.cmdSaveCreateCompany.PerformClick()
-                                        End Sub)
-        p.Run(Sub() Program.Forms.frmNewMainMenu.NewToolStripMenuItem.PerformClick())
-        p.WaitForDialogs()
+        p.NewWebCompany("Web Delete Co", "owner@webdelete.test")
         Dim bulkDelete = GlobalDefines.urlAPIforBulkDeleteVoucher
         Try
             p.InDialog(Of frmCreateAccount)(Sub(f)

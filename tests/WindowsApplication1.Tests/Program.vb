@@ -227,6 +227,24 @@ Public Class Program
         Return TakeMessages()
     End Function
 
+    ''' <summary>A company made on the web: its e-mail checked online, and with the password that the web asks for.</summary>
+    Public Sub NewWebCompany(name As String, email As String)
+        InDialog(Of frmCreateCompany)(Sub(f)
+                                          f.txtCompanyName.Text = name
+                                          f.txtAddress1.Text = "1 Market Road"
+                                          f.txtEmailId.Text = email
+                                          Click(f.lblValidateEmailID) ' the web takes a company whose e-mail was checked online
+                                          f.chkCreateCompanyOnWeb.Checked = True
+                                          f.txtSubscriptionEmailId.Text = email
+                                          f.chkEnableCompanyPassword.Checked = True ' and that has a password
+                                          f.txtNewPassword.Text = "secret1"
+                                          f.txtRepeatPassword.Text = "secret1"
+                                          f.cmdSaveCreateCompany.PerformClick()
+                                      End Sub)
+        Run(Sub() Forms.frmNewMainMenu.NewToolStripMenuItem.PerformClick())
+        WaitForDialogs()
+    End Sub
+
     ''' <summary>The company screen filled for GST in India, under GSTIN 27AAPFU0939F1ZV.</summary>
     Public Shared ReadOnly GSTIndia As Action(Of frmCreateCompany) = Sub(f)
                                                                          f.cmbCountryList.Text = "India"

@@ -18,20 +18,7 @@ Public Class SyncJobTests
     <Fact>
     Public Sub CompanyOnWebIsSentAndSyncsAnotherDevicesRecord()
         Dim main = Function() Program.Forms.frmNewMainMenu
-        p.InDialog(Of frmCreateCompany)(Sub(f)
-                                            f.txtCompanyName.Text = "Web Co"
-                                            f.txtAddress1.Text = "1 Market Road"
-                                            f.txtEmailId.Text = "owner@web.test"
-                                            Program.Click(f.lblValidateEmailID) ' the web takes a company whose e-mail was checked online
-                                            f.chkCreateCompanyOnWeb.Checked = True
-                                            f.txtSubscriptionEmailId.Text = "owner@web.test"
-                                            f.chkEnableCompanyPassword.Checked = True ' and that has a password
-                                            f.txtNewPassword.Text = "secret1"
-                                            f.txtRepeatPassword.Text = "secret1"
-                                            f.cmdSaveCreateCompany.PerformClick()
-                                        End Sub)
-        p.Run(Sub() main().NewToolStripMenuItem.PerformClick())
-        p.WaitForDialogs()
+        p.NewWebCompany("Web Co", "owner@web.test")
         p.NoFailures()
         Dim key = GlobalDefines.companyKeyForBKWeb
         Dim sent = JObject.Parse(StandIn.Sent("v1/createcompanybase").Last())
